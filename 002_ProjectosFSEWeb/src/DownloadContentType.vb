@@ -1,0 +1,9 @@
+''' <summary>
+''' Values follow declaration order, with OctetStream as 0, so reordering changes them.
+''' </summary>
+Public Enum DownloadContentType
+    OctetStream
+    MicrosoftExcel
+    MicrosoftWord
+    PlainText
+End Enum

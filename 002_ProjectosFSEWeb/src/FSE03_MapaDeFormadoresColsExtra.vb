@@ -1,0 +1,193 @@
+''' <summary>
+''' Typed wrapper for the embedded report. Layout, fields and sections are defined in the .rpt file.
+''' </summary>
+Public Class FSE03_MapaDeFormadoresColsExtra
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+      Public Sub New()
+        MyBase.New
+      End Sub
+
+#Region " Report Source Properties "
+
+    ''' <summary>
+    ''' This value is fixed. Every setter in this file discards assignments.
+    ''' </summary>
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "FSE03_MapaDeFormadoresColsExtra.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The report is read from the assembly by this resource name, which must equal the namespace
+    ''' plus the .rpt file name exactly.
+    ''' </summary>
+    Public Overrides Property FullResourceName() As string
+        Get
+            Return "ProjectosFSE.Web.FSE03_MapaDeFormadoresColsExtra.rpt"
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+
+
+#End Region
+
+
+
+#Region " Report Designer generated code "
+    
+
+
+
+#Region " Sections "
+
+    ''' <summary>
+    ''' Indices are positions in the .rpt section list. Adding, removing or reordering sections
+    ''' there shifts them, and these properties then point elsewhere.
+    ''' </summary>
+    <System.ComponentModel.Browsable(False),  _
+     System.ComponentModel.DesignerSerializationVisibilityAttribute  _
+     (System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property ReportHeaderSection1() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(0)
+        End Get
+    End Property
+
+    <System.ComponentModel.Browsable(False),  _
+     System.ComponentModel.DesignerSerializationVisibilityAttribute  _
+     (System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property PageHeaderSection1() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(1)
+        End Get
+    End Property
+
+    <System.ComponentModel.Browsable(False),  _
+     System.ComponentModel.DesignerSerializationVisibilityAttribute  _
+     (System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property DetailSection3() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            ' Name numbers do not follow index order. DetailSection3 is index 2 and DetailSection2
+            ' is index 3, and the report footers are swapped likewise.
+            Return Me.ReportDefinition.Sections(2)
+        End Get
+    End Property
+
+    <System.ComponentModel.Browsable(False),  _
+     System.ComponentModel.DesignerSerializationVisibilityAttribute  _
+     (System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property DetailSection2() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(3)
+        End Get
+    End Property
+
+    <System.ComponentModel.Browsable(False),  _
+     System.ComponentModel.DesignerSerializationVisibilityAttribute  _
+     (System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property ReportFooterSection2() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(4)
+        End Get
+    End Property
+
+    <System.ComponentModel.Browsable(False),  _
+     System.ComponentModel.DesignerSerializationVisibilityAttribute  _
+     (System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property ReportFooterSection1() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(5)
+        End Get
+    End Property
+
+    <System.ComponentModel.Browsable(False),  _
+     System.ComponentModel.DesignerSerializationVisibilityAttribute  _
+     (System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+Public ReadOnly Property PageFooterSection2() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(6)
+        End Get
+    End Property
+
+#End Region
+
+#End Region
+
+End Class
+
+
+''' <summary>
+''' Supplies the report cache with fresh instances of the report above.
+''' </summary>
+<System.Drawing.ToolboxBitmap(GetType(CrystalDecisions.Shared.ExportOptions), "report.bmp")>  _
+Public Class CachedFSE03_MapaDeFormadoresColsExtra
+Inherits System.ComponentModel.Component
+    Implements CrystalDecisions.ReportSource.ICachedReport
+
+      Public Overridable Property IsCacheable() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.IsCacheable
+        Get
+            Return True
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' False means database logon info is not shared with other cached reports.
+    ''' </summary>
+    Public Overridable Property ShareDBLogonInfo() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.ShareDBLogonInfo
+        Get
+            Return False
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' This is the library's default expiry. The setter ignores values, so only this getter can
+    ''' change the timeout.
+    ''' </summary>
+    Public Overridable Property CacheTimeOut() As System.TimeSpan Implements CrystalDecisions.ReportSource.ICachedReport.CacheTimeOut
+        Get
+            Return CrystalDecisions.ReportSource.CachedReportConstants.DEFAULT_TIMEOUT
+        End Get
+        Set
+            'Do nothing
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' A new instance is built on every call.
+    ''' </summary>
+    Public Overridable Function CreateReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument Implements CrystalDecisions.ReportSource.ICachedReport.CreateReport
+        Dim tempReport As FSE03_MapaDeFormadoresColsExtra = New FSE03_MapaDeFormadoresColsExtra()
+        ' This component's Site is handed to the report so both sit in one container.
+        tempReport.Site = Me.Site
+        Return tempReport
+    End Function
+
+    ''' <summary>
+    ''' Nothing supplies no custom cache key for the request.
+    ''' </summary>
+    Public Overridable Function GetCustomizedCacheKey(request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
+        Return Nothing
+    End Function
+End Class

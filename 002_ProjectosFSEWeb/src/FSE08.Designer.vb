@@ -1,0 +1,51 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FSE08
+	Inherits MilaLia.Core.Web.UserControlBase
+
+	'UserControl overrides dispose to clean up the component list.
+	<Global.System.Diagnostics.DebuggerNonUserCode()> _
+	Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+		If disposing AndAlso components IsNot Nothing Then
+			components.Dispose()
+		End If
+		MyBase.Dispose(disposing)
+	End Sub
+
+	'Required by the Web Form Designer
+	Private components As System.ComponentModel.IContainer
+
+	'NOTE: The following procedure is required by the Web Form Designer
+	'It can be modified using the Web Form Designer.  
+	'Do not modify it using the code editor.
+	<Global.System.Diagnostics.DebuggerStepThrough()> _
+	Private Sub InitializeComponent()
+		Me.btFSE08 = New Gizmox.WebGUI.Forms.Button()
+		Me.ToolTip1 = New Gizmox.WebGUI.Forms.ToolTip()
+		Me.SuspendLayout()
+		'
+		'btFSE08
+		'
+		Me.btFSE08.Cursor = Gizmox.WebGUI.Forms.Cursors.Hand
+		Me.btFSE08.CustomStyle = "F"
+		Me.btFSE08.Dock = Gizmox.WebGUI.Forms.DockStyle.Top
+		Me.btFSE08.FlatStyle = Gizmox.WebGUI.Forms.FlatStyle.Flat
+		Me.btFSE08.ForeColor = System.Drawing.Color.White
+		Me.btFSE08.Location = New System.Drawing.Point(0, 0)
+		Me.btFSE08.Name = "btFSE08"
+		Me.btFSE08.Size = New System.Drawing.Size(40, 25)
+		Me.btFSE08.TabIndex = 0
+		Me.btFSE08.Text = "FSE08"
+		Me.ToolTip1.SetToolTip(Me.btFSE08, "Bolsa De Profissionalizações")
+		'
+		'FSE08
+		'
+		Me.Controls.Add(Me.btFSE08)
+		Me.Font = New System.Drawing.Font("Trebuchet MS", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Size = New System.Drawing.Size(40, 25)
+		Me.ResumeLayout(False)
+
+	End Sub
+	Friend WithEvents btFSE08 As Gizmox.WebGUI.Forms.Button
+	Friend WithEvents ToolTip1 As Gizmox.WebGUI.Forms.ToolTip
+
+End Class

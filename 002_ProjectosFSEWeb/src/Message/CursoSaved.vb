@@ -1,0 +1,16 @@
+Namespace Message
+
+    Public Class CursoSaved
+        Inherits MilaLia.Core.Bus.MessageBase
+
+        ''' <summary>
+        ''' Only signals the event; receivers get no details of what changed.
+        ''' </summary>
+        Public Sub New(source As String)
+            MyBase.New(source)
+
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,17 @@
+Namespace DAL
+Partial Public Class Formando
+    Inherits SubSonic.ActiveRecord(Of Formando)
+
+    Public Function LoadCursoForProjecto(proj As Projecto) As FormandoEmAccao
+        ' Throws when the trainee has no course in this project; with several matches, the first
+        ' row returned is used.
+        Return DB.Select() _
+                .From(Accao.Schema) _
+                .InnerJoin(FormandoEmAccao.Fk_AccaoColumn, Accao.Pk_AccaoColumn) _
+                .Where(Accao.Columns.Fk_Projecto).IsEqualTo(proj.Pk_Projecto) _
+                .And(FormandoEmAccao.Columns.Fk_Formando).IsEqualTo(Pk_FormandoFSE) _
+                .ExecuteAsCollection(Of FormandoEmAccaoCollection)()(0)
+    End Function
+
+End Class
+End Namespace

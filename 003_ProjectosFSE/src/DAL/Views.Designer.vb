@@ -1,0 +1,6 @@
+Namespace DAL
+
+Public Structure Views
+    Public x As Integer
+End Structure
+End Namespace
