@@ -80,6 +80,7 @@ namespace ProjectosFSE.Domain.DAL
         /// databases by Migration_20251017.
         /// </summary>
         public byte[] ImgCabecalho { get; set; }
+        public byte[] ImgCabecalhoLandscape { get; set; }
         /// <summary>
         /// True until the row has been inserted and Id assigned from the identity column;
         /// ConfiguracoesFactory.Save relies on this to decide whether to read back the new key.

@@ -15,6 +15,12 @@ namespace ProjectosFSE.Domain.Factorys
                 return dbCon.FirstOrDefault<Formando>(x => x.Id == id);
         }
 
+        public static List<Formando> GetByIds(List<int> ids)
+        {
+            using (IDbConnection dbCon = DbFactory.Get.OpenDbConnection())
+                return dbCon.Select<Formando>(x => ids.Contains(x.Id));
+        }
+
         /// <summary>
         /// Returns the first match only; Processo is not enforced as unique here.
         /// </summary>
