@@ -1,0 +1,157 @@
+// Stands in for SQL Server: a command that adapts the T-SQL text it is given to SQLite before it runs.
+using System;
+using System.Data;
+using System.Data.Common;
+using System.Globalization;
+using System.Text;
+using System.Text.RegularExpressions;
+using Mono.Data.Sqlite;
+
+namespace SqlServer
+{
+    public sealed class SqlServerCommand : DbCommand
+    {
+        readonly SqliteCommand inner = new SqliteCommand();
+        SqlServerConnection connection;
+        SqlServerTransaction transaction;
+        string commandText = "";
+
+        public override string CommandText
+        {
+            get { return commandText; }
+            set { commandText = value ?? ""; }
+        }
+
+        public override int CommandTimeout
+        {
+            get { return inner.CommandTimeout; }
+            set { inner.CommandTimeout = value; }
+        }
+
+        public override CommandType CommandType { get; set; }
+
+        public override bool DesignTimeVisible { get; set; }
+
+        public override UpdateRowSource UpdatedRowSource { get; set; }
+
+        protected override DbConnection DbConnection
+        {
+            get { return connection; }
+            set { connection = (SqlServerConnection)value; }
+        }
+
+        protected override DbTransaction DbTransaction
+        {
+            get { return transaction; }
+            set { transaction = (SqlServerTransaction)value; }
+        }
+
+        protected override DbParameterCollection DbParameterCollection
+        {
+            get { return inner.Parameters; }
+        }
+
+        protected override DbParameter CreateDbParameter()
+        {
+            return inner.CreateParameter();
+        }
+
+        public override void Cancel()
+        {
+            inner.Cancel();
+        }
+
+        public override void Prepare()
+        {
+        }
+
+        public override int ExecuteNonQuery()
+        {
+            return Ready().ExecuteNonQuery();
+        }
+
+        public override object ExecuteScalar()
+        {
+            return Ready().ExecuteScalar();
+        }
+
+        protected override DbDataReader ExecuteDbDataReader(CommandBehavior behavior)
+        {
+            return Ready().ExecuteReader(behavior);
+        }
+
+        SqliteCommand Ready()
+        {
+            inner.Connection = connection == null ? null : connection.Inner;
+            inner.Transaction = transaction == null ? null : transaction.Inner;
+            inner.CommandText = Adapt(commandText);
+            foreach (SqliteParameter p in inner.Parameters)
+            {
+                if (!string.IsNullOrEmpty(p.ParameterName) && "@:$".IndexOf(p.ParameterName[0]) < 0)
+                    p.ParameterName = "@" + p.ParameterName;
+                if (p.Value is DateTime)
+                {
+                    p.DbType = DbType.String;
+                    p.Value = TSqlFunctions.FormatDate((DateTime)p.Value);
+                }
+            }
+            return inner;
+        }
+
+        static readonly Regex Dbo = new Regex(@"(\[dbo\]|\bdbo)\s*\.\s*", RegexOptions.IgnoreCase);
+        static readonly Regex IsNull = new Regex(@"\bISNULL\s*\(", RegexOptions.IgnoreCase);
+        static readonly Regex Convert = new Regex(@"\bCONVERT\s*\(\s*([A-Za-z]+)(\s*\(\s*\w+\s*\))?\s*,", RegexOptions.IgnoreCase);
+        static readonly Regex NPrefix = new Regex(@"(^|[^\w])N$", RegexOptions.IgnoreCase);
+        static readonly Regex PlusBefore = new Regex(@"\+\s*$");
+        static readonly Regex PlusAfter = new Regex(@"^\s*\+");
+
+        /// <summary>
+        /// Rewrites the T-SQL that SQLite cannot parse, outside string literals: the dbo schema
+        /// prefix, N'..' literals, ISNULL( (a keyword in SQLite), CONVERT's type argument, and a +
+        /// beside a string literal (string concatenation).
+        /// </summary>
+        internal static string Adapt(string sql)
+        {
+            var sb = new StringBuilder(sql.Length);
+            int i = 0;
+            bool afterLiteral = false;
+            while (i < sql.Length)
+            {
+                int quote = sql.IndexOf('\'', i);
+                string code = quote < 0 ? sql.Substring(i) : sql.Substring(i, quote - i);
+                code = Dbo.Replace(code, "");
+                code = IsNull.Replace(code, "IFNULL(");
+                code = Convert.Replace(code, "CONVERT('$1',");
+                if (afterLiteral) code = PlusAfter.Replace(code, " ||");
+                if (quote >= 0)
+                {
+                    code = NPrefix.Replace(code, "$1");
+                    code = PlusBefore.Replace(code, "|| ");
+                }
+                sb.Append(code);
+                if (quote < 0) break;
+                int end = quote + 1;
+                while (end < sql.Length)
+                {
+                    if (sql[end] == '\'')
+                    {
+                        if (end + 1 < sql.Length && sql[end + 1] == '\'') end += 2;
+                        else break;
+                    }
+                    else end++;
+                }
+                end = Math.Min(end + 1, sql.Length);
+                sb.Append(sql, quote, end - quote);
+                i = end;
+                afterLiteral = true;
+            }
+            return sb.ToString();
+        }
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing) inner.Dispose();
+            base.Dispose(disposing);
+        }
+    }
+}
