@@ -1,0 +1,87 @@
+// Stands in for Visual WebGUI (Gizmox.WebGUI.Forms): the Control and Component types, made interfaces so
+// that every Gizmox control (each a System.Windows.Forms control) can be handled as one.
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.Drawing;
+using System.Linq;
+using WF = System.Windows.Forms;
+
+namespace Gizmox.WebGUI.Forms
+{
+    /// <summary>What every Gizmox component offers: the drag switch of the web page.</summary>
+    public interface Component
+    {
+        bool AllowDrag { get; set; }
+    }
+
+    /// <summary>The members the code uses on expressions typed Control; implemented by every Gizmox control.</summary>
+    public interface Control : Component, IDisposable
+    {
+        ControlCollection Controls { get; }
+        string Name { get; set; }
+        string Text { get; set; }
+        object Tag { get; set; }
+        int TabIndex { get; set; }
+        Size Size { get; set; }
+        int Width { get; set; }
+        int Height { get; set; }
+        Point Location { get; set; }
+        Color ForeColor { get; set; }
+        Color BackColor { get; set; }
+        Font Font { get; set; }
+        WF.Cursor Cursor { get; set; }
+        WF.AnchorStyles Anchor { get; set; }
+        WF.DockStyle Dock { get; set; }
+        bool Enabled { get; set; }
+        bool Visible { get; set; }
+        bool HasChildren { get; }
+        WF.Control Parent { get; set; }
+        BorderColor BorderColor { get; set; }
+        BorderStyle BorderStyle { get; set; }
+        void SuspendLayout();
+        void ResumeLayout();
+        void ResumeLayout(bool performLayout);
+        void BringToFront();
+        void SendToBack();
+        void Update();
+        bool Focus();
+        void UnregisterClientAction();
+        event EventHandler Click;
+
+        /// <summary>The child controls: those of the WinForms collection that are Gizmox controls.</summary>
+        public class ControlCollection : IEnumerable<Control>
+        {
+            readonly WF.Control.ControlCollection inner;
+
+            public ControlCollection(WF.Control owner) { inner = owner.Controls; }
+
+            IEnumerable<Control> Items => inner.OfType<Control>();
+            public int Count => Items.Count();
+            public Control this[int index] => Items.ElementAt(index);
+            public Control this[string key] => inner[key] as Control;
+            public void Add(Control value) => inner.Add((WF.Control)value);
+            public void Add(Control value, int column, int row) => ((WF.TableLayoutControlCollection)inner).Add((WF.Control)value, column, row);
+            public void AddRange(Control[] controls) => inner.AddRange(controls.Cast<WF.Control>().ToArray());
+            public void Remove(Control value) => inner.Remove((WF.Control)value);
+            public void RemoveAt(int index) => inner.Remove((WF.Control)this[index]);
+            public void Clear() => inner.Clear();
+            public bool Contains(Control value) => inner.Contains((WF.Control)value);
+            public int IndexOf(Control value) => Items.ToList().IndexOf(value);
+            public void SetChildIndex(Control child, int newIndex) => inner.SetChildIndex((WF.Control)child, newIndex);
+            public IEnumerator<Control> GetEnumerator() => Items.ToList().GetEnumerator();
+            IEnumerator IEnumerable.GetEnumerator() => GetEnumerator();
+        }
+    }
+
+    /// <summary>A control that contains others (forms and user controls).</summary>
+    public interface ContainerControl : Control { }
+
+    /// <summary>The list controls (ComboBox, ListBox, CheckedListBox).</summary>
+    public interface ListControl : Control
+    {
+        event EventHandler SelectedValueChanged;
+        object SelectedValue { get; set; }
+        int SelectedIndex { get; set; }
+    }
+}

@@ -1,0 +1,57 @@
+// Stands in for Visual WebGUI (Gizmox.WebGUI.Forms): Form, UserControl and the logon form, on System.Windows.Forms.
+using System;
+using WF = System.Windows.Forms;
+
+namespace Gizmox.WebGUI.Forms
+{
+    public class Form : WF.Form, ContainerControl
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public BorderStyle BorderStyle { get; set; }
+        public FormStyle FormStyle { get; set; }
+
+        /// <summary>The user's session (the one of the program).</summary>
+        public Host.SessionHandle Session => Host.Session;
+        /// <summary>The request: its arguments are the program's command-line name=value pairs.</summary>
+        public Host.ContextHandle Context => Host.Context;
+
+        protected override void OnFormClosing(WF.FormClosingEventArgs e)
+        {
+            var args = new FormClosingEventArgs(e.CloseReason, e.Cancel);
+            base.OnFormClosing(args);
+            e.Cancel = args.Cancel;
+        }
+    }
+
+    public class UserControl : WF.UserControl, ContainerControl
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+    }
+
+    namespace Authentication
+    {
+        /// <summary>The form shown until the session is logged on (see Host).</summary>
+        public class LogonForm : Form { }
+    }
+
+    namespace Themes
+    {
+        /// <summary>The default look; an application theme derives from it.</summary>
+        public class Default { }
+    }
+}

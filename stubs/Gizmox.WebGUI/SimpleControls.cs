@@ -1,0 +1,206 @@
+// Stands in for Visual WebGUI (Gizmox.WebGUI.Forms): its plain controls, each the System.Windows.Forms control
+// of the same name plus what Visual WebGUI adds (Control interface, border and style values kept for the stylers).
+using WF = System.Windows.Forms;
+
+namespace Gizmox.WebGUI.Forms
+{
+    public class Label : WF.Label, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+    }
+
+    public class Button : WF.Button, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public BorderStyle BorderStyle { get; set; }
+        public new FlatStyle FlatStyle { get => (FlatStyle)base.FlatStyle; set => base.FlatStyle = Map.Flat(value); }
+    }
+
+    public class Panel : WF.Panel, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+    }
+
+    public class FlowLayoutPanel : WF.FlowLayoutPanel, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+    }
+
+    public class TableLayoutPanel : WF.TableLayoutPanel, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+    }
+
+    public class GroupBox : WF.GroupBox, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public BorderStyle BorderStyle { get; set; }
+        public new FlatStyle FlatStyle { get => (FlatStyle)base.FlatStyle; set => base.FlatStyle = Map.Flat(value); }
+    }
+
+    public class CheckBox : WF.CheckBox, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public BorderStyle BorderStyle { get; set; }
+        public new FlatStyle FlatStyle { get => (FlatStyle)base.FlatStyle; set => base.FlatStyle = Map.Flat(value); }
+    }
+
+    public class RadioButton : WF.RadioButton, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public BorderStyle BorderStyle { get; set; }
+        public new FlatStyle FlatStyle { get => (FlatStyle)base.FlatStyle; set => base.FlatStyle = Map.Flat(value); }
+    }
+
+    public class ComboBox : WF.ComboBox, ListControl
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public BorderStyle BorderStyle { get; set; }
+    }
+
+    public class ListBox : WF.ListBox, ListControl
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+    }
+
+    public class CheckedListBox : WF.CheckedListBox, ListControl
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+    }
+
+    public class DateTimePicker : WF.DateTimePicker, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public BorderStyle BorderStyle { get; set; }
+    }
+
+    public class TabControl : WF.TabControl, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public BorderStyle BorderStyle { get; set; }
+    }
+
+    public class TabPage : WF.TabPage, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+    }
+
+    public class PictureBox : WF.PictureBox, Control
+    {
+        Control.ControlCollection controls;
+        public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
+        public BorderColor BorderColor { get; set; }
+        public BorderWidth BorderWidth { get; set; }
+        public string CustomStyle { get; set; }
+        public string CustomTemplate { get; set; }
+        public bool AllowDrag { get; set; }
+        public void UnregisterClientAction() { }
+        public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+    }
+
+}
