@@ -72,18 +72,19 @@ namespace SqlServer
 
         public override object ExecuteScalar()
         {
-            return Ready().ExecuteScalar();
+            using (DbDataReader reader = ExecuteDbDataReader(CommandBehavior.Default))
+                return reader.Read() ? reader.GetValue(0) : null;
         }
 
         protected override DbDataReader ExecuteDbDataReader(CommandBehavior behavior)
         {
-            return Ready().ExecuteReader(behavior);
+            return new SqlServerDataReader(Ready().ExecuteReader(behavior));
         }
 
         SqliteCommand Ready()
         {
             inner.Connection = connection == null ? null : connection.Inner;
-            inner.Transaction = transaction == null ? null : transaction.Inner;
+            inner.Transaction = transaction == null || transaction.Inner.Connection == null ? null : transaction.Inner;
             inner.CommandText = Adapt(commandText);
             foreach (SqliteParameter p in inner.Parameters)
             {
