@@ -52,10 +52,12 @@ End Class
 
 Public Class DataProviderCollection
     Private ReadOnly _items As New Dictionary(Of String, DataProvider)(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly _defaultName As String
 
     Friend Sub New()
         Dim section As SubSonicSection = CType(ConfigurationManager.GetSection("SubSonicService"), SubSonicSection)
         If section Is Nothing Then Return
+        _defaultName = section.DefaultProvider
         For Each p As ProviderElement In section.Providers
             _items(p.Name) = New DataProvider(p.Name, p.ConnectionStringName)
         Next
@@ -66,6 +68,12 @@ Public Class DataProviderCollection
             Dim p As DataProvider = Nothing
             If Not _items.TryGetValue(name, p) Then Throw New ConfigurationErrorsException("SubSonic provider '" & name & "' is not in the <SubSonicService> settings.")
             Return p
+        End Get
+    End Property
+
+    Friend ReadOnly Property DefaultProvider As DataProvider
+        Get
+            Return Item(_defaultName)
         End Get
     End Property
 End Class

@@ -100,13 +100,19 @@ Public Class SqlQuery
     End Function
 
     Friend Function ExecuteTable(itemSchema As TableSchema.Table) As DataTable
-        Dim provider As DataProvider = _provider
-        Dim first As TableSchema.Table = TryCast(_tables(0), TableSchema.Table)
-        If first IsNot Nothing AndAlso first.Provider IsNot Nothing Then provider = first.Provider
-        Dim cmd As New QueryCommand("", provider.Name)
+        Dim cmd As New QueryCommand("", Provider.Name)
         cmd.CommandSql = Build(cmd, itemSchema)
         Return DataService.ExecuteTable(cmd)
     End Function
+
+    ''' <summary>The provider of the FROM table, else the one given, else the default one.</summary>
+    Private ReadOnly Property Provider As DataProvider
+        Get
+            Dim first As TableSchema.Table = TryCast(_tables(0), TableSchema.Table)
+            If first IsNot Nothing AndAlso first.Provider IsNot Nothing Then Return first.Provider
+            Return If(_provider, DataService.Providers.DefaultProvider)
+        End Get
+    End Property
 
     ''' <summary>
     ''' With no columns given, selects the columns of the records' table (or of the FROM table).
@@ -116,7 +122,7 @@ Public Class SqlQuery
         Dim tables As New List(Of TableSchema.Table)
         For Each t As Object In _tables
             Dim schema As TableSchema.Table = TryCast(t, TableSchema.Table)
-            If schema Is Nothing AndAlso _provider IsNot Nothing Then schema = _provider.GetSchema(CStr(t))
+            If schema Is Nothing Then schema = Provider.GetSchema(CStr(t))
             If schema IsNot Nothing Then tables.Add(schema)
         Next
         Dim sb As New StringBuilder("SELECT ")
@@ -131,7 +137,7 @@ Public Class SqlQuery
         Next
         For i As Integer = 0 To Constraints.Count - 1
             Dim c As Constraint = Constraints(i)
-            sb.Append(" " & If(i = 0, "WHERE", c.Conjunction) & " " & Qualify(c.ColumnName, tables) & " " & c.Comparison)
+            sb.Append(" " & If(i = 0, "WHERE", If(c.Conjunction = "WHERE", "AND", c.Conjunction)) & " " & Qualify(c.ColumnName, tables) & " " & c.Comparison)
             If c.Values IsNot Nothing Then
                 Dim names As New List(Of String)
                 For Each v As Object In c.Values
