@@ -39,7 +39,14 @@ Namespace ContabilidadeDAL
             Using cmd = Comando(cn, tr, sql, valores)
                 Using r = cmd.ExecuteReader()
                     Dim dt As New DataTable
-                    dt.Load(r)
+                    For i As Integer = 0 To r.FieldCount - 1
+                        dt.Columns.Add(r.GetName(i), GetType(Object))
+                    Next
+                    Dim linha(r.FieldCount - 1) As Object
+                    While r.Read()
+                        r.GetValues(linha)
+                        dt.Rows.Add(linha)
+                    End While
                     Return dt
                 End Using
             End Using

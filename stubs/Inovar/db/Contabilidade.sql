@@ -84,7 +84,7 @@ CREATE TABLE M_Encargo (
     FK_Folio INTEGER NOT NULL DEFAULT 0,
     FK_CentroCustos INTEGER NOT NULL DEFAULT 0,
     Classificacao_Economica TEXT NOT NULL DEFAULT '',
-    Valor_TotalComIva REAL NOT NULL DEFAULT 0,
+    Valor_TotalComIva DOUBLE NOT NULL DEFAULT 0,
     TipoDocumentoFSE INTEGER NOT NULL DEFAULT 0,
     FK_Fornecedor INTEGER NOT NULL DEFAULT 0,
     FK_PessoalFornecedor INTEGER NOT NULL DEFAULT 0,
@@ -96,10 +96,10 @@ CREATE TABLE M_Encargo (
 CREATE TABLE M_EncargoLinha (
     PK_EncargoLinha INTEGER PRIMARY KEY AUTOINCREMENT,
     FK_Encargo INTEGER NOT NULL REFERENCES M_Encargo (PK_Encargo),
-    Quantidade REAL NOT NULL DEFAULT 1,
+    Quantidade DOUBLE NOT NULL DEFAULT 1,
     NomeProduto TEXT NOT NULL DEFAULT '',
-    PrecoSIva REAL NOT NULL DEFAULT 0,
-    Iva REAL NOT NULL DEFAULT 0
+    PrecoSIva DOUBLE NOT NULL DEFAULT 0,
+    Iva DOUBLE NOT NULL DEFAULT 0
 );
 
 CREATE TABLE M_EncargoAnalitica (
@@ -107,7 +107,7 @@ CREATE TABLE M_EncargoAnalitica (
     FK_Encargo INTEGER NOT NULL REFERENCES M_Encargo (PK_Encargo),
     ContaAnalitica TEXT NOT NULL,
     ContaRefletida TEXT NOT NULL DEFAULT '',
-    Custo REAL NOT NULL DEFAULT 0,
+    Custo DOUBLE NOT NULL DEFAULT 0,
     NumAlunos INTEGER NOT NULL DEFAULT 0
 );
 

@@ -8,8 +8,8 @@ Namespace ContabilidadeDAL.DALDTOs
         Public Property Data_RDF As Date
         Public Property Data_Fatura As Date
         Public Property Numero_Fatura As String = ""
-        ''' <summary>Nothing while the charge is unpaid.</summary>
-        Public Property Data_Pagamento As Date?
+        ''' <summary>The payment date (a Date), or Nothing while the charge is unpaid.</summary>
+        Public Property Data_Pagamento As Object
         Public Property Numero_Requisicao As Integer
         Public Property Numero_FolhaCofre As Integer
         Public Property FK_Folio As Integer
