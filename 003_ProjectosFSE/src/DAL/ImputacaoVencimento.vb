@@ -1,0 +1,321 @@
+Imports SubSonic
+Imports System.Xml.Serialization
+Namespace DAL
+<Serializable()> _
+Public Class ImputacaoVencimento
+    Inherits ActiveRecord(Of ImputacaoVencimento)
+    Public Sub New()
+        SetSQLProps()
+        InitSetDefaults()
+        MarkNew()
+    End Sub
+
+    Public Sub New(ByVal useDatabaseDefaults As Boolean)
+        SetSQLProps()
+        If useDatabaseDefaults Then
+            ForceDefaults()
+        End If
+
+        MarkNew()
+    End Sub
+
+    Private Sub InitSetDefaults()
+        SetDefaults()
+    End Sub
+
+    Public Sub New(ByVal keyID As Object)
+        SetSQLProps()
+        InitSetDefaults()
+        LoadByKey(keyID)
+    End Sub
+
+    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
+        SetSQLProps()
+        InitSetDefaults()
+        LoadByParam(columnName, columnValue)
+    End Sub
+
+    Protected Shared Sub SetSQLProps()
+        GetTableSchema()
+    End Sub
+
+    Public Shared ReadOnly Property Schema() As TableSchema.Table
+        Get
+            If BaseSchema Is Nothing Then
+                SetSQLProps()
+            End If
+            Return BaseSchema
+        End Get
+    End Property
+
+    Private Shared Sub GetTableSchema()
+        If Not IsSchemaInitialized Then
+            'Schema declaration
+            Dim schema As New TableSchema.Table("ImputacaoVencimento", TableType.Table, DataService.GetInstance("ProjectosFseProvider"))
+            schema.Columns = New TableSchema.TableColumnCollection()
+            schema.SchemaName = "dbo"
+            'columns
+            Dim colvarPkImputacaoVencimento As New TableSchema.TableColumn(schema)
+            colvarPkImputacaoVencimento.ColumnName = "Pk_ImputacaoVencimento"
+            colvarPkImputacaoVencimento.DataType = DbType.Int32
+            colvarPkImputacaoVencimento.MaxLength = 0
+            colvarPkImputacaoVencimento.AutoIncrement = True
+            colvarPkImputacaoVencimento.IsNullable = False
+            colvarPkImputacaoVencimento.IsPrimaryKey = True
+            colvarPkImputacaoVencimento.IsForeignKey = False
+            colvarPkImputacaoVencimento.IsReadOnly = False
+            schema.Columns.Add(colvarPkImputacaoVencimento)
+
+            Dim colvarFkProjecto As New TableSchema.TableColumn(schema)
+            colvarFkProjecto.ColumnName = "Fk_Projecto"
+            colvarFkProjecto.DataType = DbType.Int32
+            colvarFkProjecto.MaxLength = 0
+            colvarFkProjecto.AutoIncrement = False
+            colvarFkProjecto.IsNullable = False
+            colvarFkProjecto.IsPrimaryKey = False
+            colvarFkProjecto.IsForeignKey = False
+            colvarFkProjecto.IsReadOnly = False
+            schema.Columns.Add(colvarFkProjecto)
+
+            Dim colvarFkMes As New TableSchema.TableColumn(schema)
+            colvarFkMes.ColumnName = "Fk_Mes"
+            colvarFkMes.DataType = DbType.Int32
+            colvarFkMes.MaxLength = 0
+            colvarFkMes.AutoIncrement = False
+            colvarFkMes.IsNullable = False
+            colvarFkMes.IsPrimaryKey = False
+            colvarFkMes.IsForeignKey = False
+            colvarFkMes.IsReadOnly = False
+            schema.Columns.Add(colvarFkMes)
+
+            Dim colvarAno As New TableSchema.TableColumn(schema)
+            colvarAno.ColumnName = "Ano"
+            colvarAno.DataType = DbType.Int32
+            colvarAno.MaxLength = 0
+            colvarAno.AutoIncrement = False
+            colvarAno.IsNullable = False
+            colvarAno.IsPrimaryKey = False
+            colvarAno.IsForeignKey = False
+            colvarAno.IsReadOnly = False
+            schema.Columns.Add(colvarAno)
+
+            Dim colvarDataPagamento As New TableSchema.TableColumn(schema)
+            colvarDataPagamento.ColumnName = "DataPagamento"
+            colvarDataPagamento.DataType = DbType.String
+            colvarDataPagamento.MaxLength = 50
+            colvarDataPagamento.AutoIncrement = False
+            colvarDataPagamento.IsNullable = True
+            colvarDataPagamento.IsPrimaryKey = False
+            colvarDataPagamento.IsForeignKey = False
+            colvarDataPagamento.IsReadOnly = False
+            schema.Columns.Add(colvarDataPagamento)
+
+            Dim colvarValorRubrica As New TableSchema.TableColumn(schema)
+            colvarValorRubrica.ColumnName = "ValorRubrica"
+            colvarValorRubrica.DataType = DbType.Double
+            colvarValorRubrica.MaxLength = 0
+            colvarValorRubrica.AutoIncrement = False
+            colvarValorRubrica.IsNullable = True
+            colvarValorRubrica.IsPrimaryKey = False
+            colvarValorRubrica.IsForeignKey = False
+            colvarValorRubrica.IsReadOnly = False
+            schema.Columns.Add(colvarValorRubrica)
+
+            BaseSchema = schema
+            'add this schema to the provider
+            'so we can query it later
+            DataService.Providers("ProjectosFseProvider").AddSchema("ImputacaoVencimento", schema)
+        End If
+    End Sub
+
+#Region "Query Accessor"
+    Public Shared Function CreateQuery() As Query
+        Return New Query(Schema)
+    End Function
+#End Region
+
+#Region "Props"
+    <XmlAttribute("Pk_ImputacaoVencimento")> _
+    Public Property Pk_ImputacaoVencimento() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.Pk_ImputacaoVencimento)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.Pk_ImputacaoVencimento, value)
+        End Set
+    End Property
+
+    <XmlAttribute("Fk_Projecto")> _
+    Public Property Fk_Projecto() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.Fk_Projecto)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.Fk_Projecto, value)
+        End Set
+    End Property
+
+    <XmlAttribute("Fk_Mes")> _
+    Public Property Fk_Mes() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.Fk_Mes)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.Fk_Mes, value)
+        End Set
+    End Property
+
+    <XmlAttribute("Ano")> _
+    Public Property Ano() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.Ano)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.Ano, value)
+        End Set
+    End Property
+
+    <XmlAttribute("DataPagamento")> _
+    Public Property DataPagamento() As String
+        Get
+            Return GetColumnValue(Of String)(Columns.DataPagamento)
+        End Get
+        Set(ByVal value As String)
+            SetColumnValue(Columns.DataPagamento, value)
+        End Set
+    End Property
+
+    <XmlAttribute("ValorRubrica")> _
+    Public Property ValorRubrica() As Double
+        Get
+            Dim tempValue As System.Nullable(Of Double) = GetColumnValue(Of System.Nullable(Of Double))(Columns.ValorRubrica)
+            If Not (tempValue.HasValue) Then
+                Return 0
+            Else
+                Return tempValue.Value
+            End If
+        End Get
+        Set(ByVal value As Double)
+            SetColumnValue(Columns.ValorRubrica, value)
+        End Set
+    End Property
+
+    <XmlIgnore()> _
+    Public Property ValorRubricaHasValue As Boolean
+        Get
+            If GetColumnValue(Of System.Nullable(Of Double))(Columns.ValorRubrica).HasValue Then
+                Return True
+            Else
+                Return False
+            End If
+        End Get
+        Set(ByVal value As Boolean)
+            Dim tempValue As System.Nullable(Of Double) = GetColumnValue(Of System.Nullable(Of Double))(Columns.ValorRubrica)
+            If (Not value) Then
+                SetColumnValue(Columns.ValorRubrica, Nothing)
+            ElseIf (value And Not tempValue.HasValue) Then
+                SetColumnValue(Columns.ValorRubrica, 0)
+            End If
+        End Set
+    End Property
+
+#End Region
+
+#Region "Typed Columns"
+
+    Public Shared Sub Insert(ByVal varFk_Projecto As Integer, ByVal varFk_Mes As Integer, ByVal varAno As Integer, ByVal varDataPagamento As String, ByVal varValorRubrica As Double)
+        Dim item As New ImputacaoVencimento()
+
+        item.Fk_Projecto = varFk_Projecto
+
+        item.Fk_Mes = varFk_Mes
+
+        item.Ano = varAno
+
+        item.DataPagamento = varDataPagamento
+
+        item.ValorRubrica = varValorRubrica
+
+        If System.Web.HttpContext.Current IsNot Nothing Then
+            item.Save(System.Web.HttpContext.Current.User.Identity.Name)
+        Else
+            item.Save(System.Threading.Thread.CurrentPrincipal.Identity.Name)
+        End If
+    End Sub
+
+    Public Shared Sub Update(ByVal varPk_ImputacaoVencimento As Integer, ByVal varFk_Projecto As Integer, ByVal varFk_Mes As Integer, ByVal varAno As Integer, ByVal varDataPagamento As String, ByVal varValorRubrica As Double)
+        Dim item As New ImputacaoVencimento()
+
+        item.Pk_ImputacaoVencimento = varPk_ImputacaoVencimento
+
+        item.Fk_Projecto = varFk_Projecto
+
+        item.Fk_Mes = varFk_Mes
+
+        item.Ano = varAno
+
+        item.DataPagamento = varDataPagamento
+
+        item.ValorRubrica = varValorRubrica
+
+        item.IsNew = False
+
+        If System.Web.HttpContext.Current IsNot Nothing Then
+            item.Save(System.Web.HttpContext.Current.User.Identity.Name)
+        Else
+            item.Save(System.Threading.Thread.CurrentPrincipal.Identity.Name)
+        End If
+    End Sub
+#End Region
+
+#Region "Columns Struct"
+    Public Shared ReadOnly Property Pk_ImputacaoVencimentoColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(0)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Fk_ProjectoColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(1)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Fk_MesColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(2)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property AnoColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(3)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property DataPagamentoColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(4)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property ValorRubricaColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(5)
+        End Get
+    End Property
+
+    Public Structure Columns
+        Dim x As Integer
+        Public Shared Pk_ImputacaoVencimento As String = "Pk_ImputacaoVencimento"
+        Public Shared Fk_Projecto As String = "Fk_Projecto"
+        Public Shared Fk_Mes As String = "Fk_Mes"
+        Public Shared Ano As String = "Ano"
+        Public Shared DataPagamento As String = "DataPagamento"
+        Public Shared ValorRubrica As String = "ValorRubrica"
+    End Structure
+
+#End Region
+
+End Class
+End Namespace
