@@ -5,6 +5,7 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
 using System.Linq;
+using Gizmox.WebGUI.Common.Resources;
 using WF = System.Windows.Forms;
 
 namespace Gizmox.WebGUI.Forms
@@ -41,7 +42,14 @@ namespace Gizmox.WebGUI.Forms
         public DataGridView()
         {
             RowTemplate = new DataGridViewRow();
+            ExtendedColumnHeaders = new ExtendedColumnHeaders(this);
         }
+
+        public ExtendedColumnHeaders ExtendedColumnHeaders { get; }
+
+        protected override void OnLayout(WF.LayoutEventArgs e) { base.OnLayout(e); ExtendedColumnHeaders.Layout(); }
+        protected override void OnColumnWidthChanged(WF.DataGridViewColumnEventArgs e) { base.OnColumnWidthChanged(e); ExtendedColumnHeaders.Layout(); }
+        protected override void OnScroll(WF.ScrollEventArgs e) { base.OnScroll(e); ExtendedColumnHeaders.Layout(); }
 
         protected override void OnCellClick(WF.DataGridViewCellEventArgs e) => base.OnCellClick(Wrap(e));
         protected override void OnCellDoubleClick(WF.DataGridViewCellEventArgs e) => base.OnCellDoubleClick(Wrap(e));
@@ -74,14 +82,85 @@ namespace Gizmox.WebGUI.Forms
     public class DataGridViewRow : WF.DataGridViewRow, DataGridViewBand { }
     public class DataGridViewColumnHeaderCell : WF.DataGridViewColumnHeaderCell { }
 
+    /// <summary>A cell of a grid; every cell of a Gizmox column is one.</summary>
+    public interface DataGridViewCell
+    {
+        object Value { get; set; }
+        int ColumnIndex { get; }
+        int RowIndex { get; }
+        bool ReadOnly { get; set; }
+        string ToolTipText { get; set; }
+    }
+
+    public class DataGridViewTextBoxCell : WF.DataGridViewTextBoxCell, DataGridViewCell { }
+    public class DataGridViewCheckBoxCell : WF.DataGridViewCheckBoxCell, DataGridViewCell { }
+    public class DataGridViewComboBoxCell : WF.DataGridViewComboBoxCell, DataGridViewCell { }
+
+    /// <summary>A button cell that shows the text of its column when it has no value.</summary>
+    public class DataGridViewButtonCell : WF.DataGridViewButtonCell, DataGridViewCell
+    {
+        protected override object GetValue(int rowIndex) => base.GetValue(rowIndex) ?? (OwningColumn as DataGridViewButtonColumn)?.Text;
+    }
+
+    /// <summary>An image cell whose value may also be a resource handle.</summary>
+    public class DataGridViewImageCell : WF.DataGridViewImageCell, DataGridViewCell
+    {
+        protected override object GetFormattedValue(object value, int rowIndex, ref WF.DataGridViewCellStyle cellStyle,
+            TypeConverter valueTypeConverter, TypeConverter formattedValueTypeConverter, WF.DataGridViewDataErrorContexts context)
+        {
+            if (value is ResourceHandle handle) return handle.ToImage();
+            return base.GetFormattedValue(value, rowIndex, ref cellStyle, valueTypeConverter, formattedValueTypeConverter, context);
+        }
+    }
+
+    /// <summary>A column of a grid; the typed columns below give it their cell template.</summary>
     public class DataGridViewColumn : WF.DataGridViewColumn, DataGridViewBand
     {
         public DataGridViewColumn() { }
         public DataGridViewColumn(WF.DataGridViewCell cellTemplate) : base(cellTemplate) { }
     }
-    public class DataGridViewTextBoxColumn : WF.DataGridViewTextBoxColumn, DataGridViewBand { }
-    public class DataGridViewCheckBoxColumn : WF.DataGridViewCheckBoxColumn, DataGridViewBand { }
-    public class DataGridViewComboBoxColumn : WF.DataGridViewComboBoxColumn, DataGridViewBand { }
-    public class DataGridViewButtonColumn : WF.DataGridViewButtonColumn, DataGridViewBand { }
-    public class DataGridViewImageColumn : WF.DataGridViewImageColumn, DataGridViewBand { }
+
+    public class DataGridViewTextBoxColumn : DataGridViewColumn
+    {
+        public DataGridViewTextBoxColumn() : base(new DataGridViewTextBoxCell()) { SortMode = WF.DataGridViewColumnSortMode.Automatic; }
+    }
+
+    public class DataGridViewCheckBoxColumn : DataGridViewColumn
+    {
+        public DataGridViewCheckBoxColumn() : base(new DataGridViewCheckBoxCell()) { }
+    }
+
+    public class DataGridViewImageColumn : DataGridViewColumn
+    {
+        public DataGridViewImageColumn() : base(new DataGridViewImageCell()) { }
+    }
+
+    public class DataGridViewButtonColumn : DataGridViewColumn
+    {
+        public DataGridViewButtonColumn() : base(new DataGridViewButtonCell()) { }
+        public string Text { get; set; }
+    }
+
+    /// <summary>A combo box column: what is set on it applies to its cells.</summary>
+    public class DataGridViewComboBoxColumn : DataGridViewColumn
+    {
+        public DataGridViewComboBoxColumn() : base(new DataGridViewComboBoxCell()) { }
+
+        void Apply(Action<WF.DataGridViewComboBoxCell> set)
+        {
+            set((WF.DataGridViewComboBoxCell)CellTemplate);
+            if (DataGridView != null)
+                foreach (WF.DataGridViewRow row in DataGridView.Rows)
+                    if (row.Cells[Index] is WF.DataGridViewComboBoxCell cell) set(cell);
+        }
+
+        WF.DataGridViewComboBoxCell Template => (WF.DataGridViewComboBoxCell)CellTemplate;
+        public object DataSource { get => Template.DataSource; set => Apply(c => c.DataSource = value); }
+        public string DisplayMember { get => Template.DisplayMember; set => Apply(c => c.DisplayMember = value); }
+        public string ValueMember { get => Template.ValueMember; set => Apply(c => c.ValueMember = value); }
+        public int DropDownWidth { get => Template.DropDownWidth; set => Apply(c => c.DropDownWidth = value); }
+        public int MaxDropDownItems { get => Template.MaxDropDownItems; set => Apply(c => c.MaxDropDownItems = value); }
+        public bool DisplayStyleForCurrentCellOnly { get => Template.DisplayStyleForCurrentCellOnly; set => Apply(c => c.DisplayStyleForCurrentCellOnly = value); }
+        public WF.DataGridViewComboBoxCell.ObjectCollection Items => Template.Items;
+    }
 }

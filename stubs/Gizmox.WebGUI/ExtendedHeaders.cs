@@ -1,0 +1,74 @@
+// Stands in for Visual WebGUI (Gizmox.WebGUI.Forms): the extended column headers of the grid, rows of controls
+// drawn above the column headers, each control spanning ColSpan columns from ColIndex.
+using System.Collections.Generic;
+using System.Collections.ObjectModel;
+using System.Linq;
+using WF = System.Windows.Forms;
+
+namespace Gizmox.WebGUI.Forms
+{
+    public class ExtendedHeaderUserControl : UserControl
+    {
+        public int ColIndex { get; set; }
+        public int ColSpan { get; set; } = 1;
+    }
+
+    public class ExtendedHeaderRowData
+    {
+        public ExtendedHeaderRowData(HeightMode heightMode, int height) { HeightMode = heightMode; Height = height; }
+        public HeightMode HeightMode { get; set; }
+        public int Height { get; set; }
+    }
+
+    public class ExtendedColumnHeaders
+    {
+        readonly DataGridView grid;
+        int baseHeight = -1;
+
+        internal ExtendedColumnHeaders(DataGridView grid) { this.grid = grid; HeaderControls = new HeaderControlCollection(grid); }
+
+        public bool ShowExtendedColumnHeader { get; set; }
+        public List<ExtendedHeaderRowData> Rows { get; } = new List<ExtendedHeaderRowData>();
+        public HeaderControlCollection HeaderControls { get; }
+
+        public class HeaderControlCollection : Collection<ExtendedHeaderUserControl>
+        {
+            readonly DataGridView grid;
+            internal HeaderControlCollection(DataGridView grid) { this.grid = grid; }
+            protected override void InsertItem(int index, ExtendedHeaderUserControl item) { base.InsertItem(index, item); grid.PerformLayout(); }
+        }
+
+        /// <summary>Makes room above the column headers and places the header controls over their columns.</summary>
+        internal void Layout()
+        {
+            int height = ShowExtendedColumnHeader ? Rows.Sum(r => r.Height) : 0;
+            if (height == 0 || HeaderControls.Count == 0) return;
+            var inner = ((WF.Control)grid).Controls;
+            if (baseHeight < 0)
+            {
+                baseHeight = grid.ColumnHeadersHeight;
+                grid.ColumnHeadersHeightSizeMode = WF.DataGridViewColumnHeadersHeightSizeMode.DisableResizing;
+                grid.ColumnHeadersHeight = baseHeight + height;
+                var pad = grid.ColumnHeadersDefaultCellStyle.Padding;
+                grid.ColumnHeadersDefaultCellStyle.Padding = new WF.Padding(pad.Left, pad.Top + height, pad.Right, pad.Bottom);
+            }
+            var left = new Dictionary<int, int>();
+            int x = (grid.RowHeadersVisible ? grid.RowHeadersWidth : 0) - grid.HorizontalScrollingOffset;
+            foreach (var column in grid.Columns.Cast<WF.DataGridViewColumn>().Where(c => c.Visible).OrderBy(c => c.DisplayIndex))
+            {
+                left[column.Index] = x;
+                x += column.Width;
+            }
+            int rowHeight = Rows.Count > 0 ? Rows[0].Height : height;
+            foreach (var header in HeaderControls)
+            {
+                if (!inner.Contains(header)) inner.Add(header);
+                var spanned = Enumerable.Range(header.ColIndex, header.ColSpan).Where(left.ContainsKey).ToList();
+                header.Visible = spanned.Count > 0;
+                if (!header.Visible) continue;
+                int from = left[spanned[0]], to = left[spanned.Last()] + grid.Columns[spanned.Last()].Width;
+                header.SetBounds(from + 1, 1, to - from, rowHeight);
+            }
+        }
+    }
+}

@@ -1,0 +1,75 @@
+// Stands in for Visual WebGUI (Gizmox.WebGUI.Common.Resources): resource handles, turned into images wherever
+// WinForms wants an Image, and the handle of an uploaded file.
+using System;
+using System.Drawing;
+using System.IO;
+using System.Linq;
+
+namespace Gizmox.WebGUI.Common.Resources
+{
+    public abstract class ResourceHandle
+    {
+        protected abstract Stream Open();
+
+        Image image;
+        /// <summary>The image the resource holds (read once).</summary>
+        public Image ToImage()
+        {
+            if (image == null)
+                using (var stream = Open())
+                using (var copy = new MemoryStream())
+                {
+                    stream.CopyTo(copy);
+                    image = Image.FromStream(new MemoryStream(copy.ToArray()));
+                }
+            return image;
+        }
+
+        public static implicit operator Image(ResourceHandle handle) => handle?.ToImage();
+    }
+
+    /// <summary>An image given as bytes, or a file of the program's Resources/Images folder.</summary>
+    public class ImageResourceHandle : ResourceHandle
+    {
+        readonly byte[] data;
+        readonly string name;
+        public ImageResourceHandle(string name) { this.name = name; }
+        public ImageResourceHandle(byte[] data, string name) { this.data = data; this.name = name; }
+        protected override Stream Open() => data != null ? new MemoryStream(data) : File.OpenRead(ResourceFile("Images", name));
+
+        internal static string ResourceFile(string folder, string name) =>
+            Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Resources", folder, name);
+    }
+
+    /// <summary>A file of the program's Resources/Icons folder.</summary>
+    public class IconResourceHandle : ResourceHandle
+    {
+        readonly string name;
+        public IconResourceHandle(string name) { this.name = name; }
+        protected override Stream Open() => File.OpenRead(ImageResourceHandle.ResourceFile("Icons", name));
+    }
+
+    /// <summary>A resource embedded in the assembly of a type, by its full name or the end of it.</summary>
+    public class AssemblyResourceHandle : ResourceHandle
+    {
+        readonly Type type;
+        readonly string name;
+        public AssemblyResourceHandle(Type type, string name) { this.type = type; this.name = name; }
+        protected override Stream Open()
+        {
+            var assembly = type.Assembly;
+            var full = assembly.GetManifestResourceNames().FirstOrDefault(n => n == name)
+                ?? assembly.GetManifestResourceNames().First(n => n.EndsWith("." + name, StringComparison.OrdinalIgnoreCase));
+            return assembly.GetManifestResourceStream(full);
+        }
+    }
+
+    /// <summary>A file the user uploaded: its name on the user's side and its content.</summary>
+    public class HttpPostedFileHandle
+    {
+        readonly string path;
+        public HttpPostedFileHandle(string path) { this.path = path; }
+        public string PostedFileName => path;
+        public Stream InputStream => File.OpenRead(path);
+    }
+}
