@@ -43,8 +43,8 @@ Public Class FSE016
 
 
     Private Sub btFSE016_Click(sender As Object, e As EventArgs) Handles btFSE16.Click
-        ' Users of type TipoUtilizadorProgramaGalmelio get no report and no message.
-        If UserSession.GetFromSession().TipoUtilizadorProgramaGalmelio Then
+        ' Users of type TipoUtilizadorProgramaInovar get no report and no message.
+        If UserSession.GetFromSession().TipoUtilizadorProgramaInovar Then
             Exit Sub
         End If
 

@@ -39,7 +39,7 @@ Public Class FSE04
 
     Private Sub btFSE04_Click(sender As Object, e As EventArgs) Handles btFSE04.Click
         ' Program users get no report and no message.
-        If Not UserSession.GetFromSession.TipoUtilizadorProgramaGalmelio Then
+        If Not UserSession.GetFromSession.TipoUtilizadorProgramaInovar Then
             ImprimirMapa()
         End If
     End Sub

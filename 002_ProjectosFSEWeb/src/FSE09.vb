@@ -112,7 +112,7 @@ Partial Public Class FSE09
 
         ' Without the accounting module every payment field stays blank and DataRdf keeps its
         ' default date, which is then printed in the Data field.
-        If ApplicationHelper.GetFromApplication.TemGalmelioContabilidade Then
+        If ApplicationHelper.GetFromApplication.TemInovarContabilidade Then
             Dim MyEncargos = sContab.GetEncargo(_Documento.FK_RDF)
             If Not MyEncargos Is Nothing Then
                 NumRdf = MyEncargos.Numero_RDF

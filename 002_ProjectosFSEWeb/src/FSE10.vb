@@ -150,7 +150,7 @@ Public Class FSE10
         Dim FF As String = ""
         ' Without the accounting module every accounting field keeps its empty string and prints
         ' blank.
-        If ApplicationHelper.GetFromApplication().TemGalmelioContabilidade Then
+        If ApplicationHelper.GetFromApplication().TemInovarContabilidade Then
             Dim Encargo As DTOEncargo = sContab.GetEncargo(documentoBD.FK_RDF)
             If Encargo IsNot Nothing Then
                 NumContabGeral = Encargo.Numero_RDF

@@ -57,7 +57,7 @@ Public Class FSE11
 
     Dim ff As String
     Dim ePro As Boolean
-    Dim temContabilidade As Boolean = ApplicationHelper.GetFromApplication.TemGalmelioContabilidade
+    Dim temContabilidade As Boolean = ApplicationHelper.GetFromApplication.TemInovarContabilidade
 
     ''' <summary>
     ''' Passing True for multi makes ImprimeAgora add each receipt to lReports instead of starting a

@@ -302,7 +302,7 @@ Public Class J_Formador
 
         ' This lookup fills only the text fields and leaves _formador unchanged, so saving still
         ' creates a new record.
-        If ApplicationHelper.GetFromApplication.TemGalmelioPessoal AndAlso SessionData.ProjectoActivo.Fk_Medida = 3 Then
+        If ApplicationHelper.GetFromApplication.TemInovarPessoal AndAlso SessionData.ProjectoActivo.Fk_Medida = 3 Then
 
             Dim formadorPessoal = sFormadores.GetFormadorInfoPessoal(num_process)
             txtProcesso.Text = formadorPessoal.NumeroProcesso

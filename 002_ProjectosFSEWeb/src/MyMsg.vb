@@ -49,7 +49,7 @@ Public Class MyMsg
     ''' </summary>
     Public Shared Sub Op(ByVal body As String, ByVal subject As String, ByVal opOne As String, ByVal opTwo As String, ByVal one As Action, ByVal two As Action)
         ' create the dialog
-        Dim msgBox As New JEscolheUmaDeDuasOpcoes
+        Dim msgBox As New JEscolheUmaDeDuasOpcoesExtended
         ' register callbacks
         If (one IsNot Nothing) Then AddHandler msgBox.OpcaoUm, AddressOf one.Invoke
         If (two IsNot Nothing) Then AddHandler msgBox.OpcaoDois, AddressOf two.Invoke
@@ -116,7 +116,7 @@ Public Class MyMsg
         _opOne_param = one_param
         _opTwo_param = two_param
 
-        Dim msgBox As New JEscolheUmaDeDuasOpcoes
+        Dim msgBox As New JEscolheUmaDeDuasOpcoesExtended
 
         ' A handler is added only for an action that is not Nothing, so InvokeOpOneMethod never
         ' invokes a Nothing _opOne stored by this call.
