@@ -43,7 +43,7 @@ Public Class J_InserirUtilizador
         ' empty, so validation at save is skipped too. Keep both literals identical.
         txtPassword.Text = "        "
 
-        txtUtilizador.Text = InovarMembership.GetFullUserName(CType((c.ProviderUserKey), Integer))
+        txtUtilizador.Text = GalmelioMembership.GetFullUserName(CType((c.ProviderUserKey), Integer))
 
         Dim perfisUtilizador As String() = Roles.GetRolesForUser(c.UserName)
         If Not perfisUtilizador Is Nothing AndAlso perfisUtilizador.Any Then
@@ -63,7 +63,7 @@ Public Class J_InserirUtilizador
 
         ' With another provider, login and password cannot be edited here, and the save checks for
         ' them are skipped as well.
-        If Not InovarMembership.IsProviderInovar() Then
+        If Not GalmelioMembership.IsProviderGalmelio() Then
             txtLogIn.Enabled = False : txtPassword.Enabled = False
         End If
     End Sub
@@ -97,7 +97,7 @@ Public Class J_InserirUtilizador
         If txtEmail.Text = "" Then Erro += "Não preencheu o email!" & vbNewLine
         If cmbPerfis.SelectedValue Is Nothing Then Erro += "Não escolheu um perfil para este utilizador!" & vbNewLine
 
-        If InovarMembership.IsProviderInovar() Then
+        If GalmelioMembership.IsProviderGalmelio() Then
             If txtLogIn.Text = "" Then Erro += "Não preencheu o LogIn!" & vbNewLine
             ' A password is required only when creating an account.
             If txtPassword.Text.Trim = "" And cUser Is Nothing Then Erro += "Não preencheu a password!" & vbNewLine
@@ -114,7 +114,7 @@ Public Class J_InserirUtilizador
 
         Dim oriUserID As Integer = 0
         If cUser IsNot Nothing Then oriUserID = CInt(cUser.ProviderUserKey)
-        Dim newUser As MembershipUser = InovarMembership.GetUser(txtLogIn.Text)
+        Dim newUser As MembershipUser = GalmelioMembership.GetUser(txtLogIn.Text)
 
         ' Saving goes ahead only if the login is free or belongs to the account being edited. A
         ' new account has oriUserID 0, and the non-zero test keeps a found key of 0 from counting
@@ -141,7 +141,7 @@ Public Class J_InserirUtilizador
 
     Private Sub GravarNewUtilizador()
 
-        cUser = InovarServices.InovarMembership.CreateUser(Trim(txtLogIn.Text), txtPassword.Text.Trim, txtEmail.Text)
+        cUser = GalmelioMembership.CreateUser(Trim(txtLogIn.Text), txtPassword.Text.Trim, txtEmail.Text)
 
         Call RefreshRoles(True)
 

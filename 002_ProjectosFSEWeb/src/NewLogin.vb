@@ -53,7 +53,7 @@ Public Class NewLogin
             Return False
         End If
 
-        Return InovarServices.InovarMembership.ValidateUser(userName, password)
+        Return GalmelioMembership.ValidateUser(userName, password)
     End Function
 
     Private Sub TryLogin(user As String, pass As String)

@@ -24,7 +24,7 @@ Public Class Utilizadores
 
 		' Must stay after the administrator visibility lines above, or they would show the add and
 		' remove buttons again for other providers.
-		If Not InovarMembership.IsProviderInovar() Then
+		If Not GalmelioMembership.IsProviderGalmelio() Then
 			CmdRemoverUtilizador.Visible = False
 			CmdAdicionarUtilizador.Visible = False
 		End If
@@ -41,10 +41,10 @@ Public Class Utilizadores
 
 		DGUtilizadores.Clear()
 
-		Dim user As MembershipUser = InovarMembership.GetUser(UserSession.GetFromSession().IDUtilizadorPrograma)
+		Dim user As MembershipUser = GalmelioMembership.GetUser(UserSession.GetFromSession().IDUtilizadorPrograma)
 		Dim roles As String = String.Join(", ", System.Web.Security.Roles.GetRolesForUser(user.UserName))
 
-		Dim nome As String = InovarMembership.GetFullUserName(CInt(user.ProviderUserKey))
+		Dim nome As String = GalmelioMembership.GetFullUserName(CInt(user.ProviderUserKey))
 		nome = If(String.IsNullOrEmpty(nome), user.UserName, nome)
 
 		DGUtilizadores.Rows.Add(nome, roles)
@@ -110,14 +110,14 @@ Public Class Utilizadores
 
 		DGUtilizadores.Clear()
 
-		For Each user As MembershipUser In InovarMembership.GetAllUsers()
+		For Each user As MembershipUser In GalmelioMembership.GetAllUsers()
 
 			Dim roles As String = String.Join(", ", System.Web.Security.Roles.GetRolesForUser(user.UserName))
 			' With the box unchecked, users without any role are left out; checking it lists every
 			' user.
 			If Not ckbTodos.Checked And String.IsNullOrEmpty(roles) Then Continue For
 
-			Dim nome As String = InovarMembership.GetFullUserName(CInt(user.ProviderUserKey))
+			Dim nome As String = GalmelioMembership.GetFullUserName(CInt(user.ProviderUserKey))
 			DGUtilizadores.Rows.Add(If(String.IsNullOrEmpty(nome), user.UserName, nome), roles)
 
 			' The delete and edit handlers cast Tag back to MembershipUser, so every row must
