@@ -127,7 +127,7 @@ Public Class FSE10
         Dim TurmaCorrente As DAL.Accao = New ProjectosFSE.DAL.AccoesServices().GetTurma(Fk_Accao)
         Dim FNE As New ProjectosFSE.DAL.FormandosServices()
         Dim NIB As String = FNE.GetNIBAlunoIdent(Aluno.Fk_Aluno.Value)
-        Dim AccaoFormando As ProjectosFSE.DAL.AccaoFormando = FNE.GetLigacaoAccaoFormando(Fk_Accao, Aluno.Id)
+        Dim AccaoFormando As ProjectosFSE.DAL.FormandoEmAccao = FNE.GetLigacaoAccaoFormando(Fk_Accao, Aluno.Id)
 
         If Transportes Is Nothing Then
             MyMsg.W("Não existe nenhum documento de Transportes para este aluno!")
@@ -253,7 +253,7 @@ Public Class FSE10
         Dim TurmaCorrente As DAL.Accao = New ProjectosFSE.DAL.AccoesServices().GetTurma(Fk_Accao)
         Dim FNE As New ProjectosFSE.DAL.FormandosServices()
         Dim NIB As String = FNE.GetNIBAlunoIdent(Aluno.Fk_Aluno.Value)
-        Dim AccaoFormando As ProjectosFSE.DAL.AccaoFormando = FNE.GetLigacaoAccaoFormando(Fk_Accao, Aluno.Id)
+        Dim AccaoFormando As ProjectosFSE.DAL.FormandoEmAccao = FNE.GetLigacaoAccaoFormando(Fk_Accao, Aluno.Id)
 
         If Transportes Is Nothing Then
             MyMsg.W("Não existe nenhum documento de Transportes para este aluno!")
