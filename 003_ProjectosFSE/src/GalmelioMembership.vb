@@ -1,6 +1,6 @@
 Imports MembershipRolesProfiles
 Imports System.Web.Security
-Imports GalmelioServices
+Imports InovarServices
 Imports MilaLia.Core.Extensions
 Imports MilaLia.Core.Extensions.Data
 Imports MilaLia.Core

@@ -1,8 +1,8 @@
 Imports MilaLia.Core.Extensions
 Imports MilaLia.Core.Extensions.Data
 Imports MilaLia.Core
-Imports GalmelioDal
-Imports GalmelioDal.DALIMAGENS
+Imports InovarDal
+Imports InovarDal.DALIMAGENS
 Imports SubSonic
 Imports ProjectosFSE.DAL
 Imports ProjectosFSE.DALDTOs

@@ -4,7 +4,7 @@ Imports MilaLia.Core.Extensions.Collections
 Namespace DAL
 Public Class DetetarDiferencaEntreDocumentos
     Private sDoc As New BDConnFunctionsDocFormador
-    Private sPessoal As New GalmelioServices.Pessoal.FSEService
+    Private sPessoal As New InovarServices.Pessoal.FSEService
     Private allDocs As List(Of DTODocumentosFormador)
     Private _idProj As Integer
 
@@ -27,8 +27,8 @@ Public Class DetetarDiferencaEntreDocumentos
         Dim rubricaCodigo As Integer = 242
         If ano >= 2017 Then rubricaCodigo = 243
         If ano >= 2021 Then rubricaCodigo = 0
-        Dim naoLectivas = sPessoal.DaVencimentosGalmelioPessoal(profNifs, mes, ano, 111, True)
-        Dim outras = sPessoal.DaVencimentosGalmelioPessoal(profNifs, mes, ano, rubricaCodigo, True)
+        Dim naoLectivas = sPessoal.DaVencimentosInovarPessoal(profNifs, mes, ano, 111, True)
+        Dim outras = sPessoal.DaVencimentosInovarPessoal(profNifs, mes, ano, rubricaCodigo, True)
 
         ' Merged so the NIF lookup below searches rows from both headings.
         naoLectivas.Merge(outras)

@@ -1,13 +1,13 @@
 Imports FSE
-Imports GalmelioDal.DALENSINOBASICO
-Imports GalmelioDal
+Imports InovarDal.DALENSINOBASICO
+Imports InovarDal
 Imports ProjectosFSE.DAL
 Imports ProjectosFSE.DAL.GestaoProjectos
 Imports System.Math
 Imports Instituto.DAL
-Imports GalmelioProfissionalDAL.DAL
-Imports GalmelioServices
-Imports GalmelioServices.GLOBAL_
+Imports InovarProfissionalDAL.DAL
+Imports InovarServices
+Imports InovarServices.GLOBAL_
 Imports MilaLia.Core.Extensions.Collections
 Imports Gizmox.WebGUI.Forms
 Namespace DAL
@@ -79,15 +79,15 @@ Public Class DocumentoImputacoesService
         Return listadtOs
     End Function
     Public Function GetCargasHorariasIdent(ListaPkProf As IEnumerable(Of Int32), Ano As Int32, Mes As Int32, ListafkTurma As List(Of Integer)) As System.Data.DataTable
-        Dim _UtilServices = New GalmelioServices.GLOBAL_.UtilService()
+        Dim _UtilServices = New InovarServices.GLOBAL_.UtilService()
         Dim _AnoTurma = Ano
         If Lists.IsIn(Mes, 1, 2, 3, 4, 5, 6, 7, 8) Then _AnoTurma = Ano - 1
         Dim _str As String = UtilService.BuildIN(ListaPkProf, "")
         ' Each summary row of a professor in the given year and month counts as one teaching hour,
         ' limited to the given classes and school years.
-        Dim _Sql As String = GalmelioDal.DALENSINOBASICO.DB.Select(GalmelioDal.DALENSINOBASICO.ProfessorSumario.Columns.Fk_Professor, "COUNT(" & GalmelioDal.DALENSINOBASICO.ProfessorSumario.Columns.Pk_ProfessorSumario & ") AS TotalHoras").From(GalmelioDal.DALENSINOBASICO.ProfessorSumario.Schema) _
-                        .InnerJoin(GalmelioDal.DALENSINOBASICO.Turma.Pk_TurmaColumn, GalmelioDal.DALENSINOBASICO.ProfessorSumario.Fk_TurmaColumn).BuildSqlStatement _
-                        & "WHERE (" & GalmelioDal.DALENSINOBASICO.ProfessorSumario.Columns.Fk_Professor & " IN " & _str & ") AND (YEAR(" & GalmelioDal.DALENSINOBASICO.ProfessorSumario.Columns.DataSumario & ") = " & Ano & ") AND (MONTH(" & GalmelioDal.DALENSINOBASICO.ProfessorSumario.Columns.DataSumario & ") = " & Mes & ") AND " & GalmelioDal.DALENSINOBASICO.Turma.Columns.Pk_Turma & " IN " & UtilService.BuildIN(ListafkTurma, "") & " AND " & GalmelioDal.DALENSINOBASICO.Turma.Columns.Fk_Ano & " IN (18, 19, 20, 21, 22, 23, 42, 43, 44, 45) GROUP BY " & GalmelioDal.DALENSINOBASICO.ProfessorSumario.Columns.Fk_Professor
+        Dim _Sql As String = InovarDal.DALENSINOBASICO.DB.Select(InovarDal.DALENSINOBASICO.ProfessorSumario.Columns.Fk_Professor, "COUNT(" & InovarDal.DALENSINOBASICO.ProfessorSumario.Columns.Pk_ProfessorSumario & ") AS TotalHoras").From(InovarDal.DALENSINOBASICO.ProfessorSumario.Schema) _
+                        .InnerJoin(InovarDal.DALENSINOBASICO.Turma.Pk_TurmaColumn, InovarDal.DALENSINOBASICO.ProfessorSumario.Fk_TurmaColumn).BuildSqlStatement _
+                        & "WHERE (" & InovarDal.DALENSINOBASICO.ProfessorSumario.Columns.Fk_Professor & " IN " & _str & ") AND (YEAR(" & InovarDal.DALENSINOBASICO.ProfessorSumario.Columns.DataSumario & ") = " & Ano & ") AND (MONTH(" & InovarDal.DALENSINOBASICO.ProfessorSumario.Columns.DataSumario & ") = " & Mes & ") AND " & InovarDal.DALENSINOBASICO.Turma.Columns.Pk_Turma & " IN " & UtilService.BuildIN(ListafkTurma, "") & " AND " & InovarDal.DALENSINOBASICO.Turma.Columns.Fk_Ano & " IN (18, 19, 20, 21, 22, 23, 42, 43, 44, 45) GROUP BY " & InovarDal.DALENSINOBASICO.ProfessorSumario.Columns.Fk_Professor
         Return MilaLia.Core.SQL.Q(MilaLia.Core.Shared.BdItem.GalmeLioBasico, _Sql)
     End Function
     Public Function GetCargasHorariasEFA(ListaPkProf As IEnumerable(Of Int32), Ano As Int32, Mes As Int32, listaFkTurma As List(Of Integer)) As System.Data.DataTable
@@ -140,8 +140,8 @@ Public Class DocumentoImputacoesService
         Return _Dt
     End Function
     Public Function GetDadosProfissional(ListaPkProf As IEnumerable(Of Int32), Ano As Int32, Mes As Int32, listFkTurmas As List(Of Integer)) As DataTable
-        Dim _UtilServices = New GalmelioProfissionalDAL.DAL.UtilService()
-        Dim _Escola = New GalmelioProfissionalDAL.DAL.Escola(1)
+        Dim _UtilServices = New InovarProfissionalDAL.DAL.UtilService()
+        Dim _Escola = New InovarProfissionalDAL.DAL.Escola(1)
         Dim fkEscola = _Escola.Pk_Escola
         Dim _str As String = UtilService.BuildIN(ListaPkProf, "")
         ' Each summary row counts as one hour, and a professor with no summary in the month has no

@@ -4,12 +4,12 @@ Imports ProjectosFSE.DAL
 Imports System.Linq
 Imports System.Data
 Imports System.Collections.Generic
-Imports GalmelioDal.SubSonicHelper.ConnString
+Imports InovarDal.SubSonicHelper.ConnString
 Imports MilaLia.Core
 Imports MilaLia.Core.Extensions.Collections
 Imports MilaLia.Core.Extensions.Data
-Imports GalmelioServices
-Imports GalmelioProfissionalDAL
+Imports InovarServices
+Imports InovarProfissionalDAL
 
 
 Namespace DAL
@@ -102,7 +102,7 @@ Public Class DocumentosFormadorEventualService
     ''' </summary>
     Public Function GetCargasHorariaIdent(ListaPkProf As IEnumerable(Of Integer), Ano As Integer, Mes As Integer) As DataSet
 
-        Dim UtilServ As New GalmelioServices.GLOBAL_.UtilService
+        Dim UtilServ As New InovarServices.GLOBAL_.UtilService
         Dim anoNovo As Integer = Ano
         If Lists.IsIn(Mes, {1, 2, 3, 4, 5, 6, 7, 8}) Then
             anoNovo = Ano - 1
@@ -118,7 +118,7 @@ Public Class DocumentosFormadorEventualService
         SQL = SQL & "AND FK_Ano IN (18, 19, 20, 21, 22, 23, 42, 43, 44, 45) "
         SQL = SQL & "GROUP BY FK_Professor"
 
-        Dim ds As DataSet = UtilService.GetDataSet(GalmelioDal.SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, SQL)
+        Dim ds As DataSet = UtilService.GetDataSet(InovarDal.SubSonicHelper.ConnString.SubsonicProviderHelpers.Basico, SQL)
 
 
         Return ds
@@ -131,8 +131,8 @@ Public Class DocumentosFormadorEventualService
     ''' </summary>
     Public Function GetCargasHorariaProfissional(ListaPkProf As IEnumerable(Of Integer), Ano As Integer, Mes As Integer) As DataSet
 
-        Dim UtilServ As New GalmelioProfissionalDAL.DAL.UtilService
-        Dim Pk_Escola As Integer = New GalmelioProfissionalDAL.DAL.Escola(1).Pk_Escola
+        Dim UtilServ As New InovarProfissionalDAL.DAL.UtilService
+        Dim Pk_Escola As Integer = New InovarProfissionalDAL.DAL.Escola(1).Pk_Escola
 
         Dim string_listaProf As String = UtilService.BuildIN(ListaPkProf, "")
 
@@ -143,7 +143,7 @@ Public Class DocumentosFormadorEventualService
 
         SQL = SQL & "GROUP BY FK_Professor"
 
-        Dim ds As DataSet = UtilService.GetDataSet(GalmelioDal.SubSonicHelper.ConnString.SubsonicProviderHelpers.Profissional, SQL)
+        Dim ds As DataSet = UtilService.GetDataSet(InovarDal.SubSonicHelper.ConnString.SubsonicProviderHelpers.Profissional, SQL)
 
 
         Return ds
@@ -168,7 +168,7 @@ Public Class DocumentosFormadorEventualService
     ''' </summary>
     Public Function GetDocumentosEventuais(Pk_Projecto As Integer, Ano As Integer, Mes As Integer, idescola As Integer, ValorRubrica As Double, temProfissional As Boolean, temContabilidade As Boolean) As List(Of DocumentoFormadorEventualView)
 
-        Dim FSE As New GalmelioServices.Pessoal.FSEService
+        Dim FSE As New InovarServices.Pessoal.FSEService
 
         Dim lista_formadores As List(Of Formador) = GetFormadoresParaDocumentoFormadoresEventuais(Pk_Projecto).ToList
         Dim lista_Nifs As IEnumerable(Of String) = Lists.Distinct(lista_formadores, Formador.Columns.NIF)
@@ -191,8 +191,8 @@ Public Class DocumentosFormadorEventualService
         ' and every formador is built by AddFormadoresCasoNaoEncontradoNosVencimentos from
         ' TabelaDeImportacaoDados.
         If temContabilidade Then
-            dt_Vencimentos = FSE.DaVencimentosGalmelioPessoal(lista_Nifs, Mes, Ano, 242, True)
-            dt_Vencimentos_Formadores = FSE.DaVencimentosFormadoresGalmelioPessoal(lista_Nifs, Mes, Ano, 242, True)
+            dt_Vencimentos = FSE.DaVencimentosInovarPessoal(lista_Nifs, Mes, Ano, 242, True)
+            dt_Vencimentos_Formadores = FSE.DaVencimentosFormadoresInovarPessoal(lista_Nifs, Mes, Ano, 242, True)
         End If
 
 
@@ -268,7 +268,7 @@ Public Class DocumentosFormadorEventualService
 
                 Dim valSSCGA As Double = 0.0
                 If temContabilidade Then
-                    valSSCGA = FSE.DaTaxaDescontoGalmelioPessoal(rowVencimentos.Try("IDVencimento", 0)) 'TaxaSSCGA
+                    valSSCGA = FSE.DaTaxaDescontoInovarPessoal(rowVencimentos.Try("IDVencimento", 0)) 'TaxaSSCGA
                 End If
                 Dim ValotSSCGAFormado As Double = (valSSCGA * VencimentoMensal)
                 ' TaxaSSCGA is a percentage. Example: 11 × 1000 / 100 = 110.00.

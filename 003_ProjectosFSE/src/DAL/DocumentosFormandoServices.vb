@@ -33,11 +33,11 @@ Public Class DocumentosFormandoServices
     ''' substring search on the name. For example, "1024" finds only process 1024, while "ria"
     ''' matches every name containing those letters.
     ''' </summary>
-    Public Function GetListaAlunosIdent(Pesquisa As String) As GalmelioDal.DALIDENT.IdentAlunoCollection
+    Public Function GetListaAlunosIdent(Pesquisa As String) As InovarDal.DALIDENT.IdentAlunoCollection
         If IsNumeric(Pesquisa) Then
-            Return GalmelioDal.DALIDENT.DB.Select.From(GalmelioDal.DALIDENT.IdentAluno.Schema).Where(GalmelioDal.DALIDENT.IdentAluno.Columns.NumeroProcesso).IsEqualTo(Pesquisa).ExecuteAsCollection(Of GalmelioDal.DALIDENT.IdentAlunoCollection)
+            Return InovarDal.DALIDENT.DB.Select.From(InovarDal.DALIDENT.IdentAluno.Schema).Where(InovarDal.DALIDENT.IdentAluno.Columns.NumeroProcesso).IsEqualTo(Pesquisa).ExecuteAsCollection(Of InovarDal.DALIDENT.IdentAlunoCollection)
         Else
-            Return GalmelioDal.DALIDENT.DB.Select.From(GalmelioDal.DALIDENT.IdentAluno.Schema).Where(GalmelioDal.DALIDENT.IdentAluno.Columns.Nome).Like("%" & Pesquisa & "%").ExecuteAsCollection(Of GalmelioDal.DALIDENT.IdentAlunoCollection)
+            Return InovarDal.DALIDENT.DB.Select.From(InovarDal.DALIDENT.IdentAluno.Schema).Where(InovarDal.DALIDENT.IdentAluno.Columns.Nome).Like("%" & Pesquisa & "%").ExecuteAsCollection(Of InovarDal.DALIDENT.IdentAlunoCollection)
         End If
     End Function
 

@@ -3,11 +3,11 @@ Imports SubSonic
 Imports ProjectosFSE.DAL
 Imports ProjectosFSE.Dto
 Imports Excel
-Imports GalmelioDal.DALIDENT
-Imports GalmelioServices.EnsinoBasico
+Imports InovarDal.DALIDENT
+Imports InovarServices.EnsinoBasico
 Imports MilaLia.Core.Extensions
 Imports MilaLia.Core.Extensions.Collections
-Imports GalmelioProfissionalDAL.DAL
+Imports InovarProfissionalDAL.DAL
 
 Namespace DAL
 ''' <summary>
@@ -251,17 +251,17 @@ Public Class FormandosServices
     ''' </summary>
     Public Function GetIdentificacaoAlunoPorProcesso(ByVal NumProcesso As String) As IdentAluno
 
-        Return GalmelioDal.DALIDENT.DB.Select().From(IdentAluno.Schema).Where(IdentAluno.Columns.NumeroProcesso).IsEqualTo(NumProcesso).ExecuteSingle(Of IdentAluno)()
+        Return InovarDal.DALIDENT.DB.Select().From(IdentAluno.Schema).Where(IdentAluno.Columns.NumeroProcesso).IsEqualTo(NumProcesso).ExecuteSingle(Of IdentAluno)()
     End Function
 
     ''' <summary>
     ''' Concatenates the results of each class in input order. A repeated id adds its rows twice.
     ''' </summary>
-    Public Function DadosSincCEF(ByVal ListaFk_Turma As IEnumerable(Of Integer)) As List(Of GalmelioServices.DALDTOs.DTOFSEAccoesFormandos)
-        Dim f As GalmelioServices.EnsinoBasico.FSEService = New GalmelioServices.EnsinoBasico.FSEService
-        Dim lst As New List(Of GalmelioServices.DALDTOs.DTOFSEAccoesFormandos)
+    Public Function DadosSincCEF(ByVal ListaFk_Turma As IEnumerable(Of Integer)) As List(Of InovarServices.DALDTOs.DTOFSEAccoesFormandos)
+        Dim f As InovarServices.EnsinoBasico.FSEService = New InovarServices.EnsinoBasico.FSEService
+        Dim lst As New List(Of InovarServices.DALDTOs.DTOFSEAccoesFormandos)
         For Each l In ListaFk_Turma
-            Dim lstf As List(Of GalmelioServices.DALDTOs.DTOFSEAccoesFormandos) = f.FSE_Accoes_Formandos(l)
+            Dim lstf As List(Of InovarServices.DALDTOs.DTOFSEAccoesFormandos) = f.FSE_Accoes_Formandos(l)
             lst.AddRange(lstf)
         Next
         Return lst
@@ -270,13 +270,13 @@ Public Class FormandosServices
     ''' Results are keyed by class id. A repeated id overwrites the earlier entry, because the
     ''' indexer assigns.
     ''' </summary>
-    Public Function DadosSinc(ByVal ListaFk_Turma As IEnumerable(Of Integer), ByVal dataAte As Date, ByVal incluirFaltasRecuperadas As Boolean, ByVal incluirFCT As Boolean, ByVal recuperacaoPelaDataDaFalta As Boolean) As Dictionary(Of Integer, List(Of GalmelioProfissionalDAL.DALDTOs.DTOFSEAccoesFormandos))
-        Dim fse As GalmelioProfissionalDAL.DAL.FSEService
-        Dim lstRes As New Dictionary(Of Integer, List(Of GalmelioProfissionalDAL.DALDTOs.DTOFSEAccoesFormandos))
+    Public Function DadosSinc(ByVal ListaFk_Turma As IEnumerable(Of Integer), ByVal dataAte As Date, ByVal incluirFaltasRecuperadas As Boolean, ByVal incluirFCT As Boolean, ByVal recuperacaoPelaDataDaFalta As Boolean) As Dictionary(Of Integer, List(Of InovarProfissionalDAL.DALDTOs.DTOFSEAccoesFormandos))
+        Dim fse As InovarProfissionalDAL.DAL.FSEService
+        Dim lstRes As New Dictionary(Of Integer, List(Of InovarProfissionalDAL.DALDTOs.DTOFSEAccoesFormandos))
         For Each l In ListaFk_Turma
             ' A new FSEService is created for each class.
-            fse = New GalmelioProfissionalDAL.DAL.FSEService
-            Dim s As List(Of GalmelioProfissionalDAL.DALDTOs.DTOFSEAccoesFormandos) = fse.FSE_Accoes_Formandos(l, dataAte, incluirFaltasRecuperadas, "", incluirFCT, recuperacaoPelaDataDaFalta)
+            fse = New InovarProfissionalDAL.DAL.FSEService
+            Dim s As List(Of InovarProfissionalDAL.DALDTOs.DTOFSEAccoesFormandos) = fse.FSE_Accoes_Formandos(l, dataAte, incluirFaltasRecuperadas, "", incluirFCT, recuperacaoPelaDataDaFalta)
             lstRes(l) = s
         Next
 

@@ -1,4 +1,4 @@
-Imports GalmelioServices
+Imports InovarServices
 Namespace DAL
 Public Interface ISigeService
 

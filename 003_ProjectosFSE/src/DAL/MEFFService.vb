@@ -1,4 +1,4 @@
-Imports GalmelioDal.DALIMAGENS
+Imports InovarDal.DALIMAGENS
 Imports MilaLia.Core
 Imports MilaLia.Core.Extensions.Collections
 Imports MilaLia.Core.Extensions.Data

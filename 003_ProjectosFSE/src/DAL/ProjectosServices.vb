@@ -1,7 +1,7 @@
 Imports SubSonic
-Imports GalmelioDal.DALCONT
-Imports GalmelioDal.DALIMAGENS
-Imports GalmelioDal.SubSonicHelper.ConnString
+Imports InovarDal.DALCONT
+Imports InovarDal.DALIMAGENS
+Imports InovarDal.SubSonicHelper.ConnString
 Imports MilaLia.Core
 Imports MilaLia.Core.Extensions.Collections
 Imports MilaLia.Core.Extensions.Data

@@ -2,7 +2,7 @@ Imports System.Linq
 
 Imports ProjectosFSE.Dto
 
-Imports GalmelioDal
+Imports InovarDal
 Imports SubSonic
 
 Namespace DAL

@@ -1,5 +1,5 @@
-Imports GalmelioDal
-Imports GalmelioServices.Sige3ws36
+Imports InovarDal
+Imports InovarServices.Sige3ws36
 Imports SubSonic
 
 Namespace DAL

@@ -1,7 +1,7 @@
 Imports System.Security.Cryptography
 Imports System.Web.Security
 Imports Gizmox.WebGUI.Forms
-Imports GalmelioDal
+Imports InovarDal
 Imports System.Configuration
 
 
