@@ -52,16 +52,23 @@ namespace Gizmox.WebGUI.Forms
         /// <summary>The child controls: those of the WinForms collection that are Gizmox controls.</summary>
         public class ControlCollection : IEnumerable<Control>
         {
+            readonly WF.Control owner;
             readonly WF.Control.ControlCollection inner;
 
-            public ControlCollection(WF.Control owner) { inner = owner.Controls; }
+            public ControlCollection(WF.Control owner) { this.owner = owner; inner = owner.Controls; }
 
             IEnumerable<Control> Items => inner.OfType<Control>();
             public int Count => Items.Count();
             public Control this[int index] => Items.ElementAt(index);
             public Control this[string key] => inner[key] as Control;
             public void Add(Control value) => inner.Add((WF.Control)value);
-            public void Add(Control value, int column, int row) => ((WF.TableLayoutControlCollection)inner).Add((WF.Control)value, column, row);
+            /// <summary>Adds to a table layout cell; the table is laid out later, once the designer code has set it up.</summary>
+            public void Add(Control value, int column, int row)
+            {
+                owner.SuspendLayout();
+                ((WF.TableLayoutControlCollection)inner).Add((WF.Control)value, column, row);
+                owner.ResumeLayout(false);
+            }
             public void AddRange(Control[] controls) => inner.AddRange(controls.Cast<WF.Control>().ToArray());
             public void Remove(Control value) => inner.Remove((WF.Control)value);
             public void RemoveAt(int index) => inner.Remove((WF.Control)this[index]);

@@ -22,6 +22,12 @@ namespace Gizmox.WebGUI.Forms
         public bool AllowDragTargetsPropagation { get; set; }
         public void UnregisterClientAction() { }
         public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+        /// <summary>FullColumnSelect becomes FullRowSelect: WinForms refuses it beside sortable columns, and the code reads the grids by row.</summary>
+        public new DataGridViewSelectionMode SelectionMode
+        {
+            get => (DataGridViewSelectionMode)base.SelectionMode;
+            set => base.SelectionMode = value == DataGridViewSelectionMode.FullColumnSelect ? WF.DataGridViewSelectionMode.FullRowSelect : (WF.DataGridViewSelectionMode)value;
+        }
         public new DataGridViewCellBorderStyle CellBorderStyle { get => (DataGridViewCellBorderStyle)base.CellBorderStyle; set => base.CellBorderStyle = Map.CellBorder(value); }
 
         /// <summary>Rows per web page; a desktop grid scrolls through all rows.</summary>
@@ -47,9 +53,9 @@ namespace Gizmox.WebGUI.Forms
 
         public ExtendedColumnHeaders ExtendedColumnHeaders { get; }
 
-        protected override void OnLayout(WF.LayoutEventArgs e) { base.OnLayout(e); ExtendedColumnHeaders.Layout(); }
-        protected override void OnColumnWidthChanged(WF.DataGridViewColumnEventArgs e) { base.OnColumnWidthChanged(e); ExtendedColumnHeaders.Layout(); }
-        protected override void OnScroll(WF.ScrollEventArgs e) { base.OnScroll(e); ExtendedColumnHeaders.Layout(); }
+        protected override void OnLayout(WF.LayoutEventArgs e) { base.OnLayout(e); ExtendedColumnHeaders?.Layout(); }
+        protected override void OnColumnWidthChanged(WF.DataGridViewColumnEventArgs e) { base.OnColumnWidthChanged(e); ExtendedColumnHeaders?.Layout(); }
+        protected override void OnScroll(WF.ScrollEventArgs e) { base.OnScroll(e); ExtendedColumnHeaders?.Layout(); }
 
         protected override void OnCellClick(WF.DataGridViewCellEventArgs e) => base.OnCellClick(Wrap(e));
         protected override void OnCellDoubleClick(WF.DataGridViewCellEventArgs e) => base.OnCellDoubleClick(Wrap(e));

@@ -164,8 +164,10 @@ namespace Gizmox.WebGUI.Forms
         public BorderStyle BorderStyle { get; set; }
     }
 
-    public class TabControl : WF.TabControl, Control
+    public class TabControl : WF.TabControl, Control, System.ComponentModel.ISupportInitialize
     {
+        void System.ComponentModel.ISupportInitialize.BeginInit() { }
+        void System.ComponentModel.ISupportInitialize.EndInit() { }
         Control.ControlCollection controls;
         public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
         public BorderColor BorderColor { get; set; }

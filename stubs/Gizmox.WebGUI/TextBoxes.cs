@@ -8,6 +8,7 @@ namespace Gizmox.WebGUI.Forms
 {
     public class TextBox : WF.TextBox, Control
     {
+        public TextBox() { SetStyle(WF.ControlStyles.SupportsTransparentBackColor, true); }
         Control.ControlCollection controls;
         public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
         public BorderColor BorderColor { get; set; }
@@ -31,6 +32,7 @@ namespace Gizmox.WebGUI.Forms
 
     public class MaskedTextBox : WF.MaskedTextBox, Control
     {
+        public MaskedTextBox() { SetStyle(WF.ControlStyles.SupportsTransparentBackColor, true); }
         Control.ControlCollection controls;
         public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
         public BorderColor BorderColor { get; set; }
