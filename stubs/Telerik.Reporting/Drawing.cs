@@ -8,7 +8,7 @@ namespace Telerik.Reporting.Drawing
 
     public struct Unit
     {
-        public Unit(double value, UnitType type) { Value = value; Type = type; }
+        private Unit(double value, UnitType type) { Value = value; Type = type; }
 
         public double Value { get; }
         public UnitType Type { get; }
