@@ -66,7 +66,7 @@ Namespace RGPD_UI
             _escondidos.ForEach(Sub(c) c.Visible = False)
 
             Dim cfg = If(buttonConfig, ButtonConfig.LargeRightAligned())
-            _capa = New Gizmox.WebGUI.Forms.Panel With {.Dock = WF.DockStyle.Top, .Height = Math.Max(Math.Min(altura, _painel.Height), cfg.Altura + cfg.MargemTopo)}
+            _capa = New Gizmox.WebGUI.Forms.Panel With {.Dock = WF.DockStyle.Top, .Width = _painel.Width, .Height = Math.Max(Math.Min(altura, _painel.Height), cfg.Altura + cfg.MargemTopo)}
             Dim aviso As New Gizmox.WebGUI.Forms.Label With {.Text = "Dados pessoais protegidos (RGPD). O acesso a estes dados fica registado.", .AutoSize = False,
                                                              .Location = New Point(10, cfg.MargemTopo), .Size = New Size(Math.Max(_capa.Width - cfg.Largura - cfg.MargemDireita - 20, 100), cfg.Altura),
                                                              .Anchor = WF.AnchorStyles.Left Or WF.AnchorStyles.Top Or WF.AnchorStyles.Right}
