@@ -35,9 +35,10 @@ Namespace MilaLia.Core.Extensions.Collections
             Return Distinct(Of T, TKey)(list.Cast(Of T)(), column)
         End Function
 
-        ''' <summary>Distinct integer values of a column of the table.</summary>
+        ''' <summary>Distinct integer values of a column of the table (by default the first).</summary>
         <Extension()>
-        Public Function Distinct(dt As DataTable, column As Object) As List(Of Integer)
+        Public Function Distinct(dt As DataTable, Optional column As Object = Nothing) As List(Of Integer)
+            If column Is Nothing Then Return Data.DataTables.Distinct(dt)
             Return Data.DataTables.Distinct(Of Integer)(dt, CStr(column))
         End Function
 
