@@ -42,7 +42,7 @@ Public Class FSE17
 
 
             Dim Servico As New DocumentosFormandoServices()
-            Dim Aluno As Formando = Servico.GetFormandoDoDocumento(ServicoEncargos.Fk_Documento)
+            Dim Aluno As Domain.DAL.Formando = Servico.GetFormandoDoDocumento(ServicoEncargos.Fk_Documento)
             If Aluno Is Nothing OrElse Aluno.IsNew Then
                 MyMsg.W("Não é possivel imprimir este documento, porque o aluno em questão não existe no projeto.")
                 Exit Sub
@@ -72,7 +72,7 @@ Public Class FSE17
         Dim ServicoEncargos As New ProjectosFSE.DAL.DocumentoFormandoAlojamento(ProjectosFSE.DAL.DocumentoFormandoAlojamento.Columns.Fk_Documento, Pk_Documento)
         If ServicoEncargos.Pk_DocumentoFormandoAlojamento <> 0 Then
             Dim Servico As New DocumentosFormandoServices()
-            Dim Aluno As Formando = Servico.GetFormandoDoDocumento(ServicoEncargos.Fk_Documento)
+            Dim Aluno As Domain.DAL.Formando = Servico.GetFormandoDoDocumento(ServicoEncargos.Fk_Documento)
             If Aluno Is Nothing OrElse Aluno.IsNew Then
                 Return Nothing
             End If
@@ -86,7 +86,7 @@ Public Class FSE17
         Return Nothing
     End Function
 
-    Private Function ImprimirMapa(Aluno As Formando, data As Date, Fk_Accao As Integer, alojamento As ProjectosFSE.DAL.DocumentoFormandoAlojamento) As System.IO.Stream
+    Private Function ImprimirMapa(Aluno As Domain.DAL.Formando, data As Date, Fk_Accao As Integer, alojamento As ProjectosFSE.DAL.DocumentoFormandoAlojamento) As System.IO.Stream
         Dim Accao = (New AccoesServices).GetTurma(Fk_Accao)
         ' Aluno.Fk_Aluno must have a value; .Value throws otherwise.
         Dim NibAluno As String = New FormandosServices().GetNIBAlunoIdent(Aluno.Fk_Aluno.Value)

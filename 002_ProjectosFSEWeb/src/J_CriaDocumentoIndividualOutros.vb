@@ -24,7 +24,7 @@ Partial Public Class J_CriaDocumentoIndividualOutros
     Private EstaEditar As Boolean = False
 
     Private myMes As Integer
-    Private myAluno As Formando
+    Private myAluno As Domain.DAL.Formando
     Private myDataInicio As Date
 
     Private myDataFim As Date
@@ -42,7 +42,7 @@ Partial Public Class J_CriaDocumentoIndividualOutros
         myDataFim = fim
     End Sub
 
-    Public Sub AlunoEscolhido(formando As Formando)
+    Public Sub AlunoEscolhido(formando As Domain.DAL.Formando)
         myAluno = formando
     End Sub
 

@@ -11,12 +11,12 @@ Partial Public Class J_Formando
     Inherits MilaLia.Core.Web.FormBase
     Dim sFormando As New FormandosServices
     'Definicao dentro porque ha pesquisa de formando que faz updade no form sem precisar de recarregar tudo
-    Dim _formando As Formando = Nothing
+    Dim _formando As Domain.DAL.Formando = Nothing
     Dim _formandoNoCurso As FormandoEmAccao
     Dim dirtyWarning As New WarningOnDirty
     Dim _rgpdService As ControlsHidder
 
-    Public Sub PopulateForm(Optional ByVal identFormando As Formando = Nothing)
+    Public Sub PopulateForm(Optional ByVal identFormando As Domain.DAL.Formando = Nothing)
         MilaLia.Core.Web.Style.Styler.ForceApply(Me)
 
         ' Without an active project the window closes at once. The class combo and the class link
@@ -273,7 +273,7 @@ Partial Public Class J_Formando
             Exit Sub
         End If
 
-        If _formando Is Nothing Then _formando = New Formando
+        If _formando Is Nothing Then _formando = New Domain.DAL.Formando
         _formando.Processo = txtProcesso.Text
         _formando.Nome = txtNomeFormando.Text
         _formando.Fk_TipoDocumentoIdentificacao = cmbTipoDocIdentificacao.SelectedValue

@@ -14,7 +14,7 @@ Partial Public Class MenuDocumentosGlobal
 
 #Region "Auto properties"
 
-    Public ReadOnly Property Identity() As String
+    Public ReadOnly Property Identity() As String Implements IHandle(Of ProjectoChanged).Identity
         Get
             Return SessionId
         End Get

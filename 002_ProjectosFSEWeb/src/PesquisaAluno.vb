@@ -90,7 +90,7 @@ Public Class PesquisaAluno
             Dim Telefone As String = ""
 
             Dim wrapper As AlunoWrapper
-            Dim f As Formando = Nothing
+            Dim f As Domain.DAL.Formando = Nothing
 
             If EstaNoIDent Then
 
@@ -152,7 +152,7 @@ Public Class PesquisaAluno
             ' Project mode only moves the selection among rows already loaded and never reloads.
             ' Every match moves it again, so the last match in name order stays selected.
             For Each row As DataGridViewRow In DGAlunos.Rows
-                Dim formando As Formando = row.Tag
+                Dim formando As Domain.DAL.Formando = row.Tag
                 'Primeiro procuramos pelo processo
                 If IsNumeric(mytext) Then
                     If formando.Processo.ToString = mytext Then
@@ -178,7 +178,7 @@ Public Class PesquisaAluno
         Public Sub New(proc As String, nome As String, nascimento As String, sex As String, naci As Integer,
                        residencia As String, cp As Integer,
                        tipodoc As Integer, numDoc As String, telf As String,
-                       Optional ByVal f As Formando = Nothing)
+                       Optional ByVal f As Domain.DAL.Formando = Nothing)
             Me.Processo = proc
             Me.NomeFormador = nome
             Me.DataNascimento = nascimento
@@ -194,9 +194,9 @@ Public Class PesquisaAluno
 
         Public Property Telefone As String
 
-        Private _Formando As Formando
+        Private _Formando As Domain.DAL.Formando
 
-        Public ReadOnly Property Formando As Formando
+        Public ReadOnly Property Formando As Domain.DAL.Formando
             Get
                 Return _Formando
             End Get
