@@ -1,0 +1,292 @@
+' Stands in for the school-management suite's generated data class Matricula (table M_Matricula).
+Imports SubSonic
+Imports System.Xml.Serialization
+Namespace InovarDal.DALENSINOBASICO
+<Serializable()> _
+Public Class Matricula
+    Inherits ActiveRecord(Of Matricula)
+    Public Sub New()
+        SetSQLProps()
+        InitSetDefaults()
+        MarkNew()
+    End Sub
+
+    Private Sub InitSetDefaults()
+        SetDefaults()
+    End Sub
+
+    Public Sub New(ByVal keyID As Object)
+        SetSQLProps()
+        InitSetDefaults()
+        LoadByKey(keyID)
+    End Sub
+
+    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
+        SetSQLProps()
+        InitSetDefaults()
+        LoadByParam(columnName, columnValue)
+    End Sub
+
+    Protected Shared Sub SetSQLProps()
+        GetTableSchema()
+    End Sub
+
+    Public Shared ReadOnly Property Schema() As TableSchema.Table
+        Get
+            If BaseSchema Is Nothing Then
+                SetSQLProps()
+            End If
+            Return BaseSchema
+        End Get
+    End Property
+
+    Private Shared Sub GetTableSchema()
+        If Not IsSchemaInitialized Then
+            'Schema declaration
+            Dim schema As New TableSchema.Table("M_Matricula", TableType.Table, DataService.GetInstance("SubSonicProviderEnsinoBasico"))
+            schema.Columns = New TableSchema.TableColumnCollection()
+            schema.SchemaName = "dbo"
+            'columns
+            Dim colvarPkMatricula As New TableSchema.TableColumn(schema)
+            colvarPkMatricula.ColumnName = "Pk_Matricula"
+            colvarPkMatricula.DataType = DbType.Int32
+            colvarPkMatricula.MaxLength = 0
+            colvarPkMatricula.AutoIncrement = True
+            colvarPkMatricula.IsNullable = False
+            colvarPkMatricula.IsPrimaryKey = True
+            colvarPkMatricula.IsForeignKey = False
+            colvarPkMatricula.IsReadOnly = False
+            schema.Columns.Add(colvarPkMatricula)
+
+            Dim colvarFkTurma As New TableSchema.TableColumn(schema)
+            colvarFkTurma.ColumnName = "Fk_Turma"
+            colvarFkTurma.DataType = DbType.Int32
+            colvarFkTurma.MaxLength = 0
+            colvarFkTurma.AutoIncrement = False
+            colvarFkTurma.IsNullable = False
+            colvarFkTurma.IsPrimaryKey = False
+            colvarFkTurma.IsForeignKey = False
+            colvarFkTurma.IsReadOnly = False
+            schema.Columns.Add(colvarFkTurma)
+
+            Dim colvarFkAluno As New TableSchema.TableColumn(schema)
+            colvarFkAluno.ColumnName = "Fk_Aluno"
+            colvarFkAluno.DataType = DbType.Int32
+            colvarFkAluno.MaxLength = 0
+            colvarFkAluno.AutoIncrement = False
+            colvarFkAluno.IsNullable = False
+            colvarFkAluno.IsPrimaryKey = False
+            colvarFkAluno.IsForeignKey = False
+            colvarFkAluno.IsReadOnly = False
+            schema.Columns.Add(colvarFkAluno)
+
+            Dim colvarFkSituacaoDaMatricula As New TableSchema.TableColumn(schema)
+            colvarFkSituacaoDaMatricula.ColumnName = "Fk_SituacaoDaMatricula"
+            colvarFkSituacaoDaMatricula.DataType = DbType.Int32
+            colvarFkSituacaoDaMatricula.MaxLength = 0
+            colvarFkSituacaoDaMatricula.AutoIncrement = False
+            colvarFkSituacaoDaMatricula.IsNullable = False
+            colvarFkSituacaoDaMatricula.IsPrimaryKey = False
+            colvarFkSituacaoDaMatricula.IsForeignKey = False
+            colvarFkSituacaoDaMatricula.IsReadOnly = False
+            schema.Columns.Add(colvarFkSituacaoDaMatricula)
+
+            Dim colvarDataMatricula As New TableSchema.TableColumn(schema)
+            colvarDataMatricula.ColumnName = "DataMatricula"
+            colvarDataMatricula.DataType = DbType.DateTime
+            colvarDataMatricula.MaxLength = 0
+            colvarDataMatricula.AutoIncrement = False
+            colvarDataMatricula.IsNullable = False
+            colvarDataMatricula.IsPrimaryKey = False
+            colvarDataMatricula.IsForeignKey = False
+            colvarDataMatricula.IsReadOnly = False
+            schema.Columns.Add(colvarDataMatricula)
+
+            Dim colvarDataSituacaoDaMatricula As New TableSchema.TableColumn(schema)
+            colvarDataSituacaoDaMatricula.ColumnName = "DataSituacaoDaMatricula"
+            colvarDataSituacaoDaMatricula.DataType = DbType.DateTime
+            colvarDataSituacaoDaMatricula.MaxLength = 0
+            colvarDataSituacaoDaMatricula.AutoIncrement = False
+            colvarDataSituacaoDaMatricula.IsNullable = False
+            colvarDataSituacaoDaMatricula.IsPrimaryKey = False
+            colvarDataSituacaoDaMatricula.IsForeignKey = False
+            colvarDataSituacaoDaMatricula.IsReadOnly = False
+            schema.Columns.Add(colvarDataSituacaoDaMatricula)
+
+            Dim colvarEscalaoAse As New TableSchema.TableColumn(schema)
+            colvarEscalaoAse.ColumnName = "EscalaoAse"
+            colvarEscalaoAse.DataType = DbType.Int32
+            colvarEscalaoAse.MaxLength = 0
+            colvarEscalaoAse.AutoIncrement = False
+            colvarEscalaoAse.IsNullable = False
+            colvarEscalaoAse.IsPrimaryKey = False
+            colvarEscalaoAse.IsForeignKey = False
+            colvarEscalaoAse.IsReadOnly = False
+            schema.Columns.Add(colvarEscalaoAse)
+
+            Dim colvarEscalaoAbonoFamilia As New TableSchema.TableColumn(schema)
+            colvarEscalaoAbonoFamilia.ColumnName = "EscalaoAbonoFamilia"
+            colvarEscalaoAbonoFamilia.DataType = DbType.Int32
+            colvarEscalaoAbonoFamilia.MaxLength = 0
+            colvarEscalaoAbonoFamilia.AutoIncrement = False
+            colvarEscalaoAbonoFamilia.IsNullable = False
+            colvarEscalaoAbonoFamilia.IsPrimaryKey = False
+            colvarEscalaoAbonoFamilia.IsForeignKey = False
+            colvarEscalaoAbonoFamilia.IsReadOnly = False
+            schema.Columns.Add(colvarEscalaoAbonoFamilia)
+
+            BaseSchema = schema
+            'add this schema to the provider
+            'so we can query it later
+            DataService.Providers("SubSonicProviderEnsinoBasico").AddSchema("M_Matricula", schema)
+        End If
+    End Sub
+
+#Region "Props"
+    <XmlAttribute("Pk_Matricula")> _
+    Public Property Pk_Matricula() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.Pk_Matricula)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.Pk_Matricula, value)
+        End Set
+    End Property
+
+    <XmlAttribute("Fk_Turma")> _
+    Public Property Fk_Turma() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.Fk_Turma)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.Fk_Turma, value)
+        End Set
+    End Property
+
+    <XmlAttribute("Fk_Aluno")> _
+    Public Property Fk_Aluno() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.Fk_Aluno)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.Fk_Aluno, value)
+        End Set
+    End Property
+
+    <XmlAttribute("Fk_SituacaoDaMatricula")> _
+    Public Property Fk_SituacaoDaMatricula() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.Fk_SituacaoDaMatricula)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.Fk_SituacaoDaMatricula, value)
+        End Set
+    End Property
+
+    <XmlAttribute("DataMatricula")> _
+    Public Property DataMatricula() As DateTime
+        Get
+            Return GetColumnValue(Of DateTime)(Columns.DataMatricula)
+        End Get
+        Set(ByVal value As DateTime)
+            SetColumnValue(Columns.DataMatricula, value)
+        End Set
+    End Property
+
+    <XmlAttribute("DataSituacaoDaMatricula")> _
+    Public Property DataSituacaoDaMatricula() As DateTime
+        Get
+            Return GetColumnValue(Of DateTime)(Columns.DataSituacaoDaMatricula)
+        End Get
+        Set(ByVal value As DateTime)
+            SetColumnValue(Columns.DataSituacaoDaMatricula, value)
+        End Set
+    End Property
+
+    <XmlAttribute("EscalaoAse")> _
+    Public Property EscalaoAse() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.EscalaoAse)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.EscalaoAse, value)
+        End Set
+    End Property
+
+    <XmlAttribute("EscalaoAbonoFamilia")> _
+    Public Property EscalaoAbonoFamilia() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.EscalaoAbonoFamilia)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.EscalaoAbonoFamilia, value)
+        End Set
+    End Property
+
+#End Region
+
+#Region "Columns Struct"
+    Public Shared ReadOnly Property Pk_MatriculaColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(0)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Fk_TurmaColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(1)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Fk_AlunoColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(2)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Fk_SituacaoDaMatriculaColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(3)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property DataMatriculaColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(4)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property DataSituacaoDaMatriculaColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(5)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property EscalaoAseColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(6)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property EscalaoAbonoFamiliaColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(7)
+        End Get
+    End Property
+
+    Public Structure Columns
+        Dim x As Integer
+        Public Shared Pk_Matricula As String = "Pk_Matricula"
+        Public Shared Fk_Turma As String = "Fk_Turma"
+        Public Shared Fk_Aluno As String = "Fk_Aluno"
+        Public Shared Fk_SituacaoDaMatricula As String = "Fk_SituacaoDaMatricula"
+        Public Shared DataMatricula As String = "DataMatricula"
+        Public Shared DataSituacaoDaMatricula As String = "DataSituacaoDaMatricula"
+        Public Shared EscalaoAse As String = "EscalaoAse"
+        Public Shared EscalaoAbonoFamilia As String = "EscalaoAbonoFamilia"
+    End Structure
+
+#End Region
+
+End Class
+End Namespace

@@ -1,0 +1,236 @@
+' Stands in for the school-management suite's generated data class Turma (table M_Turma).
+Imports SubSonic
+Imports System.Xml.Serialization
+Namespace InovarProfissionalDAL.DAL
+<Serializable()> _
+Public Class Turma
+    Inherits ActiveRecord(Of Turma)
+    Public Sub New()
+        SetSQLProps()
+        InitSetDefaults()
+        MarkNew()
+    End Sub
+
+    Private Sub InitSetDefaults()
+        SetDefaults()
+    End Sub
+
+    Public Sub New(ByVal keyID As Object)
+        SetSQLProps()
+        InitSetDefaults()
+        LoadByKey(keyID)
+    End Sub
+
+    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
+        SetSQLProps()
+        InitSetDefaults()
+        LoadByParam(columnName, columnValue)
+    End Sub
+
+    Protected Shared Sub SetSQLProps()
+        GetTableSchema()
+    End Sub
+
+    Public Shared ReadOnly Property Schema() As TableSchema.Table
+        Get
+            If BaseSchema Is Nothing Then
+                SetSQLProps()
+            End If
+            Return BaseSchema
+        End Get
+    End Property
+
+    Private Shared Sub GetTableSchema()
+        If Not IsSchemaInitialized Then
+            'Schema declaration
+            Dim schema As New TableSchema.Table("M_Turma", TableType.Table, DataService.GetInstance("SubSonicProviderProfissional"))
+            schema.Columns = New TableSchema.TableColumnCollection()
+            schema.SchemaName = "dbo"
+            'columns
+            Dim colvarPkTurma As New TableSchema.TableColumn(schema)
+            colvarPkTurma.ColumnName = "Pk_Turma"
+            colvarPkTurma.DataType = DbType.Int32
+            colvarPkTurma.MaxLength = 0
+            colvarPkTurma.AutoIncrement = True
+            colvarPkTurma.IsNullable = False
+            colvarPkTurma.IsPrimaryKey = True
+            colvarPkTurma.IsForeignKey = False
+            colvarPkTurma.IsReadOnly = False
+            schema.Columns.Add(colvarPkTurma)
+
+            Dim colvarAnoLectivo As New TableSchema.TableColumn(schema)
+            colvarAnoLectivo.ColumnName = "AnoLectivo"
+            colvarAnoLectivo.DataType = DbType.Int32
+            colvarAnoLectivo.MaxLength = 0
+            colvarAnoLectivo.AutoIncrement = False
+            colvarAnoLectivo.IsNullable = False
+            colvarAnoLectivo.IsPrimaryKey = False
+            colvarAnoLectivo.IsForeignKey = False
+            colvarAnoLectivo.IsReadOnly = False
+            schema.Columns.Add(colvarAnoLectivo)
+
+            Dim colvarDesignacao As New TableSchema.TableColumn(schema)
+            colvarDesignacao.ColumnName = "Designacao"
+            colvarDesignacao.DataType = DbType.AnsiString
+            colvarDesignacao.MaxLength = 255
+            colvarDesignacao.AutoIncrement = False
+            colvarDesignacao.IsNullable = True
+            colvarDesignacao.IsPrimaryKey = False
+            colvarDesignacao.IsForeignKey = False
+            colvarDesignacao.IsReadOnly = False
+            schema.Columns.Add(colvarDesignacao)
+
+            Dim colvarFkAno As New TableSchema.TableColumn(schema)
+            colvarFkAno.ColumnName = "Fk_Ano"
+            colvarFkAno.DataType = DbType.Int32
+            colvarFkAno.MaxLength = 0
+            colvarFkAno.AutoIncrement = False
+            colvarFkAno.IsNullable = False
+            colvarFkAno.IsPrimaryKey = False
+            colvarFkAno.IsForeignKey = False
+            colvarFkAno.IsReadOnly = False
+            schema.Columns.Add(colvarFkAno)
+
+            Dim colvarNumeroOfertaCurso As New TableSchema.TableColumn(schema)
+            colvarNumeroOfertaCurso.ColumnName = "NumeroOfertaCurso"
+            colvarNumeroOfertaCurso.DataType = DbType.Int32
+            colvarNumeroOfertaCurso.MaxLength = 0
+            colvarNumeroOfertaCurso.AutoIncrement = False
+            colvarNumeroOfertaCurso.IsNullable = False
+            colvarNumeroOfertaCurso.IsPrimaryKey = False
+            colvarNumeroOfertaCurso.IsForeignKey = False
+            colvarNumeroOfertaCurso.IsReadOnly = False
+            schema.Columns.Add(colvarNumeroOfertaCurso)
+
+            Dim colvarExportarFSE As New TableSchema.TableColumn(schema)
+            colvarExportarFSE.ColumnName = "ExportarFSE"
+            colvarExportarFSE.DataType = DbType.Boolean
+            colvarExportarFSE.MaxLength = 0
+            colvarExportarFSE.AutoIncrement = False
+            colvarExportarFSE.IsNullable = False
+            colvarExportarFSE.IsPrimaryKey = False
+            colvarExportarFSE.IsForeignKey = False
+            colvarExportarFSE.IsReadOnly = False
+            schema.Columns.Add(colvarExportarFSE)
+
+            BaseSchema = schema
+            'add this schema to the provider
+            'so we can query it later
+            DataService.Providers("SubSonicProviderProfissional").AddSchema("M_Turma", schema)
+        End If
+    End Sub
+
+#Region "Props"
+    <XmlAttribute("Pk_Turma")> _
+    Public Property Pk_Turma() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.Pk_Turma)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.Pk_Turma, value)
+        End Set
+    End Property
+
+    <XmlAttribute("AnoLectivo")> _
+    Public Property AnoLectivo() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.AnoLectivo)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.AnoLectivo, value)
+        End Set
+    End Property
+
+    <XmlAttribute("Designacao")> _
+    Public Property Designacao() As String
+        Get
+            Return GetColumnValue(Of String)(Columns.Designacao)
+        End Get
+        Set(ByVal value As String)
+            SetColumnValue(Columns.Designacao, value)
+        End Set
+    End Property
+
+    <XmlAttribute("Fk_Ano")> _
+    Public Property Fk_Ano() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.Fk_Ano)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.Fk_Ano, value)
+        End Set
+    End Property
+
+    <XmlAttribute("NumeroOfertaCurso")> _
+    Public Property NumeroOfertaCurso() As Integer
+        Get
+            Return GetColumnValue(Of Integer)(Columns.NumeroOfertaCurso)
+        End Get
+        Set(ByVal value As Integer)
+            SetColumnValue(Columns.NumeroOfertaCurso, value)
+        End Set
+    End Property
+
+    <XmlAttribute("ExportarFSE")> _
+    Public Property ExportarFSE() As Boolean
+        Get
+            Return GetColumnValue(Of Boolean)(Columns.ExportarFSE)
+        End Get
+        Set(ByVal value As Boolean)
+            SetColumnValue(Columns.ExportarFSE, value)
+        End Set
+    End Property
+
+#End Region
+
+#Region "Columns Struct"
+    Public Shared ReadOnly Property Pk_TurmaColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(0)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property AnoLectivoColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(1)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property DesignacaoColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(2)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property Fk_AnoColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(3)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property NumeroOfertaCursoColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(4)
+        End Get
+    End Property
+
+    Public Shared ReadOnly Property ExportarFSEColumn() As TableSchema.TableColumn
+        Get
+            Return Schema.Columns(5)
+        End Get
+    End Property
+
+    Public Structure Columns
+        Dim x As Integer
+        Public Shared Pk_Turma As String = "Pk_Turma"
+        Public Shared AnoLectivo As String = "AnoLectivo"
+        Public Shared Designacao As String = "Designacao"
+        Public Shared Fk_Ano As String = "Fk_Ano"
+        Public Shared NumeroOfertaCurso As String = "NumeroOfertaCurso"
+        Public Shared ExportarFSE As String = "ExportarFSE"
+    End Structure
+
+#End Region
+
+End Class
+End Namespace
