@@ -249,7 +249,7 @@ Namespace DAL
         If ds1.Tables(0).Rows.Count = 0 Then
 
           ' The control is only passed to UtilService.GetPhysicalPath to resolve the image folder.
-          Dim c As New Control
+          Dim c As Control = Nothing
           Try
             Dim pathEDU As String = UtilService.GetPhysicalPath(c, "Resources\Images", "\MinisterioEducacao.jpg", Nothing)
             Dim pathTR As String = UtilService.GetPhysicalPath(c, "Resources\Images", "\MinisterioTrabalho.jpg", Nothing)
@@ -410,7 +410,7 @@ Namespace DAL
         ExecuteSQL(SubsonicHelper.ConnStrings.SubsonicHelper.ProjectosFSE, stSql)
 
 
-        Dim c As New Control
+        Dim c As Control = Nothing
         Dim path As String = UtilService.GetPhysicalWebPath(c)
         Dim pathImages As String = path & "Resources\Images"
         Dim pathEDU As String = pathImages & "\MinisterioEducacao.jpg"

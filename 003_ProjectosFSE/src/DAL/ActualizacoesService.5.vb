@@ -1,5 +1,4 @@
 Imports SubSonic
-Imports Excel = Microsoft.Office.Interop.Excel
 Imports ProjectosFSE.SubsonicHelper.ConnStrings
 Imports System.Web.ApplicationServices
 

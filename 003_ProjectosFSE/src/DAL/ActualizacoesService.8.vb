@@ -476,7 +476,7 @@ Public Class ConfigExportacoesService
     Public Shared Sub Save(lC As List(Of Config))
         ' All export settings live as one JSON text in the Configuracao row with key 1.
         Dim c As New Configuracao(1)
-        c.ConfigExportacao = ServiceStack.Text.StringExtensions.ToJson(lC)
+        c.ConfigExportacao = ServiceStack.StringExtensions.ToJson(lC)
         ' Save replaces the whole stored list, not individual entries.
         c.Save()
     End Sub
@@ -484,7 +484,7 @@ Public Class ConfigExportacoesService
     Public Shared Function GetConfigs() As List(Of Config)
         Dim c As New Configuracao(1)
 
-        Dim l = ServiceStack.Text.StringExtensions.FromJson(Of List(Of Config))(c.ConfigExportacao)
+        Dim l = ServiceStack.StringExtensions.FromJson(Of List(Of Config))(c.ConfigExportacao)
         ' Absent or empty settings yield an empty list, never Nothing.
         If l Is Nothing Then Return New List(Of Config)
         Return l

@@ -66,6 +66,15 @@ Public Class DB
         End Get
     End Property
 
+    ''' <summary>
+    ''' The connection string of the FSE database.
+    ''' </summary>
+    Public Shared ReadOnly Property ProjectosFSE As String
+        Get
+            Return Provider.DefaultConnectionString
+        End Get
+    End Property
+
     Public Shared Function [Select]() As SqlQuery
         Return New [Select](Provider)
     End Function

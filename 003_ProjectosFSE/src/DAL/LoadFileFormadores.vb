@@ -11,7 +11,7 @@ Namespace DAL
 ''' </summary>
 Public Class LoadFileFormadores
 
-    Private Shared Function GetDataTable(ByVal filePath As String) As Data.DataTable
+    Private Shared Function GetDataTable(ByVal filePath As String) As DataTable
 
         Using stream As FileStream = File.Open(filePath, FileMode.Open, FileAccess.Read)
             ' The binary reader handles the legacy .xls format. Only the first worksheet is used.

@@ -1,6 +1,5 @@
 Imports System.Resources
 Imports Gizmox.WebGUI.Common.Interfaces
-Imports Excel = Microsoft.Office.Interop.Excel
 Imports ProjectosFSE.Dto
 Imports ContabilidadeDal
 Imports System.Data

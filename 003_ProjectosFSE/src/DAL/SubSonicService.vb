@@ -7,6 +7,17 @@ Namespace DAL
 ''' </summary>
 Public Class SubSonicService
 
+    ''' <summary>
+    ''' The connection strings of the databases these services update.
+    ''' </summary>
+    Public Class ConnStrings
+        Public Shared ReadOnly Property ProjectosFSE As String
+            Get
+                Return SubsonicHelper.ConnStrings.SubsonicHelper.ProjectosFSE
+            End Get
+        End Property
+    End Class
+
     Public Enum BD
         PROJECTSFSE = MilaLia.Core.Shared.BdItem.ProjectosFSE
     End Enum
