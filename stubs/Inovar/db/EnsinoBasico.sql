@@ -96,25 +96,19 @@ CREATE TABLE FSE_AccoesFormandos (
 CREATE TABLE FSE_AccoesCaracterizacao (
     Pk_FSE_AccoesCaracterizacao INTEGER PRIMARY KEY AUTOINCREMENT,
     Fk_Turma INTEGER NULL,
-    Pk_Disciplina INTEGER NULL,
-    Inicio DATETIME NULL,
-    NormalAno1 FLOAT NULL,
-    NormalAno2 FLOAT NULL,
-    NormalAno3 FLOAT NULL,
-    DesdobradoAno1 FLOAT NULL,
-    DesdobradoAno2 FLOAT NULL,
-    DesdobradoAno3 FLOAT NULL
-);
-
-CREATE TABLE FSE_AccoesFormadores (
-    Pk_FSE_AccoesFormadores INTEGER PRIMARY KEY AUTOINCREMENT,
-    Fk_Turma INTEGER NULL,
-    FK_Professor INTEGER NULL,
-    Inicio DATETIME NULL,
-    HorasFCT_SetDez FLOAT NULL,
-    HorasFCT_JanJul FLOAT NULL,
-    HorasSala_SetDez FLOAT NULL,
-    HorasSala_JanJul FLOAT NULL
+    FK_OfertaCurricular INTEGER NULL,
+    Valor_TP VARCHAR(255) NULL,
+    Aprovado_Normal FLOAT NULL,
+    Aprovado_Desd FLOAT NULL,
+    Profissional_Normal FLOAT NULL,
+    Realizado_Normal FLOAT NULL,
+    Realizado_Desd FLOAT NULL,
+    SetDez_Normal FLOAT NULL,
+    SetDez_Desd FLOAT NULL,
+    JanJul_Normal FLOAT NULL,
+    JanJul_Desd FLOAT NULL,
+    LE_FormacaoGeral BIT NULL,
+    LE_FormacaoTecnica BIT NULL
 );
 
 CREATE TABLE SumarioNaoLectivo (

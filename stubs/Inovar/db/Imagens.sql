@@ -14,7 +14,13 @@ CREATE TABLE ControloAcessosFSE (
     TipoUtilizador VARCHAR(255) NULL,
     EnderecoIP VARCHAR(255) NULL,
     DataEntrada DATETIME NULL,
-    DataSaida DATETIME NULL
+    DataSaida DATETIME NULL,
+    CreatedOn DATETIME NULL,
+    CreatedBy VARCHAR(255) NULL,
+    ModifiedOn DATETIME NULL,
+    ModifiedBy VARCHAR(255) NULL,
+    DeletedOn DATETIME NULL,
+    DeletedBy VARCHAR(255) NULL
 );
 
 CREATE TABLE LogotiposRelatoriosProfissional (
@@ -38,10 +44,4 @@ CREATE TABLE LogotiposRelatoriosEnsinoBasico (
     LogotipoFundoSocialEuropeu BLOB NULL,
     LogotipoFundoSocialEuropeuNaImpressao BIT NULL,
     LogotipoFundoSocialEuropeuPosicao VARCHAR(255) NULL
-);
-
-CREATE TABLE LogotipoRelatorioFSE (
-    Pk_LogotipoRelatorioFSE INTEGER PRIMARY KEY AUTOINCREMENT,
-    FK_Escola INTEGER NULL,
-    LogotipoFundoSocialEuropeu BLOB NULL
 );

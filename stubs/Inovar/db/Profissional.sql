@@ -169,16 +169,6 @@ CREATE TABLE FSE_AccoesCaracterizacao (
     LE_FormacaoTecnica BIT NULL
 );
 
-CREATE TABLE FSE_AccoesFormadores (
-    Pk_FSE_AccoesFormadores INTEGER PRIMARY KEY AUTOINCREMENT,
-    Fk_Turma INTEGER NULL,
-    FK_Professor INTEGER NULL,
-    HorasFCT_SetDez FLOAT NULL,
-    HorasFCT_JanJul FLOAT NULL,
-    HorasSala_SetDez FLOAT NULL,
-    HorasSala_JanJul FLOAT NULL
-);
-
 CREATE TABLE FSE_TemposNaoLetivos (
     Pk_FSE_TemposNaoLetivos INTEGER PRIMARY KEY AUTOINCREMENT,
     NIFDocente INTEGER NULL,

@@ -24,6 +24,14 @@ Namespace InovarDal
             Return "(" & String.Join(",", valores) & ")"
         End Function
 
+        ''' <summary>The number in the text, read with "," or "." as the decimal mark; 0 when there is none.</summary>
+        Public Function CDouble(ByVal valor As Object) As Double
+            If valor Is Nothing OrElse TypeOf valor Is DBNull Then Return 0
+            Dim d As Double
+            If Double.TryParse(CStr(valor).Trim().Replace(",", "."), Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, d) Then Return d
+            Return 0
+        End Function
+
         ''' <summary>Runs the SQL with its values as parameters @p0, @p1, ...</summary>
         Friend Function Consulta(ByVal connectionString As String, ByVal sql As String, ByVal ParamArray valores As Object()) As DataSet
             Dim factory As DbProviderFactory = DbProviderFactories.GetFactory(ProviderDe(connectionString))

@@ -37,6 +37,7 @@ Namespace InovarServices.DALDTOs
     End Module
 
     Public Class DTOFSEAccoesFormadores
+        Public Property Pk_Turma As Integer
         Public Property FK_Professor As Integer
         Public Property Nome_Professor As String
         Public Property HorasFCT_SetDez As Double
@@ -57,11 +58,6 @@ Namespace InovarServices.DALDTOs
         Public Property Valor_Desconto As Double
     End Class
 
-    Public Class DTOVencimento
-        Public Property Vencimentos_Abonos As New List(Of DTOVencimentoAbono)
-        Public Property Vencimentos_Descontos As New List(Of DTOVencimentoDesconto)
-    End Class
-
     Public Class DTODisciplinasEFA
         Public Property Pk_Disciplina As Integer
         Public Property Disciplina As String
@@ -72,4 +68,12 @@ Namespace InovarServices.DALDTOs
         Public Property idAluno As Integer
     End Class
 
+End Namespace
+
+Namespace InovarServices
+    ''' <summary>The allowances and deductions of one salary record.</summary>
+    Public Class DTOVencimento
+        Public Property Vencimentos_Abonos As New List(Of DALDTOs.DTOVencimentoAbono)
+        Public Property Vencimentos_Descontos As New List(Of DALDTOs.DTOVencimentoDesconto)
+    End Class
 End Namespace

@@ -50,7 +50,7 @@ Namespace InovarServices.EnsinoBasico
             Dim lista As New List(Of DTOFSEAccoesFormadores)
             For Each p As DataRow In profs.Rows
                 Dim idProf As Integer = CInt(p(0))
-                Dim d As New DTOFSEAccoesFormadores With {.FK_Professor = idProf, .Nome_Professor = New InovarDal.DALIDENT.Professor(idProf).Nome}
+                Dim d As New DTOFSEAccoesFormadores With {.Pk_Turma = idTurma, .FK_Professor = idProf, .Nome_Professor = New InovarDal.DALIDENT.Professor(idProf).Nome}
                 For Each s As DataRow In sumarios.Select("Fk_Professor = " & idProf)
                     Dim dia As Date = CDate(s("DataSumario"))
                     If InovarProfissionalDAL.DAL.FSEService.NoPeriodo(dia, inicio1, fim1, Date.MaxValue) Then d.HorasSala_SetDez += minutos / 60

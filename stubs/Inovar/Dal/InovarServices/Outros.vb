@@ -35,9 +35,14 @@ Namespace InovarServices.GLOBAL_
         End Function
     End Class
 
-    ''' <summary>The suite's utility service; its callers only create it.</summary>
-    Public Class UtilService
-    End Class
+    ''' <summary>
+    ''' The suite's utility service; its callers only create it. In a module so that, where a file
+    ''' imports this namespace and the FSE application's DAL, the unqualified name is the application's.
+    ''' </summary>
+    Public Module Utilitarios
+        Public Class UtilService
+        End Class
+    End Module
 End Namespace
 
 Namespace InovarServices.GLOBAL_.MISI
