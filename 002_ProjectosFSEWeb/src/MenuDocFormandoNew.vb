@@ -26,8 +26,8 @@ Public Class MenuDocFormandoNew
             ctrlBarra = New BarraImpressoes With {.Dock = DockStyle.Fill}
             pnlReports.Controls.Add(ctrlBarra)
             ctrlBarra.PopulateForm(New IAmReportButton() _
-                                     {New Reports.FSE21(),
-                                      New Reports.FSE22
+                                     {New FSE21(),
+                                      New FSE22
                                      })
         End If
 
