@@ -820,7 +820,7 @@ Public Class SincProfissionalService
             If AFS Is Nothing Then
                 Continue For
             End If
-            For Each x In AFS
+            For Each x As FormadorEmAccao In AFS
                 ActiveRecord(Of FormadorEmAccao).Delete(x.Pk_FormadorEmAccao)
             Next
             ActiveRecord(Of DAL.Formador).Delete(sF.Pk_Formador)

@@ -186,7 +186,7 @@ Public Class FormadoresServices
         ' key it came from, because the DTO has no course of its own.
         For Each fktur In ListaFk_Turma
             Dim LRet = (New InovarProfissionalDAL.DAL.FSEService).FSE_Accoes_Formadores(fktur, DataInicio1Semestre, DataFim1Semestre, DataInicio2Semestre, DataFim2Semestre, dataAte, "")
-            For Each dto In LRet
+            For Each dto As InovarProfissionalDAL.DALDTOs.DTOFSEAccoesFormadores In LRet
                 ' Argument order is FCT Jan-Jul, FCT Sep-Dec, classroom Jan-Jul, classroom
                 ' Sep-Dec, then the FCT and classroom totals.
                 ListaRetorno.Add(New DTOFormadoresSincronizacao(dto.FK_Professor, dto.Nome_Professor, fktur, dto.HorasFCT_JanJul, dto.HorasFCT_SetDez, dto.HorasSala_JanJul, dto.HorasSala_SetDez, dto.TotalHoras_FCT, dto.TotalHoras_Sala))

@@ -46,7 +46,7 @@ Public Class Sige3Connection
 
             Dim ctx = New ServiceModel.OperationContextScope(wsS3.InnerChannel)
             Dim httpProp = New ServiceModel.Channels.HttpRequestMessageProperty()
-            httpProp.Headers("token") = Galmelio.Services.SigeAutentication.GenerateToken(login, pass)
+            httpProp.Headers("token") = InovarServices.SigeAutentication.GenerateToken(login, pass)
             ServiceModel.OperationContext.Current.OutgoingMessageProperties.Add(ServiceModel.Channels.HttpRequestMessageProperty.Name, httpProp)
 
         Catch ex As Exception

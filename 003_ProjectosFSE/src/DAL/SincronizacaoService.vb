@@ -728,7 +728,7 @@ Public Class SincronizacaoService
         Dim qrDA = New DisciplinaDaAccaoCollection()
         Dim lDA As List(Of DisciplinaDaAccao) = New DisciplinaDaAccaoCollection().Where(DisciplinaDaAccao.Columns.Fk_Accao, Pk_Curso).Load().ToList
 
-        For Each dto In dbFacade.DaListaDisciplinasTurma(Pk_Turma, 0.0, False)
+        For Each dto As InovarProfissionalDAL.DALDTOs.DTODisciplinasTurma In dbFacade.DaListaDisciplinasTurma(Pk_Turma, 0.0, False)
             Dim da As DisciplinaDaAccao = lDA.Find(Function(x) x.Fk_Disciplina = dto.Pk_Disciplina)
             If da Is Nothing Then da = New DisciplinaDaAccao
 
@@ -1602,7 +1602,7 @@ Public Class SincronizacaoService
         Dim lDA As New List(Of DisciplinaDaAccao)
         lDA = New DisciplinaDaAccaoCollection().Where(DisciplinaDaAccao.Columns.Fk_Accao, Pk_Curso).Load().ToList
 
-        For Each dto In dbFacadoEnsinoBasico.DaListaDisciplinasTurma(Pk_Turma, False)
+        For Each dto As InovarServices.EnsinoBasico.TurmaService.DisciplinaTurma In dbFacadoEnsinoBasico.DaListaDisciplinasTurma(Pk_Turma, False)
             Dim da As DisciplinaDaAccao = lDA.Find(Function(x) x.Fk_Disciplina = dto.PK_Disciplina)
             If da Is Nothing Then da = New DisciplinaDaAccao
 
@@ -1655,7 +1655,7 @@ Public Class SincronizacaoService
                 Dim IDAluno = dda.Fk_Aluno
                 ' dda was loaded only for students present in dDadosSinc, so this Find always
                 ' returns an entry.
-                Dim dso As DALDTOs.DTOFSEAccoesFormandos = dDadosSinc.Find(Function(x) x.FK_Aluno = IDAluno)
+                Dim dso As InovarServices.DALDTOs.DTOFSEAccoesFormandos = dDadosSinc.Find(Function(x) x.FK_Aluno = IDAluno)
 
 
                 FAA.Situacao = dso.Situacao_Aluno
@@ -2146,7 +2146,7 @@ Public Class SincronizacaoService
         Dim lDA As New List(Of DisciplinaDaAccao)
         lDA = New DisciplinaDaAccaoCollection().Where(DisciplinaDaAccao.Columns.Fk_Accao, Pk_Curso).Load().ToList
 
-        For Each dto In dbFacadoEnsinoBasico.DaListaDisciplinasTurma(Pk_Turma, False)
+        For Each dto As InovarServices.EnsinoBasico.TurmaService.DisciplinaTurma In dbFacadoEnsinoBasico.DaListaDisciplinasTurma(Pk_Turma, False)
             Dim da As DisciplinaDaAccao = lDA.Find(Function(x) x.Fk_Disciplina = dto.PK_Disciplina)
             If da Is Nothing Then da = New DisciplinaDaAccao
 
@@ -2196,7 +2196,7 @@ Public Class SincronizacaoService
                 Dim IDAluno = dda.Fk_Aluno
                 ' dda was loaded only for students present in dDadosSinc, so this Find always
                 ' returns an entry.
-                Dim dso As DALDTOs.DTOFSEAccoesFormandos = dDadosSinc.Find(Function(x) x.FK_Aluno = IDAluno)
+                Dim dso As InovarServices.DALDTOs.DTOFSEAccoesFormandos = dDadosSinc.Find(Function(x) x.FK_Aluno = IDAluno)
 
 
                 FAA.Situacao = dso.Situacao_Aluno
