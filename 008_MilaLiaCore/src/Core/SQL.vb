@@ -92,10 +92,6 @@ Namespace MilaLia.Core
 #Region "X"
 
         ''' <summary>Runs the statement(s) in one transaction; an error rolls back and is thrown.</summary>
-        Public Function X(db As BdItem, sql As String, ParamArray p As SqlParameter()) As Integer
-            Return X(GetConnectionString(db), sql, p)
-        End Function
-
         Public Function X(db As Integer, sql As String, ParamArray p As SqlParameter()) As Integer
             Return X(ConnectionStringOf(db), sql, p)
         End Function

@@ -12,11 +12,6 @@ Namespace MilaLia.Core.Extensions
             Return d.ToString("dd-MM-yyyy", Globalization.CultureInfo.InvariantCulture)
         End Function
 
-        <Extension()>
-        Public Function To_ddmmyyyy_ZeroPadded(d As Date?) As String
-            Return d.Value.To_ddmmyyyy_ZeroPadded()
-        End Function
-
         ''' <summary>The date and time as dd-MM-yyyy HH:mm:ss.</summary>
         <Extension()>
         Public Function To_ddmmyyyyhhmmss(d As Date) As String
