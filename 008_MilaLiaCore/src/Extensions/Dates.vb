@@ -12,6 +12,12 @@ Namespace MilaLia.Core.Extensions
             Return d.ToString("dd-MM-yyyy", Globalization.CultureInfo.InvariantCulture)
         End Function
 
+        ''' <summary>The date as dd-MM-yyyy, or "" when there is none.</summary>
+        <Extension()>
+        Public Function To_ddmmyyyy_ZeroPadded(d As Date?) As String
+            Return If(d.HasValue, d.Value.To_ddmmyyyy_ZeroPadded(), String.Empty)
+        End Function
+
         ''' <summary>The date and time as dd-MM-yyyy HH:mm:ss.</summary>
         <Extension()>
         Public Function To_ddmmyyyyhhmmss(d As Date) As String
