@@ -86,7 +86,7 @@ Public Class DocumentosFormandoServices
     ''' Finds the trainee behind a Documento by checking every trainee-document table for a row
     ''' whose Fk_Documento matches.
     ''' </summary>
-    Public Function GetFormandoDoDocumento(Pk_Documento As Integer) As Formando
+    Public Function GetFormandoDoDocumento(Pk_Documento As Integer) As Domain.DAL.Formando
         ' DocAlojamento is loaded from DocumentoFormandoTransportes and DocTransportes from
         ' DocumentoFormandoAlojamento. The checks below use each variable with the key of the
         ' table it was loaded from.
@@ -155,7 +155,7 @@ Public Class DocumentosFormandoServices
 
         ' With no match in any table this is the empty Formando created above, never Nothing.
         ' Callers need to test its key rather than test for Nothing.
-        Return dto
+        Return If(dto.Pk_FormandoFSE = 0, New Domain.DAL.Formando, Domain.Factorys.FormandoFactory.GetById(dto.Pk_FormandoFSE))
     End Function
 
 
@@ -223,7 +223,7 @@ Public Class DocumentosFormandoServices
     ''' Returns the trainee with this process number only when it is linked to at least one action
     ''' of the project; otherwise returns Nothing.
     ''' </summary>
-    Public Function CheckAlunoDoProjecto(Processo As Integer, Pk_Projecto As Integer) As Formando
+    Public Function CheckAlunoDoProjecto(Processo As Integer, Pk_Projecto As Integer) As Domain.DAL.Formando
         Dim Formando As New Formando(Formando.Columns.Processo, Processo)
 
         Dim ListaAcc As New AccaoCollection
@@ -232,7 +232,7 @@ Public Class DocumentosFormandoServices
 
         Dim listaFEA As FormandoEmAccaoCollection = DB.Select.From(FormandoEmAccao.Schema).Where(FormandoEmAccao.Columns.Fk_Formando).IsEqualTo(Formando.Pk_FormandoFSE).And(FormandoEmAccao.Columns.Fk_Accao).In(listaFkAcc).ExecuteAsCollection(Of FormandoEmAccaoCollection)
         If listaFEA.Count > 0 Then
-            Return Formando
+            Return Domain.Factorys.FormandoFactory.GetById(Formando.Pk_FormandoFSE)
         End If
 
         Return Nothing

@@ -57,7 +57,7 @@ Namespace DAL
                     NIF_Fornecedor = vrFf.NIF
                     If vrFf.Fk_Nacionalidade > 0 Then Nacionalidade = New Nacionalidade(vrFf.Fk_Nacionalidade).Designacao
 
-                    If vrFf.Pk_FormandoFSE = 0 Then
+                    If vrFf.Id = 0 Then
                         Dim vrFImp As Formador = (New DocumentoImputacoesService).GetFormadorDocImputacoes(vrItem.Pk_Documento)
                         Nom_Fornecedor = vrFImp.Nome
                         NIF_Fornecedor = vrFImp.NIF
@@ -88,7 +88,7 @@ Namespace DAL
 
                     ' The school becomes the payee only when none of the four lookups found a
                     ' record.
-                    If vrFf.Pk_FormandoFSE = 0 And Imput = False And fora = False And contrat = False Then
+                    If vrFf.Id = 0 And Imput = False And fora = False And contrat = False Then
                         Nom_Fornecedor = nomeEscola
                     End If
 

@@ -370,10 +370,10 @@ Public Class ReportsServices
                 'Documento de Formando ou formador
                 Dim ipIsFor As Boolean = False
                 'Tenta dar o nome do formado
-                Dim FormandoAssociado As Formando = (New DocumentosFormandoServices).GetFormandoDoDocumento(ID)
+                Dim FormandoAssociado As Domain.DAL.Formando = (New DocumentosFormandoServices).GetFormandoDoDocumento(ID)
                 NomeDeducidodoFornecedor = FormandoAssociado.Nome
                 ' A Pk_FormandoFSE of 0 is taken to mean no trainee is linked to this document.
-                If FormandoAssociado.Pk_FormandoFSE = 0 Then
+                If FormandoAssociado.Id = 0 Then
                     Dim ListaFormadores As Formador = (New DocumentoImputacoesService).GetFormadorDocImputacoes(ID)
                     NomeDeducidodoFornecedor = ListaFormadores.Nome
                     If ListaFormadores.Pk_Formador <> 0 Then
@@ -398,7 +398,7 @@ Public Class ReportsServices
 
                 ' The school name replaces the result only when no trainee was linked and neither
                 ' trainer lookup gave a non-zero Pk_Formador.
-                If (FormandoAssociado.Pk_FormandoFSE = 0) And Not (ipIsFor) Then
+                If (FormandoAssociado.Id = 0) And Not (ipIsFor) Then
                     'Se o formando for associado à despesa
                     NomeDeducidodoFornecedor = nomeEscola
                 End If
