@@ -6,4 +6,8 @@ Public Enum DownloadContentType
     MicrosoftExcel
     MicrosoftWord
     PlainText
+    Pdf
+    Xml
+    Excel = MicrosoftExcel
+    Txt = PlainText
 End Enum

@@ -37,11 +37,11 @@ Public Class FSE015
 
 
     ''' <summary>
-    ''' Users of type TipoUtilizadorProgramaGalmelio get no report, even when it is called through
+    ''' Users of type TipoUtilizadorProgramaInovar get no report, even when it is called through
     ''' Print.
     ''' </summary>
     Private Sub btFSE01_Click(sender As Object, e As EventArgs) Handles btFSE03.Click
-        If UserSession.GetFromSession().TipoUtilizadorProgramaGalmelio Then
+        If UserSession.GetFromSession().TipoUtilizadorProgramaInovar Then
             Exit Sub
         End If
 

@@ -41,7 +41,7 @@ Public Class FSE03b
 
     Private Sub btFSE03_Click(sender As Object, e As EventArgs) Handles btFSE03b.Click
         ' Program users get no report and no message.
-        If Not UserSession.GetFromSession.TipoUtilizadorProgramaGalmelio Then
+        If Not UserSession.GetFromSession.TipoUtilizadorProgramaInovar Then
             Dim Pk_Projecto As Integer = SessionData.ProjectoActivo.Pk_Projecto
             ImprimirMapa(Pk_Projecto, ReportingHelper.Reporting_Fk_Mes_FormadoresEventuais, ReportingHelper.Reporting_Ano_FormadoresEventuais)
         End If

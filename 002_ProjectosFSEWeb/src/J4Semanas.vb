@@ -1,7 +1,7 @@
 Imports System.Linq
 Imports MilaLia.Core.Web
 Imports System.Data
-Imports ServiceStack.Text
+Imports ServiceStack
 
 ''' <summary>
 ''' Pop up que é usado para preencher os 4 valores que estão repetidos no 

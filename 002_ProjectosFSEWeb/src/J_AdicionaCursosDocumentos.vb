@@ -186,7 +186,7 @@ Public Class J_AdicionaCursosDocumentos
 
         ' Carries this session's id and the ticked Keys in list order; an empty list is sent when
         ' nothing is ticked.
-        WeakReferenceBus.Instance().Publish(Of FSE)(New FSE(Me.SessionId, ListaTurmasSeleccionadas))
+        WeakReferenceBus.Instance().Publish(Of Message.CursosAdicionadosAoDocumento)(New Message.CursosAdicionadosAoDocumento(Me.SessionId, ListaTurmasSeleccionadas))
 
         ' The form is disposed after saving and cannot be shown again.
         Me.Close()

@@ -132,7 +132,7 @@ Partial Public Class J_CriaDocumentoIndividualOutros
 
         ' The classification is looked up for the year the period starts. GravaNoGestContEsc looks
         ' it up again for the registration year, which can differ.
-        Dim classeEconomica = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Outros, myProjecto.Pk_Projecto, myDataInicio.Year)
+        Dim classeEconomica = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.OutrosEncargos, myProjecto.Pk_Projecto, myDataInicio.Year)
 
         If classeEconomica = "" Then
             err &= "Para poder adicionar um documento de outros encargos, tem que introduzir a classificação ecónomica na estrutura de custos do projecto."
@@ -219,7 +219,7 @@ Partial Public Class J_CriaDocumentoIndividualOutros
         Dim docFatura As DTOEncargo = Nothing
         If ApplicationHelper.GetFromApplication().TemInovarContabilidade Then
             Dim AnoFolha = DataRegisto.Year
-            Dim classeEconomica = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Outros, myProjecto.Pk_Projecto, AnoFolha)
+            Dim classeEconomica = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.OutrosEncargos, myProjecto.Pk_Projecto, AnoFolha)
             Dim err = sContab.VerificaDadosInvalidos(ContabilidadeDAL.DAL.FSEService.TipoDocumentoFSE.DespesasDeOutrosEncargos, 0, DataRegisto.Year, total, classeEconomica, DataRegisto, idFolio)
             ' Any error from the accounting checks stops the whole save, so nothing is stored
             ' locally either.

@@ -244,7 +244,7 @@ Public Class J_CriaDocumentoTurma
                 cBolsa.PopulateForm(myFkRubrica, myDataInicio, myDataFim, myFkTurma, AddressOf MyPopUpSaveAction, ckbNaoFinanciados.Checked)
             Case TipoDocumento.Material
                 cMaterial.PopulateForm(myFkRubrica, myDataInicio, myDataFim, myFkTurma, AddressOf MyPopUpSaveAction, ckbNaoFinanciados.Checked)
-            Case TipoDocumento.Outros
+            Case TipoDocumento.OutrosEncargos
                 cOutros.PopulateForm(myFkRubrica, myDataInicio, myDataFim, myFkTurma, AddressOf MyPopUpSaveAction, ckbNaoFinanciados.Checked)
             Case TipoDocumento.Alojamento
                 cAlojamento.PopulateForm(myFkRubrica, myDataInicio, myDataFim, myFkTurma, ckbEspecie.Checked, AddressOf MyPopUpSaveAction, ckbNaoFinanciados.Checked)
@@ -343,7 +343,7 @@ Public Class J_CriaDocumentoTurma
                 ckbEspecie.Enabled = False
                 cOutros = New J_CriaDocumentoTurmaOutros With
                 {.Dock = DockStyle.Fill}
-                myTipoDocumentoActivo = TipoDocumento.Outros
+                myTipoDocumentoActivo = TipoDocumento.OutrosEncargos
                 Call MostraEscondeEspecie(False)
                 Call AddControl(cOutros)
 
@@ -402,7 +402,7 @@ Public Class J_CriaDocumentoTurma
                 cBolsa.SetRubrica(myFkRubrica)
             Case TipoDocumento.Material
                 cMaterial.SetRubrica(myFkRubrica)
-            Case TipoDocumento.Outros
+            Case TipoDocumento.OutrosEncargos
                 cOutros.SetRubrica(myFkRubrica)
             Case TipoDocumento.Alojamento
                 cAlojamento.SetRubrica(myFkRubrica)
@@ -427,7 +427,7 @@ Public Class J_CriaDocumentoTurma
                 cBolsa.PreencheAlunosTurma(ckbNaoFinanciados.Checked)
             Case TipoDocumento.Material
                 cMaterial.PreencheAlunosTurma(ckbNaoFinanciados.Checked)
-            Case TipoDocumento.Outros
+            Case TipoDocumento.OutrosEncargos
                 cOutros.PreencheAlunosTurma(ckbNaoFinanciados.Checked)
             Case TipoDocumento.Alojamento
                 cAlojamento.PreencheAlunosTurma(ckbNaoFinanciados.Checked)

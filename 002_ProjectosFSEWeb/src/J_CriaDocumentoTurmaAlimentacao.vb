@@ -238,7 +238,7 @@ Public Class J_CriaDocumentoTurmaAlimentacao
     Private Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
 
         ' Saving requires an economic classification for the year of the period start.
-        If ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Aluno, myProjecto.Pk_Projecto, myDataInicio.Year) = "" Then
+        If ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Alimentacao, myProjecto.Pk_Projecto, myDataInicio.Year) = "" Then
             MyMsg.W("Para poder adicionar um documento de alimentação, " & _
                              "tem que introduzir a classificação ecónomica na estrutura de custos do projecto.")
             Exit Sub
@@ -334,7 +334,7 @@ Public Class J_CriaDocumentoTurmaAlimentacao
                     Dim myAluno As Domain.DAL.Formando = FormandoFactory.GetById(myFormando.idFormando)
                     If ApplicationHelper.GetFromApplication.TemInovarContabilidade Then  'GestCont
                         Dim myAno As Integer = DataRegisto.Year
-                        Dim classEconomica As String = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Aluno, myProjecto.Pk_Projecto, DataRegisto.Year)
+                        Dim classEconomica As String = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Alimentacao, myProjecto.Pk_Projecto, DataRegisto.Year)
                         Dim ErroNoDocumento As String = sContab.VerificaDadosInvalidos(ContabilidadeDAL.DAL.FSEService.TipoDocumentoFSE.Alimentacao, 0, DataRegisto.Year, row.Cells(dgtVTotal.Name).Value, classEconomica, DataRegisto, idFolio)
                         If Not ErroNoDocumento = "" Then
                             MyMsg.W(ErroNoDocumento)
@@ -422,7 +422,7 @@ Public Class J_CriaDocumentoTurmaAlimentacao
         ' In-kind meals post a single accounting document for the summed total.
         If GuardaContab And ApplicationHelper.GetFromApplication.TemInovarContabilidade Then
             Dim myAno As Integer = DataRegisto.Year
-            Dim classEconomica As String = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Aluno, myProjecto.Pk_Projecto, DataRegisto.Year)
+            Dim classEconomica As String = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Alimentacao, myProjecto.Pk_Projecto, DataRegisto.Year)
             Dim ErroNoDocumento As String = sContab.VerificaDadosInvalidos(ContabilidadeDAL.DAL.FSEService.TipoDocumentoFSE.Alimentacao, 0, DataRegisto.Year, myTotalValor, classEconomica, DataRegisto, idFolio)
             If Not ErroNoDocumento = "" Then
                 MyMsg.W(ErroNoDocumento)

@@ -263,7 +263,7 @@ Public Class J_CriaDocumentoTurmaAlojamento
         Dim GE As ContabilidadeDAL.DALDTOs.DTOEncargo = Nothing
         If GuardaGestContEsc AndAlso ApplicationHelper.GetFromApplication.TemInovarContabilidade Then
             Dim ClassificacaoEconomica As String
-            ClassificacaoEconomica = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.AlojamentoEspecie, myProjecto.Pk_Projecto, DataRegisto.Year)
+            ClassificacaoEconomica = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Alojamento, myProjecto.Pk_Projecto, DataRegisto.Year)
 
             Dim Ano As Integer = DataRegisto.Year
             Dim mensagem = sContab.VerificaDadosInvalidos(FSEService.TipoDocumentoFSE.Alojamento_Especie, 0, DataRegisto.Year, valorTotal, ClassificacaoEconomica, DataRegisto, idFolio)

@@ -104,7 +104,7 @@ Public Class J_CriaDocumentoTurmaTransportes
 
     Private Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
         'Se não tiver classificação economica, tem que colocar para poder guardar
-        If ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Transporte, myProjecto.Pk_Projecto, myDataInicio.Year) = "" Then
+        If ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Transportes, myProjecto.Pk_Projecto, myDataInicio.Year) = "" Then
             ' The economic classification is checked for the start date's year; with none set,
             ' nothing is saved.
             MyMsg.W("Para poder adicionar um documento de tansportes, tem que introduzir a classificação ecónomica na estrutura de custos do projecto.")
@@ -193,11 +193,11 @@ Public Class J_CriaDocumentoTurmaTransportes
                 Dim DataFactura As DateTime
                 Dim ID As Integer
 
-                Dim myClassificacaoEconomica As String = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Transporte, myProjecto.Pk_Projecto, DataRegisto.Year)
+                Dim myClassificacaoEconomica As String = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Transportes, myProjecto.Pk_Projecto, DataRegisto.Year)
 
                 If GuardaNoGestContEsc Then
 
-                    Dim dadosFormando As Formando = FormandoFactory.GetById(dados.idFormando)
+                    Dim dadosFormando As Domain.DAL.Formando = FormandoFactory.GetById(dados.idFormando)
 
                     If ApplicationHelper.GetFromApplication.TemInovarContabilidade Then
 

@@ -144,7 +144,7 @@ Public Class J_CriaDocumentoTurmaTransportesEspecie
     End Sub
 
     Private Sub DGTransportes_CellValueChanged(ByVal sender As Object, ByVal e As Gizmox.WebGUI.Forms.DataGridViewCellEventArgs) Handles DGTransportes.CellValueChanged
-        If Extensions.UI.DataGrids.SkipCellClick(DGTransportes, e) Then Exit Sub
+        If MilaLia.Core.Web.Extensions.UI.DataGrids.SkipCellClick(DGTransportes, e) Then Exit Sub
 
         ' Setting the cell to 0 fires this handler again. The second time the value is numeric, so
         ' there is no second warning.

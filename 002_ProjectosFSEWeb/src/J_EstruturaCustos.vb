@@ -97,7 +97,7 @@ Partial Public Class J_EstruturaCustos
 
             ''Caso a rubrica não exista será criada uma nova ResumoMontantesRubrica .
             ''Caso contrário será actualizada a info da RubricaResumMontante a que corresponde.
-            Dim ResumoMontanteRubrica As New ResumoMontantesRubrica(RubView.Pk_RubricaNoProjecto) With {
+            Dim ResumoMontanteRubrica As New DAL.ResumoMontantesRubrica(RubView.Pk_RubricaNoProjecto) With {
                 .Fk_Projecto = pkProjecto,  ''Se for edição ou novo projecto.
                 .Fk_RubricaEstruturaCustos = RubView.Pk_Rubrica,
                 .FSE = FSE,

@@ -110,7 +110,7 @@ Public Class J_Formador
             Dim mustLog = UserSession.GetFromSession().IDUtilizadorPrograma <> 0
 
             Dim log = New MembershipRolesProfiles.RGPD.RGPD_LOG_Entidade(_formador.Nome, _formador.NIF, "", "", "", _formador.NumeroDocumentoIdentificacao, 10, "", "", 10)
-            Dim logParameters As MembershipRolesProfiles.RGPD.RGPD_Log = RGPD_Helper.BuildLog(UserSession.GetFromSession().NomeUtilizador, UserSession.GetFromSession().NomeTipoUtilizadorPrograma, UserSession.GetFromSession().IDUtilizadorPrograma, Extensions.UI.General.GetCallerIP(Me), "JanelaFormador", log)
+            Dim logParameters As MembershipRolesProfiles.RGPD.RGPD_Log = RGPD_Helper.BuildLog(UserSession.GetFromSession().NomeUtilizador, UserSession.GetFromSession().NomeTipoUtilizadorPrograma, UserSession.GetFromSession().IDUtilizadorPrograma, MilaLia.Core.Web.Extensions.UI.General.GetCallerIP(Me), "JanelaFormador", log)
 
             _rgpdService.HideContent(
                 mustLog,

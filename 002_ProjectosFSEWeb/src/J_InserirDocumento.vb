@@ -204,10 +204,10 @@ Public Class J_InserirDocumento
     ''' </summary>
     Private Sub FillComboSubRubrica()
 
-        Dim LinhasProjecto = DB.Select().From(ResumoMontantesRubrica.Schema).Where(ResumoMontantesRubrica.Columns.Fk_Projecto).IsEqualTo(myProjecto.Pk_Projecto).And(ResumoMontantesRubrica.Columns.EmUso).IsEqualTo(True).ExecuteAsCollection(Of ResumoMontantesRubricaCollection)()
+        Dim LinhasProjecto = DB.Select().From(DAL.ResumoMontantesRubrica.Schema).Where(DAL.ResumoMontantesRubrica.Columns.Fk_Projecto).IsEqualTo(myProjecto.Pk_Projecto).And(DAL.ResumoMontantesRubrica.Columns.EmUso).IsEqualTo(True).ExecuteAsCollection(Of ResumoMontantesRubricaCollection)()
 
         ' Distinct ids, so a heading that appears on several summary lines is listed once.
-        Dim idRubricas = MilaLia.Core.Extensions.Collections.Lists.Distinct(Of ResumoMontantesRubrica, Integer)(LinhasProjecto, ResumoMontantesRubrica.Columns.Fk_RubricaEstruturaCustos)
+        Dim idRubricas = MilaLia.Core.Extensions.Collections.Lists.Distinct(Of DAL.ResumoMontantesRubrica, Integer)(LinhasProjecto, DAL.ResumoMontantesRubrica.Columns.Fk_RubricaEstruturaCustos)
 
         Dim listaSubRubricas = DB.Select().From(RubricaEstruturaCustos.Schema).Where(RubricaEstruturaCustos.Columns.Pk_RubricaEstruturaCustos).In(idRubricas).ExecuteAsCollection(Of RubricaEstruturaCustosCollection)()
 

@@ -55,11 +55,11 @@ Public Class J_InserirDocumentoMulti
 
 
         'buscar as subrubricas disponíveis'
-        Dim LstSubRubricas = DB.Select().From(ResumoMontantesRubrica.Schema).Where(ResumoMontantesRubrica.Columns.Fk_Projecto).IsEqualTo(myProjecto.Pk_Projecto).And(ResumoMontantesRubrica.Columns.EmUso).IsEqualTo(True).ExecuteAsCollection(Of ResumoMontantesRubricaCollection)()
+        Dim LstSubRubricas = DB.Select().From(DAL.ResumoMontantesRubrica.Schema).Where(DAL.ResumoMontantesRubrica.Columns.Fk_Projecto).IsEqualTo(myProjecto.Pk_Projecto).And(DAL.ResumoMontantesRubrica.Columns.EmUso).IsEqualTo(True).ExecuteAsCollection(Of ResumoMontantesRubricaCollection)()
 
         ' Several summary rows can share a sub-heading, so ids are de-duplicated before the
         ' lookup.
-        Dim LstIdSubRubricas = Lists.Distinct(Of ResumoMontantesRubrica, Integer)(LstSubRubricas, ResumoMontantesRubrica.Columns.Fk_RubricaEstruturaCustos)
+        Dim LstIdSubRubricas = Lists.Distinct(Of DAL.ResumoMontantesRubrica, Integer)(LstSubRubricas, DAL.ResumoMontantesRubrica.Columns.Fk_RubricaEstruturaCustos)
 
         Dim subrubricas As RubricaEstruturaCustosCollection = DB.Select().From(RubricaEstruturaCustos.Schema).Where(RubricaEstruturaCustos.Columns.Pk_RubricaEstruturaCustos).In(LstIdSubRubricas).ExecuteAsCollection(Of RubricaEstruturaCustosCollection)()
         Dim dt As New DataTable()

@@ -296,11 +296,11 @@ IHandle(Of Message.DocumentoImputacaoSaved)
     ''' </summary>
     Private Sub PreencheMenuTotaisMEFF()
         Dim resumo As New DataGridViewTextBoxColumn
-        Dim result As ResumoMontantesRubricaCollection = DB.Select.From(ResumoMontantesRubrica.Schema).Where(ResumoMontantesRubrica.Columns.EmUso).IsNotEqualTo(0).And(ResumoMontantesRubrica.Columns.FSE).IsEqualTo(0).And(ResumoMontantesRubrica.Columns.Fk_Projecto).IsEqualTo(SessionData.ProjectoActivo.Pk_Projecto).ExecuteAsCollection(Of ResumoMontantesRubricaCollection)()
-        Dim resultFSE As ResumoMontantesRubricaCollection = DB.Select.From(ResumoMontantesRubrica.Schema).Where(ResumoMontantesRubrica.Columns.FSE).IsNotEqualTo(0).And(ResumoMontantesRubrica.Columns.Fk_Projecto).IsEqualTo(SessionData.ProjectoActivo.Pk_Projecto).ExecuteAsCollection(Of ResumoMontantesRubricaCollection)()
+        Dim result As ResumoMontantesRubricaCollection = DB.Select.From(DAL.ResumoMontantesRubrica.Schema).Where(DAL.ResumoMontantesRubrica.Columns.EmUso).IsNotEqualTo(0).And(DAL.ResumoMontantesRubrica.Columns.FSE).IsEqualTo(0).And(DAL.ResumoMontantesRubrica.Columns.Fk_Projecto).IsEqualTo(SessionData.ProjectoActivo.Pk_Projecto).ExecuteAsCollection(Of ResumoMontantesRubricaCollection)()
+        Dim resultFSE As ResumoMontantesRubricaCollection = DB.Select.From(DAL.ResumoMontantesRubrica.Schema).Where(DAL.ResumoMontantesRubrica.Columns.FSE).IsNotEqualTo(0).And(DAL.ResumoMontantesRubrica.Columns.Fk_Projecto).IsEqualTo(SessionData.ProjectoActivo.Pk_Projecto).ExecuteAsCollection(Of ResumoMontantesRubricaCollection)()
 
-        MilaLia.Core.Extensions.Collections.Lists.Distinct(Of ResumoMontantesRubrica, Integer)(result, ResumoMontantesRubrica.Columns.Pk_ResumoMontantesRubrica)
-        MilaLia.Core.Extensions.Collections.Lists.Distinct(Of ResumoMontantesRubrica, Integer)(resultFSE, ResumoMontantesRubrica.Columns.Pk_ResumoMontantesRubrica)
+        MilaLia.Core.Extensions.Collections.Lists.Distinct(Of DAL.ResumoMontantesRubrica, Integer)(result, DAL.ResumoMontantesRubrica.Columns.Pk_ResumoMontantesRubrica)
+        MilaLia.Core.Extensions.Collections.Lists.Distinct(Of DAL.ResumoMontantesRubrica, Integer)(resultFSE, DAL.ResumoMontantesRubrica.Columns.Pk_ResumoMontantesRubrica)
 
         For Each col As DataGridViewColumn In DGMontantesMeff.Columns
             ' The column is matched by header text against the combo's display text, so if two

@@ -76,7 +76,7 @@ Public Class MenuFormandos
         CamposAlteradosList.Add("ASE")
         CamposAlteradosList.Add("NIB")
 
-        Dim objRGPD_LOG As New RGPD_Log(Extensions.UI.General.GetCallerIP(Me), Now, "InovarFSE", "ListaFormandos", EntidadeList, outUtilizador, CamposAlteradosList)
+        Dim objRGPD_LOG As New RGPD_Log(MilaLia.Core.Web.Extensions.UI.General.GetCallerIP(Me), Now, "InovarFSE", "ListaFormandos", EntidadeList, outUtilizador, CamposAlteradosList)
         Dim UI_Logger As RGPD_Logger = New RGPD_Logger(SQL.GetConnectionString([Shared].BdItem.ProfissionalApl))
         UI_Logger.SaveLog(objRGPD_LOG)
     End Sub

@@ -103,7 +103,7 @@ Public Class MontantesMEFF
 
         If dgtValorMEFF.CurrentRow Is Nothing Then Exit Sub
 
-        Dim mrc As MontantesRecebidos = dgtValorMEFF.CurrentRow.Tag
+        Dim mrc As DAL.MontantesRecebidos = dgtValorMEFF.CurrentRow.Tag
         Dim frm As New J_InserirMontanteRecebido With {.MontanteRecebido = mrc}
         frm.PopulateForm(_Projecto)
         AddHandler frm.Disposed, Sub()

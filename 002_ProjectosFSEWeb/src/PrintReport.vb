@@ -63,7 +63,7 @@ Public Class PrintReport
         'não sei que raio de formando é este!!!!
         Dim accao = New FormandosServices().GetAccaoDoFormando(idFormando, SessionData.ProjectoActivo.Pk_Projecto)
         Dim ffa = DB.Select().From(FormandoEmAccao.Schema).Where(FormandoEmAccao.Columns.Fk_Accao).IsEqualTo(accao.Pk_Accao).And(FormandoEmAccao.Columns.Fk_Formando).IsEqualTo(formando.Id).ExecuteSingle(Of FormandoEmAccao)()
-        Dim ia = New GalmelioDal.DALIDENT.IdentAluno(GalmelioDal.DALIDENT.IdentAluno.Columns.Pk_IdentAluno, formando.Fk_Aluno)
+        Dim ia = New InovarDal.DALIDENT.IdentAluno(InovarDal.DALIDENT.IdentAluno.Columns.Pk_IdentAluno, formando.Fk_Aluno)
         Dim rubrica = New RubricaEstruturaCustos(doc.Fk_SubRubrica)
 
         Dim rpt = New Relatorios.FSE.DespesaPorAluno.Dados()
@@ -295,7 +295,7 @@ Public Class PrintReport
         'não sei que raio de formando é este!!!!
         Dim accao = New FormandosServices().GetAccaoDoFormando(idFormando, SessionData.ProjectoActivo.Pk_Projecto)
         Dim ffa = DB.Select().From(FormandoEmAccao.Schema).Where(FormandoEmAccao.Columns.Fk_Accao).IsEqualTo(accao.Pk_Accao).And(FormandoEmAccao.Columns.Fk_Formando).IsEqualTo(formando.Id).ExecuteSingle(Of FormandoEmAccao)()
-        Dim ia = New GalmelioDal.DALIDENT.IdentAluno(GalmelioDal.DALIDENT.IdentAluno.Columns.Pk_IdentAluno, formando.Fk_Aluno)
+        Dim ia = New InovarDal.DALIDENT.IdentAluno(InovarDal.DALIDENT.IdentAluno.Columns.Pk_IdentAluno, formando.Fk_Aluno)
         Dim rubrica = New RubricaEstruturaCustos(doc.Fk_SubRubrica)
 
         Dim rpt = New Relatorios.FSE.DespesaPorAluno.Dados()
