@@ -36,8 +36,8 @@ Public Class DadosFormandoView
     ''' Only the key is passed on to the data object. Changes made to any other property of this
     ''' view are not carried over by this method.
     ''' </summary>
-    Public Function MapToDal() As DAL.Formando
-        Return New DAL.Formando(_Pk_Formando)
+    Public Function MapToDal() As Domain.DAL.Formando
+        Return Domain.Factorys.FormandoFactory.GetById(_Pk_Formando)
     End Function
 
     Public Property Pk_Formando As Integer
