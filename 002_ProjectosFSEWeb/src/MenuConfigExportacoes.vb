@@ -13,19 +13,19 @@ Public Class MenuConfigExportacoes
         Case DAL.ConfigExportacoesService.Campos.Agregado
           ckbAgregado.Checked = c.Substituir
           txtAgregado.Text = c.Valor
-        Case DAL.ConfigExportacoesService.Campos.Desempregadas
+        Case DAL.ConfigExportacoesService.Campos.Desempregada
           ckbDesempregadas.Checked = c.Substituir
           txtDesempregadas.Text = c.Valor
-        Case DAL.ConfigExportacoesService.Campos.Dependentes
+        Case DAL.ConfigExportacoesService.Campos.Dependente
           ckbDependentes.Checked = c.Substituir
           txtDependentes.Text = c.Valor
-        Case DAL.ConfigExportacoesService.Campos.DataFim
+        Case DAL.ConfigExportacoesService.Campos.DataFimCicloEducativo
           ckbDataFim.Checked = c.Substituir
           txtFim.Text = c.Valor
-        Case DAL.ConfigExportacoesService.Campos.DataInicio
+        Case DAL.ConfigExportacoesService.Campos.DataInicioCicloEducativo
           ckbDataInicio.Checked = c.Substituir
           txtInicio.Text = c.Valor
-        Case DAL.ConfigExportacoesService.Campos.PessoasInativas
+        Case DAL.ConfigExportacoesService.Campos.PessoasInativasAgregado
           ckbPessoasInativas.Checked = c.Substituir
           txtPessoasInativas.Text = c.Valor
       End Select
@@ -50,48 +50,48 @@ Public Class MenuConfigExportacoes
     ' here.
     gravarAgregado.Valor = txtAgregado.Text
 
-    Dim gravarDesempregadas As DAL.ConfigExportacoesService.Config = configs.FirstOrDefault(Function(x) x.Campo = DAL.ConfigExportacoesService.Campos.Desempregadas)
+    Dim gravarDesempregadas As DAL.ConfigExportacoesService.Config = configs.FirstOrDefault(Function(x) x.Campo = DAL.ConfigExportacoesService.Campos.Desempregada)
     If gravarDesempregadas Is Nothing Then
       gravarDesempregadas = New DAL.ConfigExportacoesService.Config
       configs.Add(gravarDesempregadas)
     End If
-    gravarDesempregadas.Campo = DAL.ConfigExportacoesService.Campos.Desempregadas
+    gravarDesempregadas.Campo = DAL.ConfigExportacoesService.Campos.Desempregada
     gravarDesempregadas.Substituir = ckbDesempregadas.Checked
     gravarDesempregadas.Valor = txtDesempregadas.Text
 
-    Dim gravarDependentes As DAL.ConfigExportacoesService.Config = configs.FirstOrDefault(Function(x) x.Campo = DAL.ConfigExportacoesService.Campos.Dependentes)
+    Dim gravarDependentes As DAL.ConfigExportacoesService.Config = configs.FirstOrDefault(Function(x) x.Campo = DAL.ConfigExportacoesService.Campos.Dependente)
     If gravarDependentes Is Nothing Then
       gravarDependentes = New DAL.ConfigExportacoesService.Config
       configs.Add(gravarDependentes)
     End If
-    gravarDependentes.Campo = DAL.ConfigExportacoesService.Campos.Dependentes
+    gravarDependentes.Campo = DAL.ConfigExportacoesService.Campos.Dependente
     gravarDependentes.Substituir = ckbDependentes.Checked
     gravarDependentes.Valor = txtDependentes.Text
 
-    Dim gravarDataFim As DAL.ConfigExportacoesService.Config = configs.FirstOrDefault(Function(x) x.Campo = DAL.ConfigExportacoesService.Campos.DataFim)
+    Dim gravarDataFim As DAL.ConfigExportacoesService.Config = configs.FirstOrDefault(Function(x) x.Campo = DAL.ConfigExportacoesService.Campos.DataFimCicloEducativo)
     If gravarDataFim Is Nothing Then
       gravarDataFim = New DAL.ConfigExportacoesService.Config
       configs.Add(gravarDataFim)
     End If
-    gravarDataFim.Campo = DAL.ConfigExportacoesService.Campos.DataFim
+    gravarDataFim.Campo = DAL.ConfigExportacoesService.Campos.DataFimCicloEducativo
     gravarDataFim.Substituir = ckbDataFim.Checked
     gravarDataFim.Valor = txtFim.Text
 
-    Dim gravarDataInicio As DAL.ConfigExportacoesService.Config = configs.FirstOrDefault(Function(x) x.Campo = DAL.ConfigExportacoesService.Campos.DataInicio)
+    Dim gravarDataInicio As DAL.ConfigExportacoesService.Config = configs.FirstOrDefault(Function(x) x.Campo = DAL.ConfigExportacoesService.Campos.DataInicioCicloEducativo)
     If gravarDataInicio Is Nothing Then
       gravarDataInicio = New DAL.ConfigExportacoesService.Config
       configs.Add(gravarDataInicio)
     End If
-    gravarDataInicio.Campo = DAL.ConfigExportacoesService.Campos.DataInicio
+    gravarDataInicio.Campo = DAL.ConfigExportacoesService.Campos.DataInicioCicloEducativo
     gravarDataInicio.Substituir = ckbDataInicio.Checked
     gravarDataInicio.Valor = txtInicio.Text
 
-    Dim gravarPessoasInatias As DAL.ConfigExportacoesService.Config = configs.FirstOrDefault(Function(x) x.Campo = DAL.ConfigExportacoesService.Campos.PessoasInativas)
+    Dim gravarPessoasInatias As DAL.ConfigExportacoesService.Config = configs.FirstOrDefault(Function(x) x.Campo = DAL.ConfigExportacoesService.Campos.PessoasInativasAgregado)
     If gravarPessoasInatias Is Nothing Then
       gravarPessoasInatias = New DAL.ConfigExportacoesService.Config
       configs.Add(gravarPessoasInatias)
     End If
-    gravarPessoasInatias.Campo = DAL.ConfigExportacoesService.Campos.PessoasInativas
+    gravarPessoasInatias.Campo = DAL.ConfigExportacoesService.Campos.PessoasInativasAgregado
     gravarPessoasInatias.Substituir = ckbPessoasInativas.Checked
     gravarPessoasInatias.Valor = txtPessoasInativas.Text
 
