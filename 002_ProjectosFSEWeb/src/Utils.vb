@@ -119,4 +119,45 @@ Public Module Utils
         msgBox.ShowDialog()
     End Sub
 
+    ''' <summary>
+    ''' The rule of a text box that takes a positive number with up to two decimals.
+    ''' </summary>
+    Public Function PositiveDecimal() As Text.RegularExpressions.Regex
+        Return UtilService.PositiveDecimal()
+    End Function
+
+    ''' <summary>
+    ''' The rule of a text box that takes a whole positive number.
+    ''' </summary>
+    Public Function PositiveInteger() As Text.RegularExpressions.Regex
+        Return New Text.RegularExpressions.Regex("^\d+$")
+    End Function
+
+    ''' <summary>
+    ''' As PositiveInteger, but the box may also stay empty.
+    ''' </summary>
+    Public Function PositiveIntegerComVazios() As Text.RegularExpressions.Regex
+        Return New Text.RegularExpressions.Regex("^\d*$")
+    End Function
+
+    ''' <summary>
+    ''' One PDF with the pages of every PDF of the list, in the list's order.
+    ''' </summary>
+    Public Function JuntarVariosPDFsNumSo(ByVal controlo As Object, ByVal pdfs As List(Of Stream)) As Byte()
+        Using documento As New PdfSharpCore.Pdf.PdfDocument()
+            For Each pdf As Stream In pdfs
+                pdf.Position = 0
+                Using origem As PdfSharpCore.Pdf.PdfDocument = PdfSharpCore.Pdf.IO.PdfReader.Open(pdf, PdfSharpCore.Pdf.IO.PdfDocumentOpenMode.Import)
+                    For Each pagina As PdfSharpCore.Pdf.PdfPage In origem.Pages
+                        documento.AddPage(pagina)
+                    Next
+                End Using
+            Next
+            Using saida As New MemoryStream()
+                documento.Save(saida, False)
+                Return saida.ToArray()
+            End Using
+        End Using
+    End Function
+
 End Module
