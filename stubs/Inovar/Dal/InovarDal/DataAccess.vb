@@ -47,10 +47,23 @@ Namespace InovarDal
                         cmd.Parameters.Add(p)
                     Next
                     Dim ds As New DataSet()
+                    Dim dt As DataTable = ds.Tables.Add()
                     Using rd As DbDataReader = cmd.ExecuteReader()
-                        Dim dt As New DataTable()
-                        dt.Load(rd)
-                        ds.Tables.Add(dt)
+                        ' Columns as the reader gives them (a repeated name gets a number, as a data
+                        ' adapter does), without the key constraints a join's rows would break.
+                        For i As Integer = 0 To rd.FieldCount - 1
+                            Dim nome As String = rd.GetName(i), n As Integer = 1
+                            While dt.Columns.Contains(nome)
+                                nome = rd.GetName(i) & n
+                                n += 1
+                            End While
+                            dt.Columns.Add(nome, rd.GetFieldType(i))
+                        Next
+                        Dim valoresLinha(rd.FieldCount - 1) As Object
+                        While rd.Read()
+                            rd.GetValues(valoresLinha)
+                            dt.Rows.Add(valoresLinha)
+                        End While
                     End Using
                     Return ds
                 End Using
