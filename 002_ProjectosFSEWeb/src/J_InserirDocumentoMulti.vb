@@ -302,7 +302,7 @@ Public Class J_InserirDocumentoMulti
                                                             NIF_Fornecedor,
                                                             DtoF.NIB_Fornecedor,
                                                             Encargo.Classificacao_Economica,
-                                                            Encargo.Data_Fatura
+                                                            Encargo.Data_Fatura, 0
                                                                  )
                 Preenche(myDTODocumentosRDF)
 
