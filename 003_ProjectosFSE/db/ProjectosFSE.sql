@@ -811,6 +811,8 @@ INSERT INTO Configuracao (Pk_Configuracao, TemProfissional, TemGestRecContEsc, T
   NumeroPessoasInativasAgregado) VALUES
   (1, 0, 0, 0, 0, 0, 0, 0, 0, 0, 1, 0);
 
--- The schema is at the last version of the updates.
+-- The schema is at the last version of the updates, for the school key (1) and the application key
+-- (7) that the version display asks with.
 INSERT INTO D_Versao (FK_Escola, Versao, CreatedOn, CreatedBy, ModifiedOn, ModifiedBy) VALUES
-  (1, '2016.023', '2023-10-23 10:00:00', '', '2023-10-23 10:00:00', '');
+  (1, '2016.023', '2023-10-23 10:00:00', '', '2023-10-23 10:00:00', ''),
+  (7, '2016.023', '2023-10-23 10:00:00', '', '2023-10-23 10:00:00', '');
