@@ -364,12 +364,7 @@ Partial Public Class ActualizacoesService
     End Function
 
     Public Function GetDataSet(ByVal connectionString As String, ByVal query As String) As DataSet
-        Dim dataSet As New DataSet
-        Dim dataAdapter As New SqlDataAdapter(query, connectionString)
-        ' Fill opens and closes the connection itself.
-        dataAdapter.Fill(dataSet)
-
-        Return dataSet
+        Return UtilService.GetDataSet(connectionString, query)
     End Function
 
     Public Function VerificaExisteTabela(nomeTabela As String) As Boolean
