@@ -5,11 +5,11 @@ Imports MilaLia.Core.Extensions.Data
 Imports MilaLia.Web
 Imports System.IO
 Imports ProjectosFSE.DAL
-Imports GalmelioProfissionalDAL.DAL
-Imports GalmelioProfissionalDAL.Shared
-Imports GalmelioDal.DALIDENT
-Imports GalmelioDal.DALMISI
-Imports GalmelioDal.Enums
+Imports InovarProfissionalDAL.DAL
+Imports InovarProfissionalDAL.Shared
+Imports InovarDal.DALIDENT
+Imports InovarDal.DALMISI
+Imports InovarDal.Enums
 
 Public Class ExecucaoFisica
 
@@ -140,7 +140,7 @@ And Financiado <> 0"
 
         ' The school and the configuration are always read from the record with key 1.
         Dim esc As New Escola(1)
-        Dim configuracao As New Configuracao(1)
+        Dim configuracao As New InovarProfissionalDAL.DAL.Configuracao(1)
 
         Dim localidade As T_Codigos_Postai = New T_Codigos_Postai(esc.Fk_CodigoPostal)
         Dim strLocalidade As String = localidade.Codigo & " - " & localidade.CP3

@@ -89,7 +89,7 @@ Public Class ListaCursos
                   .StartIndex = dgtScroll.Index
                   })
 
-        DGListaCursos.Extend(headers)
+        DataGridViewExtenderizer.Extend(DGListaCursos, headers)
 
     End Sub
 

@@ -57,7 +57,7 @@ Public Class MontantesRecebidos
         ' figure. For example, 1234.567 becomes 1234.57. Format follows the current culture,
         ' unlike the grid's pt-PT N2 column.
         Dim TotalMontantesR As Double = Math.Round(totalR, 2)
-        Reporting_Total_Recebido = Format(TotalMontantesR, "0.00")
+        ReportingHelper.Reporting_Total_Recebido = Format(TotalMontantesR, "0.00")
 
         txttotal.Text = Format(TotalMontantesR, "0.00")
         RaiseEvent PassaValorTotal(TotalMontantesR)

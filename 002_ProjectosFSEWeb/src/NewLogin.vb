@@ -45,7 +45,7 @@ Public Class NewLogin
     End Sub
 
     Private Sub cmdOK_Click(sender As Object, e As EventArgs) Handles cmdOK.Click
-        Call New LogInManager(txtLogin.Text, Sub() TryLogin(txtLogin.Text, txtSenha.Text))
+        Dim gestorEntrada As New LogInManager(txtLogin.Text, Sub() TryLogin(txtLogin.Text, txtSenha.Text))
     End Sub
 
     Private Function ValidUser(userName As String, password As String) As Boolean
