@@ -30,9 +30,9 @@ Namespace DAL
 
         End Function
 
-        Public Function GetListaFornecedorDosDocumentos(listaDocumentos As List(Of Documento), nomeEscola As String) As Dictionary(Of Integer, Tuple(Of String, String, String))
+        Public Function GetListaFornecedorDosDocumentos(listaDocumentos As List(Of Documento), nomeEscola As String) As Dictionary(Of Integer, Tuple(Of String, String, String, Integer))
 
-            Dim vardic = New Dictionary(Of Integer, Tuple(Of String, String, String))()
+            Dim vardic = New Dictionary(Of Integer, Tuple(Of String, String, String, Integer))()
             Dim listaFornecedores = New FornecedorCollection().Load.GetList()
 
             For Each vrItem In listaDocumentos
@@ -44,6 +44,7 @@ Namespace DAL
                 ' Only a trainee's nationality replaces this default; every other payee keeps
                 ' Portugal.
                 Dim Nacionalidade As String = "Portugal"
+                Dim IdAluno As Integer = 0
 
                 ' With no supplier key, the payee is looked for in this order: trainee, trainer by
                 ' imputation, occasional trainer, contracted trainer; each later step overwrites
@@ -55,6 +56,7 @@ Namespace DAL
                     Dim vrFf = (New DocumentosFormandoServices).GetFormandoDoDocumento(vrItem.Pk_Documento)
                     Nom_Fornecedor = vrFf.Nome
                     NIF_Fornecedor = vrFf.NIF
+                    IdAluno = vrFf.Fk_Aluno.GetValueOrDefault()
                     If vrFf.Fk_Nacionalidade > 0 Then Nacionalidade = New Nacionalidade(vrFf.Fk_Nacionalidade).Designacao
 
                     If vrFf.Id = 0 Then
@@ -102,8 +104,8 @@ Namespace DAL
                 End If
 
                 ' Indexer assignment lets a repeated document key replace the earlier entry. The
-                ' tuple holds name, NIF and nationality.
-                vardic(vrItem.Pk_Documento) = Tuple.Create(Nom_Fornecedor, NIF_Fornecedor, Nacionalidade)
+                ' tuple holds name, NIF, nationality and the trainee's student key (0 for any other payee).
+                vardic(vrItem.Pk_Documento) = Tuple.Create(Nom_Fornecedor, NIF_Fornecedor, Nacionalidade, IdAluno)
 
             Next
             Return vardic

@@ -9,7 +9,7 @@ Public Class DadosFormandoAccao
     Public Property idFormando As Integer
     Public Property Situacao As String
     Public Property NomeFormando As String
-    Public Property NumeroProcesso As String
+    Public Property NumeroProcesso As Integer
     Public Property ID_SitucaoMatricula As Integer
     Public Property HorasSalaAno1 As Double
     Public Property HorasFctAno1 As Double
@@ -57,7 +57,7 @@ Public Class DadosFormandoAccao
         Me.DiasFctAno3 = diasFctAno3
         Me.HorasTotal = horasTotal
         Me.DiasTotal = diasTotal
-        Me.NumeroProcesso = CStr(numeroProcesso)
+        Me.NumeroProcesso = numeroProcesso
         Me.ID_SitucaoMatricula = idSituacaoMatricula
         Me.HorasSalaAno4 = horasSalaAno4
         Me.HorasFctAno4 = horasFctAno4
