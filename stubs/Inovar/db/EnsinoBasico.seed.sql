@@ -1,5 +1,6 @@
 -- Sample data of the school-management suite stand-in's EnsinoBasico database: one school, a vocational,
--- a CEF and an adult-education (EFA) class, their students, teachers and figures.
+-- a CEF and an adult-education (EFA) class, their students, teachers and figures. Dates follow the
+-- day the database is created: the current school year (from September) and calendar year.
 
 INSERT INTO C_Curso (Pk_Curso, Nome, Fk_NivelEnsino) VALUES
   (1, 'CEF Tipo 2 - Operador de Informática', 14);
@@ -13,7 +14,7 @@ INSERT INTO C_Disciplina (Pk_Disciplina, Nome) VALUES
   (3, 'Instalação e Manutenção de Equipamentos');
 
 INSERT INTO M_Turma (Pk_Turma, AnoLectivo, Designacao, Fk_Ano) VALUES
-  (1, 2024, 'CEF 9.º A', 18);
+  (1, CAST(strftime('%Y', date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months')) AS INTEGER), 'CEF 9.º A', 18);
 
 INSERT INTO M_OfertaCurricular (Pk_OfertaCurricular, Fk_Turma, Fk_MatrizCurricular, Fk_Disciplina) VALUES
   (1, 1, 1, 1),
@@ -31,61 +32,61 @@ INSERT INTO M_OfertaProfessor (Pk_OfertaProfessor, Fk_OfertaTurno, Fk_Professor)
   (3, 3, 4);
 
 INSERT INTO M_Matricula (Pk_Matricula, Fk_Turma, Fk_Aluno, Fk_SituacaoDaMatricula, DataMatricula, DataSituacaoDaMatricula, EscalaoAse, EscalaoAbonoFamilia) VALUES
-  (1, 1, 7, 1, '2024-09-02 00:00:00', '2024-09-02 00:00:00', 2, 2),
-  (2, 1, 8, 1, '2024-09-02 00:00:00', '2024-09-02 00:00:00', 0, 3),
-  (3, 1, 9, 1, '2024-09-02 00:00:00', '2024-09-02 00:00:00', 1, 1);
+  (1, 1, 7, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), 2, 2),
+  (2, 1, 8, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), 0, 3),
+  (3, 1, 9, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), 1, 1);
 
 INSERT INTO P_ProfessorSumario (Fk_Professor, Fk_Turma, DataSumario, HoraInicio, HoraFim) VALUES
-  (1, 1, '2024-09-17 00:00:00', '14:00', '14:50'),
-  (1, 1, '2024-09-27 00:00:00', '14:00', '14:50'),
-  (1, 1, '2024-10-07 00:00:00', '14:00', '14:50'),
-  (1, 1, '2024-10-17 00:00:00', '14:00', '14:50'),
-  (1, 1, '2024-11-06 00:00:00', '14:00', '14:50'),
-  (1, 1, '2024-11-26 00:00:00', '14:00', '14:50'),
-  (1, 1, '2024-12-06 00:00:00', '14:00', '14:50'),
-  (1, 1, '2024-12-16 00:00:00', '14:00', '14:50'),
-  (1, 1, '2024-12-26 00:00:00', '14:00', '14:50'),
-  (1, 1, '2025-01-15 00:00:00', '14:00', '14:50'),
-  (1, 1, '2025-02-04 00:00:00', '14:00', '14:50'),
-  (1, 1, '2025-02-14 00:00:00', '14:00', '14:50'),
-  (1, 1, '2025-02-24 00:00:00', '14:00', '14:50'),
-  (1, 1, '2025-03-06 00:00:00', '14:00', '14:50'),
-  (3, 1, '2024-09-17 00:00:00', '14:00', '14:50'),
-  (3, 1, '2024-10-11 00:00:00', '14:00', '14:50'),
-  (3, 1, '2024-10-23 00:00:00', '14:00', '14:50'),
-  (3, 1, '2024-11-04 00:00:00', '14:00', '14:50'),
-  (3, 1, '2024-11-28 00:00:00', '14:00', '14:50'),
-  (3, 1, '2024-12-10 00:00:00', '14:00', '14:50'),
-  (3, 1, '2025-01-03 00:00:00', '14:00', '14:50'),
-  (3, 1, '2025-01-15 00:00:00', '14:00', '14:50'),
-  (3, 1, '2025-01-27 00:00:00', '14:00', '14:50'),
-  (3, 1, '2025-02-20 00:00:00', '14:00', '14:50'),
-  (3, 1, '2025-03-04 00:00:00', '14:00', '14:50'),
-  (3, 1, '2025-03-28 00:00:00', '14:00', '14:50'),
-  (3, 1, '2025-04-09 00:00:00', '14:00', '14:50'),
-  (3, 1, '2025-04-21 00:00:00', '14:00', '14:50'),
-  (4, 1, '2024-09-17 00:00:00', '14:00', '14:50'),
-  (4, 1, '2024-09-30 00:00:00', '14:00', '14:50'),
-  (4, 1, '2024-11-08 00:00:00', '14:00', '14:50'),
-  (4, 1, '2024-11-21 00:00:00', '14:00', '14:50'),
-  (4, 1, '2024-12-04 00:00:00', '14:00', '14:50'),
-  (4, 1, '2024-12-17 00:00:00', '14:00', '14:50'),
-  (4, 1, '2024-12-30 00:00:00', '14:00', '14:50'),
-  (4, 1, '2025-02-07 00:00:00', '14:00', '14:50'),
-  (4, 1, '2025-02-20 00:00:00', '14:00', '14:50'),
-  (4, 1, '2025-03-05 00:00:00', '14:00', '14:50'),
-  (4, 1, '2025-03-18 00:00:00', '14:00', '14:50'),
-  (4, 1, '2025-03-31 00:00:00', '14:00', '14:50'),
-  (4, 1, '2025-05-09 00:00:00', '14:00', '14:50'),
-  (4, 1, '2025-05-22 00:00:00', '14:00', '14:50');
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+16 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+26 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+36 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+46 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+66 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+86 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+96 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+106 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+116 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+136 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+156 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+166 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+176 days'), '14:00', '14:50'),
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+186 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+16 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+40 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+52 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+64 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+88 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+100 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+124 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+136 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+148 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+172 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+184 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+208 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+220 days'), '14:00', '14:50'),
+  (3, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+232 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+16 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+29 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+68 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+81 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+94 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+107 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+120 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+159 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+172 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+185 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+198 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+211 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+250 days'), '14:00', '14:50'),
+  (4, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+263 days'), '14:00', '14:50');
 
 INSERT INTO ConfigTurma (Fk_Turma, UsaSemestres, MinutosTempoLectivo) VALUES
   (1, 0, 45);
 
 INSERT INTO ConfigTurmaPeriodo (Fk_Turma, PeriodoClassico, Inicio, Fim) VALUES
-  (1, 1, '2024-09-12 00:00:00', '2024-12-17 00:00:00'),
-  (1, 2, '2025-01-06 00:00:00', '2025-04-04 00:00:00'),
-  (1, 3, '2025-04-22 00:00:00', '2025-06-27 00:00:00');
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+11 days'), datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+107 days')),
+  (1, 2, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+127 days'), datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+215 days')),
+  (1, 3, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+233 days'), datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+299 days'));
 
 INSERT INTO FSE_AccoesFormandos (Fk_Turma, FK_Aluno, Situacao_Aluno, HorasFCT_SetDez, HorasFCT_JanJul, DiasFCT_SetDez, DiasFCT_JanJul, HorasSala_SetDez, HorasSala_JanJul, DiasSala_SetDez, DiasSala_JanJul, Total_Dias, Total_Horas) VALUES
   (1, 7, 2, 0.0, 0.0, 0.0, 0.0, 380.0, 520.0, 64.0, 98.0, 162.0, 900.0),
@@ -98,46 +99,46 @@ INSERT INTO FSE_AccoesCaracterizacao (Fk_Turma, FK_OfertaCurricular, Valor_TP, A
   (1, 3, 'P', 330.0, 330.0, 110.0, 108.0, 104.0, 48.0, 46.0, 60.0, 58.0, 0, 1);
 
 INSERT INTO SumarioNaoLectivo (NIF, DataSumario) VALUES
-  (201234569, '2024-10-01 00:00:00'),
-  (201234569, '2024-10-15 00:00:00'),
-  (201234569, '2024-10-29 00:00:00'),
-  (201234569, '2024-11-12 00:00:00'),
-  (201234569, '2024-11-26 00:00:00'),
-  (201234569, '2024-12-10 00:00:00'),
-  (201234569, '2024-12-24 00:00:00'),
-  (201234569, '2025-01-07 00:00:00'),
-  (201234569, '2025-01-21 00:00:00'),
-  (201234569, '2025-02-04 00:00:00'),
-  (201234569, '2025-02-18 00:00:00'),
-  (201234569, '2025-03-04 00:00:00'),
-  (201234569, '2025-03-18 00:00:00'),
-  (201234569, '2025-04-01 00:00:00'),
-  (201234569, '2025-04-15 00:00:00'),
-  (201234569, '2025-04-29 00:00:00'),
-  (201234569, '2025-05-13 00:00:00'),
-  (201234569, '2025-05-27 00:00:00'),
-  (203456781, '2024-10-01 00:00:00'),
-  (203456781, '2024-10-15 00:00:00'),
-  (203456781, '2024-10-29 00:00:00'),
-  (203456781, '2024-11-12 00:00:00'),
-  (203456781, '2024-11-26 00:00:00'),
-  (203456781, '2024-12-10 00:00:00'),
-  (203456781, '2024-12-24 00:00:00'),
-  (203456781, '2025-01-07 00:00:00'),
-  (203456781, '2025-01-21 00:00:00'),
-  (203456781, '2025-02-04 00:00:00'),
-  (203456781, '2025-02-18 00:00:00'),
-  (203456781, '2025-03-04 00:00:00'),
-  (203456781, '2025-03-18 00:00:00'),
-  (203456781, '2025-04-01 00:00:00'),
-  (203456781, '2025-04-15 00:00:00'),
-  (203456781, '2025-04-29 00:00:00'),
-  (203456781, '2025-05-13 00:00:00'),
-  (203456781, '2025-05-27 00:00:00');
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+30 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+44 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+58 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+72 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+86 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+100 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+114 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+128 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+142 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+156 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+170 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+184 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+198 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+212 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+226 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+240 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+254 days')),
+  (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+268 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+30 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+44 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+58 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+72 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+86 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+100 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+114 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+128 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+142 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+156 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+170 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+184 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+198 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+212 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+226 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+240 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+254 days')),
+  (203456781, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+268 days'));
 
 INSERT INTO CorrespondenciaNaoLetiva (NIF, Fk_Turma, Data, Horas) VALUES
-  (201234569, 1, '2024-11-20 00:00:00', 1.5),
-  (201234569, 1, '2025-02-19 00:00:00', 1.5);
+  (201234569, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+80 days'), 1.5),
+  (201234569, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+171 days'), 1.5);
 
 INSERT INTO D_Versao (Fk_Escola, Versao) VALUES
   (1, '2024.09');

@@ -1,5 +1,6 @@
 -- Sample data of the school-management suite stand-in's Identificacao database: one school, a vocational,
--- a CEF and an adult-education (EFA) class, their students, teachers and figures.
+-- a CEF and an adult-education (EFA) class, their students, teachers and figures. Dates follow the
+-- day the database is created: the current school year (from September) and calendar year.
 
 INSERT INTO I_IdentAluno (Pk_IdentAluno, NumeroProcesso, Nome, NFiscal, Id_TipoDocIdent, Bi, OutroDocIdent, Nascimento, Sexo, Id_Nacionalidade, Residencia, Id_Codigo_Postal, TELEFONE1, Telemovel, Email, EmailInstitucional, SubsidioNumero, NElementosAgregado, Nib, Iban, Swift_Bic) VALUES
   (1, 1001, 'Ana Beatriz Costa', '245118723', 1, '30000137', '30000137', '2008-03-14 00:00:00', 'F', 1, 'Rua do Souto, 12', 1, '253100011', '910001234', 'aluno1001@mail.example', 'a1001@escola.example', '10000007919', 3, '003500000000000000001', 'PT50003500000000000000097', 'CGDIPTPL'),

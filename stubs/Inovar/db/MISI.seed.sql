@@ -1,5 +1,6 @@
 -- Sample data of the school-management suite stand-in's MISI database: one school, a vocational,
--- a CEF and an adult-education (EFA) class, their students, teachers and figures.
+-- a CEF and an adult-education (EFA) class, their students, teachers and figures. Dates follow the
+-- day the database is created: the current school year (from September) and calendar year.
 
 INSERT INTO T_CODIGOS_POSTAIS (Id, Concelho, Codigo, CP3, Localidade) VALUES
   (1, 'Braga', '4700', '320', 'Braga'),
