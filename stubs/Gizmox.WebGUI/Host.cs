@@ -8,6 +8,8 @@ using System.Configuration;
 using System.IO;
 using System.Linq;
 using System.Web;
+using System.Security.Principal;
+using System.Web.Security;
 using System.Web.SessionState;
 using WF = System.Windows.Forms;
 
@@ -41,6 +43,10 @@ namespace Gizmox.WebGUI.Forms
 
         static void NewSession()
         {
+            // System.Web reads its settings as those of a web application rooted at the program folder; without
+            // this it fails to read any setting while a context is current. The program's .config stays the source.
+            AppDomain.CurrentDomain.SetData(".appVPath", "/");
+            AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory);
             var context = new HttpContext(new HttpRequest("", "http://localhost/", ""), new HttpResponse(TextWriter.Null));
             var state = new HttpSessionStateContainer(Guid.NewGuid().ToString("N"), new SessionStateItemCollection(),
                 new HttpStaticObjectsCollection(), 20, true, HttpCookieMode.UseCookies, SessionStateMode.InProc, false);
@@ -56,11 +62,18 @@ namespace Gizmox.WebGUI.Forms
         }
 
         // Runs after the event that changed the logon state, as the next request would.
-        static void Switch()
+        static void SwitchWhenIdle(object sender, EventArgs e)
         {
+            WF.Application.Idle -= SwitchWhenIdle;
             var old = current;
             if (Session.IsLoggedOn)
+            {
+                // As on the next request: the user is the one of the forms authentication ticket, if one was issued.
+                var cookie = HttpContext.Current.Response.Cookies[FormsAuthentication.FormsCookieName];
+                var ticket = string.IsNullOrEmpty(cookie?.Value) ? null : FormsAuthentication.Decrypt(cookie.Value);
+                if (ticket != null) HttpContext.Current.User = new GenericPrincipal(new FormsIdentity(ticket), new string[0]);
                 current = CreateForm("MainForm");
+            }
             else
             {
                 NewSession();
@@ -83,7 +96,7 @@ namespace Gizmox.WebGUI.Forms
                 {
                     if (value == isLoggedOn) return;
                     isLoggedOn = value;
-                    if (current != null && current.IsHandleCreated) current.BeginInvoke(new Action(Switch));
+                    if (current != null) WF.Application.Idle += SwitchWhenIdle;
                 }
             }
         }
