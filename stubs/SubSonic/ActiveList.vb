@@ -106,4 +106,9 @@ Public MustInherit Class ActiveList(Of ItemType As {ActiveRecord(Of ItemType), N
             Return DirectCast(CObj(Me), ListType)
         End Get
     End Property
+
+    ''' <summary>SubSonic's lists are Collection(Of T)s: the same records, seen through one (not a copy).</summary>
+    Public Shared Widening Operator CType(list As ActiveList(Of ItemType, ListType)) As System.Collections.ObjectModel.Collection(Of ItemType)
+        Return New System.Collections.ObjectModel.Collection(Of ItemType)(list)
+    End Operator
 End Class
