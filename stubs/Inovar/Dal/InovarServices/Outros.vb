@@ -66,11 +66,10 @@ Namespace InovarServices
     Public Class CorrespondenciaAtividadesNaoLetivaService
         ''' <summary>
         ''' Hours of non-teaching activities counted as teaching, per teacher NIF, between the dates
-        ''' and in the given classes, on the database of the application.
+        ''' and in the given classes (CEF classes: the basic-education database).
         ''' </summary>
         Public Function GetTotalTemposAtividadesNaoLetivas(ByVal nifs As List(Of String), ByVal inicio As Date, ByVal fim As Date, ByVal app As AppItem, ByVal turmas As List(Of Integer)) As Dictionary(Of Integer, Double)
-            Dim cs As String = If(app = AppItem.Idt, SubsonicProviderHelpers.Profissional, SubsonicProviderHelpers.Basico)
-            Dim dt As DataTable = Tabela(cs, "SELECT NIF, SUM(Horas) FROM CorrespondenciaNaoLetiva WHERE NIF IN " & BuildIN(InovarProfissionalDAL.DAL.FSEService.NumerosDe(nifs), "") &
+            Dim dt As DataTable = Tabela(SubsonicProviderHelpers.Basico, "SELECT NIF, SUM(Horas) FROM CorrespondenciaNaoLetiva WHERE NIF IN " & BuildIN(InovarProfissionalDAL.DAL.FSEService.NumerosDe(nifs), "") &
                                              " AND Fk_Turma IN " & BuildIN(If(turmas, New List(Of Integer)), "") & " AND Data >= @p0 AND Data <= @p1 GROUP BY NIF",
                                          inicio.Date, fim.Date.AddDays(1).AddSeconds(-1))
             Dim res As New Dictionary(Of Integer, Double)

@@ -29,17 +29,5 @@ Namespace InovarDal.SubSonicHelper.ConnString
             End Get
         End Property
 
-        Friend Shared ReadOnly Property Identificacao As String
-            Get
-                Return DataService.GetInstance("SubSonicProviderIdentificacao").DefaultConnectionString
-            End Get
-        End Property
-
-        Friend Shared ReadOnly Property Imagens As String
-            Get
-                Return DataService.GetInstance("SubSonicProviderImagens").DefaultConnectionString
-            End Get
-        End Property
-
     End Class
 End Namespace
