@@ -61,7 +61,14 @@ namespace Gizmox.WebGUI.Forms
             public int Count => Items.Count();
             public Control this[int index] => Items.ElementAt(index);
             public Control this[string key] => inner[key] as Control;
-            public void Add(Control value) => inner.Add((WF.Control)value);
+            readonly List<WF.Control> added = new List<WF.Control>();
+
+            public void Add(Control value)
+            {
+                inner.Add((WF.Control)value);
+                added.Add((WF.Control)value);
+                DockInAddedOrder();
+            }
             /// <summary>Adds to a table layout cell; the table is laid out later, once the designer code has set it up.</summary>
             public void Add(Control value, int column, int row)
             {
@@ -69,7 +76,29 @@ namespace Gizmox.WebGUI.Forms
                 ((WF.TableLayoutControlCollection)inner).Add((WF.Control)value, column, row);
                 owner.ResumeLayout(false);
             }
-            public void AddRange(Control[] controls) => inner.AddRange(controls.Cast<WF.Control>().ToArray());
+            public void AddRange(Control[] controls)
+            {
+                inner.AddRange(controls.Cast<WF.Control>().ToArray());
+                added.AddRange(controls.Cast<WF.Control>());
+                DockInAddedOrder();
+            }
+
+            // Visual WebGUI docks the children in the order they were added, those that fill last; WinForms docks
+            // from the last child to the first. The docked children swap places among themselves to match
+            // (docked children do not overlap, so the stacking of the others is kept). Tabs and flow or table
+            // layouts keep their order.
+            void DockInAddedOrder()
+            {
+                if (owner is WF.TabControl || owner is WF.FlowLayoutPanel || owner is WF.TableLayoutPanel) return;
+                added.RemoveAll(c => c.Parent != owner);
+                var docked = added.Where(c => c.Dock != WF.DockStyle.None && c.Dock != WF.DockStyle.Fill)
+                    .Concat(added.Where(c => c.Dock == WF.DockStyle.Fill)).ToList();
+                var order = inner.Cast<WF.Control>().ToList();
+                var slots = docked.Select(c => order.IndexOf(c)).OrderByDescending(i => i).ToList();
+                for (int i = 0; i < docked.Count; i++) order[slots[i]] = docked[i];
+                for (int i = 0; i < order.Count; i++)
+                    if (inner.GetChildIndex(order[i]) != i) inner.SetChildIndex(order[i], i);
+            }
             public void Remove(Control value) => inner.Remove((WF.Control)value);
             public void RemoveAt(int index) => inner.Remove((WF.Control)this[index]);
             public void Clear() => inner.Clear();
