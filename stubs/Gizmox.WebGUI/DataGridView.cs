@@ -57,6 +57,21 @@ namespace Gizmox.WebGUI.Forms
         protected override void OnColumnWidthChanged(WF.DataGridViewColumnEventArgs e) { base.OnColumnWidthChanged(e); ExtendedColumnHeaders?.Layout(); }
         protected override void OnScroll(WF.ScrollEventArgs e) { base.OnScroll(e); ExtendedColumnHeaders?.Layout(); }
 
+        // With extended headers the column titles are drawn below them.
+        protected override void OnCellPainting(WF.DataGridViewCellPaintingEventArgs e)
+        {
+            base.OnCellPainting(e);
+            int added = ExtendedColumnHeaders?.Added ?? 0;
+            if (e.Handled || added == 0 || e.RowIndex != -1 || e.ColumnIndex < 0) return;
+            e.Paint(e.ClipBounds, WF.DataGridViewPaintParts.All & ~WF.DataGridViewPaintParts.ContentForeground);
+            var bounds = new Rectangle(e.CellBounds.X, e.CellBounds.Y + added, e.CellBounds.Width, e.CellBounds.Height - added);
+            string align = e.CellStyle.Alignment.ToString();
+            var flags = WF.TextFormatFlags.VerticalCenter | WF.TextFormatFlags.WordBreak
+                | (align.EndsWith("Center") ? WF.TextFormatFlags.HorizontalCenter : align.EndsWith("Right") ? WF.TextFormatFlags.Right : WF.TextFormatFlags.Left);
+            WF.TextRenderer.DrawText(e.Graphics, Convert.ToString(e.FormattedValue), e.CellStyle.Font, bounds, e.CellStyle.ForeColor, flags);
+            e.Handled = true;
+        }
+
         protected override void OnCellClick(WF.DataGridViewCellEventArgs e) => base.OnCellClick(Wrap(e));
         protected override void OnCellDoubleClick(WF.DataGridViewCellEventArgs e) => base.OnCellDoubleClick(Wrap(e));
         protected override void OnCellContentClick(WF.DataGridViewCellEventArgs e) => base.OnCellContentClick(Wrap(e));
@@ -108,13 +123,17 @@ namespace Gizmox.WebGUI.Forms
         protected override object GetValue(int rowIndex) => base.GetValue(rowIndex) ?? (OwningColumn as DataGridViewButtonColumn)?.Text;
     }
 
-    /// <summary>An image cell whose value may also be a resource handle.</summary>
+    /// <summary>An image cell whose value may also be a resource handle; a cell without an image shows nothing.</summary>
     public class DataGridViewImageCell : WF.DataGridViewImageCell, DataGridViewCell
     {
+        static readonly Bitmap none = new Bitmap(1, 1);
+        public override object DefaultNewRowValue => null;
+
         protected override object GetFormattedValue(object value, int rowIndex, ref WF.DataGridViewCellStyle cellStyle,
             TypeConverter valueTypeConverter, TypeConverter formattedValueTypeConverter, WF.DataGridViewDataErrorContexts context)
         {
             if (value is ResourceHandle handle) return handle.ToImage();
+            if (value == null || value == DBNull.Value) return none;
             return base.GetFormattedValue(value, rowIndex, ref cellStyle, valueTypeConverter, formattedValueTypeConverter, context);
         }
     }

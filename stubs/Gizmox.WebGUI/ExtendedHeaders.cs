@@ -24,6 +24,8 @@ namespace Gizmox.WebGUI.Forms
     {
         readonly DataGridView grid;
         int baseHeight = -1;
+        /// <summary>The height added above the column titles (0 until the headers are placed).</summary>
+        internal int Added => baseHeight < 0 ? 0 : grid.ColumnHeadersHeight - baseHeight;
 
         internal ExtendedColumnHeaders(DataGridView grid) { this.grid = grid; HeaderControls = new HeaderControlCollection(grid); }
 
@@ -49,8 +51,6 @@ namespace Gizmox.WebGUI.Forms
                 baseHeight = grid.ColumnHeadersHeight;
                 grid.ColumnHeadersHeightSizeMode = WF.DataGridViewColumnHeadersHeightSizeMode.DisableResizing;
                 grid.ColumnHeadersHeight = baseHeight + height;
-                var pad = grid.ColumnHeadersDefaultCellStyle.Padding;
-                grid.ColumnHeadersDefaultCellStyle.Padding = new WF.Padding(pad.Left, pad.Top + height, pad.Right, pad.Bottom);
             }
             var left = new Dictionary<int, int>();
             int x = (grid.RowHeadersVisible ? grid.RowHeadersWidth : 0) - grid.HorizontalScrollingOffset;

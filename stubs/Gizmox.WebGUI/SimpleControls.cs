@@ -168,6 +168,14 @@ namespace Gizmox.WebGUI.Forms
     {
         void System.ComponentModel.ISupportInitialize.BeginInit() { }
         void System.ComponentModel.ISupportInitialize.EndInit() { }
+        System.EventHandler selectedIndexChanged;
+        /// <summary>The handlers are also kept where the code looks them up by reflection (to remove them all).</summary>
+        public new event System.EventHandler SelectedIndexChanged
+        {
+            add { base.SelectedIndexChanged += value; selectedIndexChanged += value; }
+            remove { base.SelectedIndexChanged -= value; selectedIndexChanged -= value; }
+        }
+        System.EventHandler SelectedIndexChangedHandler => selectedIndexChanged;
         Control.ControlCollection controls;
         public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
         public BorderColor BorderColor { get; set; }
