@@ -22,6 +22,21 @@ namespace Gizmox.WebGUI.Forms
         /// <summary>The request: its arguments are the program's command-line name=value pairs.</summary>
         public Host.ContextHandle Context => Host.Context;
 
+        /// <summary>A "PopUpMove" popup, drawn by the page with a title bar to move it, gets a tool window frame.</summary>
+        protected override void OnLoad(EventArgs e)
+        {
+            if (CustomTemplate == "PopUpMove" && FormBorderStyle == WF.FormBorderStyle.None) Frame(WF.FormBorderStyle.FixedToolWindow);
+            base.OnLoad(e);
+        }
+
+        /// <summary>Gives the form a window frame around its content (in the browser the page framed it).</summary>
+        internal void Frame(WF.FormBorderStyle style)
+        {
+            var size = ClientSize;
+            FormBorderStyle = style;
+            ClientSize = size;
+        }
+
         protected override void OnFormClosing(WF.FormClosingEventArgs e)
         {
             var args = new FormClosingEventArgs(e.CloseReason, e.Cancel);

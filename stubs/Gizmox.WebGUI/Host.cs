@@ -58,7 +58,11 @@ namespace Gizmox.WebGUI.Forms
         {
             string name = ConfigurationManager.AppSettings[setting];
             var type = AppDomain.CurrentDomain.GetAssemblies().Select(a => a.GetType(name)).First(t => t != null);
-            return (WF.Form)Activator.CreateInstance(type);
+            var form = (WF.Form)Activator.CreateInstance(type);
+            // The browser window framed these forms; on the desktop they are windows of their own.
+            if (form.FormBorderStyle == WF.FormBorderStyle.None && form is Form gizmox) gizmox.Frame(WF.FormBorderStyle.FixedSingle);
+            form.StartPosition = WF.FormStartPosition.CenterScreen;
+            return form;
         }
 
         // Runs after the event that changed the logon state, as the next request would.
