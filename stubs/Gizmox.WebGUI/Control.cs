@@ -20,12 +20,8 @@ namespace Gizmox.WebGUI.Forms
     {
         ControlCollection Controls { get; }
         string Name { get; set; }
-        string Text { get; set; }
-        object Tag { get; set; }
         int TabIndex { get; set; }
         Size Size { get; set; }
-        int Width { get; set; }
-        int Height { get; set; }
         Point Location { get; set; }
         Color ForeColor { get; set; }
         Color BackColor { get; set; }
@@ -36,7 +32,6 @@ namespace Gizmox.WebGUI.Forms
         bool Enabled { get; set; }
         bool Visible { get; set; }
         bool HasChildren { get; }
-        WF.Control Parent { get; set; }
         BorderColor BorderColor { get; set; }
         BorderStyle BorderStyle { get; set; }
         void SuspendLayout();
@@ -45,7 +40,6 @@ namespace Gizmox.WebGUI.Forms
         void BringToFront();
         void SendToBack();
         void Update();
-        bool Focus();
         void UnregisterClientAction();
         event EventHandler Click;
 

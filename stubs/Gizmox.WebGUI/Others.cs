@@ -47,11 +47,7 @@ namespace Gizmox.WebGUI.Forms
         public WF.ListViewItem SelectedItem => SelectedItems.Count > 0 ? SelectedItems[0] : null;
     }
 
-    public class ListViewItem : WF.ListViewItem
-    {
-        public ListViewItem() { }
-        public ListViewItem(string text) : base(text) { }
-    }
+    public class ListViewItem : WF.ListViewItem { }
 
     public class NumericUpDown : WF.NumericUpDown, Control
     {
