@@ -111,7 +111,5 @@ namespace Gizmox.WebGUI.Forms
     public interface ListControl : Control
     {
         event EventHandler SelectedValueChanged;
-        object SelectedValue { get; set; }
-        int SelectedIndex { get; set; }
     }
 }

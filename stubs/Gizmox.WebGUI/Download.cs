@@ -37,8 +37,8 @@ namespace Gizmox.WebGUI.Forms
     public class FileDownloadGateway
     {
         public string Filename { get; set; }
-        public object ContentType { get; private set; }
-        public void SetContentType(object contentType) => ContentType = contentType;
+        /// <summary>The type the browser would be told; a file on disk needs none.</summary>
+        public void SetContentType(object contentType) { }
 
         public void StartFileDownload(Control owner, Stream data)
         {

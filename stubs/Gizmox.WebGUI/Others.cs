@@ -74,16 +74,13 @@ namespace Gizmox.WebGUI.Forms
     public class OpenFileDialog : System.ComponentModel.Component
     {
         public string Theme { get; set; }
-        public string Filter { get; set; }
-        public string Title { get; set; }
-        public bool Multiselect { get; set; }
         public string FileName { get; set; }
         public IList<HttpPostedFileHandle> Files { get; private set; } = new List<HttpPostedFileHandle>();
         public event CancelEventHandler FileOk;
 
         public WF.DialogResult ShowDialog()
         {
-            using (var dialog = new WF.OpenFileDialog { Filter = Filter ?? "", Title = Title ?? "", Multiselect = Multiselect })
+            using (var dialog = new WF.OpenFileDialog())
             {
                 var result = dialog.ShowDialog();
                 if (result == WF.DialogResult.OK)

@@ -28,17 +28,12 @@ namespace Gizmox.WebGUI.Common.Resources
         public static implicit operator Image(ResourceHandle handle) => handle?.ToImage();
     }
 
-    /// <summary>An image given as bytes, or a file of the program's Resources/Images folder.</summary>
+    /// <summary>An image given as bytes (the name is the one it would have on the page).</summary>
     public class ImageResourceHandle : ResourceHandle
     {
         readonly byte[] data;
-        readonly string name;
-        public ImageResourceHandle(string name) { this.name = name; }
-        public ImageResourceHandle(byte[] data, string name) { this.data = data; this.name = name; }
-        protected override Stream Open() => data != null ? new MemoryStream(data) : File.OpenRead(ResourceFile("Images", name));
-
-        internal static string ResourceFile(string folder, string name) =>
-            Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Resources", folder, name);
+        public ImageResourceHandle(byte[] data, string name) { this.data = data; }
+        protected override Stream Open() => new MemoryStream(data);
     }
 
     /// <summary>A file of the program's Resources/Icons folder.</summary>
@@ -46,7 +41,7 @@ namespace Gizmox.WebGUI.Common.Resources
     {
         readonly string name;
         public IconResourceHandle(string name) { this.name = name; }
-        protected override Stream Open() => File.OpenRead(ImageResourceHandle.ResourceFile("Icons", name));
+        protected override Stream Open() => File.OpenRead(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Resources", "Icons", name));
     }
 
     /// <summary>A resource embedded in the assembly of a type, by its full name or the end of it.</summary>
