@@ -95,7 +95,11 @@ namespace Gizmox.WebGUI.Forms
             }
             public void Remove(Control value) => inner.Remove((WF.Control)value);
             public void RemoveAt(int index) => inner.Remove((WF.Control)this[index]);
-            public void Clear() => inner.Clear();
+            /// <summary>Removes the Gizmox children; a control's own parts (a grid's scroll bars) stay.</summary>
+            public void Clear()
+            {
+                foreach (var c in Items.ToList()) inner.Remove((WF.Control)c);
+            }
             public bool Contains(Control value) => inner.Contains((WF.Control)value);
             public int IndexOf(Control value) => Items.ToList().IndexOf(value);
             public void SetChildIndex(Control child, int newIndex) => inner.SetChildIndex((WF.Control)child, newIndex);
