@@ -44,7 +44,8 @@ namespace Gizmox.WebGUI.Common.Resources
         protected override Stream Open() => File.OpenRead(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Resources", "Icons", name));
     }
 
-    /// <summary>A resource embedded in the assembly of a type, by its full name or the end of it.</summary>
+    /// <summary>A resource embedded in the assembly of a type, by its name or the end of it: "Resources.Images.a.png"
+    /// is also found as "Root.Images.a.png" or "Root.a.png" (folders are or are not part of the embedded names).</summary>
     public class AssemblyResourceHandle : ResourceHandle
     {
         readonly Type type;
@@ -53,9 +54,13 @@ namespace Gizmox.WebGUI.Common.Resources
         protected override Stream Open()
         {
             var assembly = type.Assembly;
-            var full = assembly.GetManifestResourceNames().FirstOrDefault(n => n == name)
-                ?? assembly.GetManifestResourceNames().First(n => n.EndsWith("." + name, StringComparison.OrdinalIgnoreCase));
-            return assembly.GetManifestResourceStream(full);
+            var names = assembly.GetManifestResourceNames();
+            for (string rest = name; ; rest = rest.Substring(rest.IndexOf('.') + 1))
+            {
+                var found = names.FirstOrDefault(n => n == rest || n.EndsWith("." + rest, StringComparison.OrdinalIgnoreCase));
+                if (found != null) return assembly.GetManifestResourceStream(found);
+                if (rest.Count(c => c == '.') < 2) throw new FileNotFoundException("Resource not found: " + name);
+            }
         }
     }
 
