@@ -7,6 +7,7 @@ using System.Collections.Specialized;
 using System.Configuration;
 using System.IO;
 using System.Linq;
+using System.Reflection;
 using System.Web;
 using System.Security.Principal;
 using System.Web.Security;
@@ -57,7 +58,9 @@ namespace Gizmox.WebGUI.Forms
         static WF.Form CreateForm(string setting)
         {
             string name = ConfigurationManager.AppSettings[setting];
-            var type = AppDomain.CurrentDomain.GetAssemblies().Select(a => a.GetType(name)).First(t => t != null);
+            // The name may carry its assembly; else it is looked for in the loaded assemblies, then in the program's.
+            var type = Type.GetType(name) ?? AppDomain.CurrentDomain.GetAssemblies().Select(a => a.GetType(name)).FirstOrDefault(t => t != null)
+                ?? Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "*.exe").Select(f => Assembly.LoadFrom(f).GetType(name)).First(t => t != null);
             var form = (WF.Form)Activator.CreateInstance(type);
             // The browser window framed these forms; on the desktop they are windows of their own.
             if (form.FormBorderStyle == WF.FormBorderStyle.None && form is Form gizmox) gizmox.Frame(WF.FormBorderStyle.FixedSingle);
