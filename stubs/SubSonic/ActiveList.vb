@@ -42,6 +42,11 @@ Public MustInherit Class ActiveList(Of ItemType As {ActiveRecord(Of ItemType), N
         Return Me.Self
     End Function
 
+    ''' <summary>Orders the items already loaded by the column, ascending or descending.</summary>
+    Public Overloads Sub Sort(columnName As String, ascending As Boolean)
+        Sort(Function(a, b) If(ascending, 1, -1) * Comparer.Default.Compare(a.GetColumnValue(Of Object)(columnName), b.GetColumnValue(Of Object)(columnName)))
+    End Sub
+
     ''' <summary>Replaces the items by the rows that match the Where filters.</summary>
     Public Function Load() As ListType
         Dim schema As TableSchema.Table = ItemSchema
