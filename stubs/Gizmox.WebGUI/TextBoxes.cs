@@ -2,6 +2,7 @@
 // the validator value and the watermark text box.
 using System;
 using System.Drawing;
+using System.Text.RegularExpressions;
 using WF = System.Windows.Forms;
 
 namespace Gizmox.WebGUI.Forms
@@ -18,8 +19,16 @@ namespace Gizmox.WebGUI.Forms
         public bool AllowDrag { get; set; }
         public void UnregisterClientAction() { }
         public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
-        /// <summary>The validation rule of the web page (a value the code keeps on the box).</summary>
-        public object Validator { get; set; }
+        /// <summary>The rule typed text must keep matching: a key that would break it is refused, as the page did.</summary>
+        public Regex Validator { get; set; }
+
+        protected override void OnKeyPress(WF.KeyPressEventArgs e)
+        {
+            if (Validator != null && !char.IsControl(e.KeyChar)
+                && !Validator.IsMatch(Text.Remove(SelectionStart, SelectionLength).Insert(SelectionStart, e.KeyChar.ToString())))
+                e.Handled = true;
+            base.OnKeyPress(e);
+        }
 
         public event KeyEventHandler EnterKeyDown;
 
