@@ -51,7 +51,8 @@ namespace Gizmox.WebGUI.Forms
 
             public ControlCollection(WF.Control owner) { this.owner = owner; inner = owner.Controls; }
 
-            IEnumerable<Control> Items => inner.OfType<Control>();
+            // A grid's extended headers are drawn in it but are not among its children.
+            IEnumerable<Control> Items => inner.OfType<Control>().Where(c => !(c is ExtendedHeaderUserControl));
             public int Count => Items.Count();
             public Control this[int index] => Items.ElementAt(index);
             public Control this[string key] => inner[key] as Control;

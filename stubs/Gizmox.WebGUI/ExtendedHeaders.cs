@@ -23,9 +23,9 @@ namespace Gizmox.WebGUI.Forms
     public class ExtendedColumnHeaders
     {
         readonly DataGridView grid;
-        int baseHeight = -1;
+        int titles;
         /// <summary>The height added above the column titles (0 until the headers are placed).</summary>
-        internal int Added => baseHeight < 0 ? 0 : grid.ColumnHeadersHeight - baseHeight;
+        internal int Added { get; private set; }
 
         internal ExtendedColumnHeaders(DataGridView grid) { this.grid = grid; HeaderControls = new HeaderControlCollection(grid); }
 
@@ -46,11 +46,13 @@ namespace Gizmox.WebGUI.Forms
             int height = ShowExtendedColumnHeader ? Rows.Sum(r => r.Height) : 0;
             if (height == 0 || HeaderControls.Count == 0) return;
             var inner = ((WF.Control)grid).Controls;
-            if (baseHeight < 0)
+            // The header keeps the height of the titles (as the code last set it) plus the extended rows.
+            if (grid.ColumnHeadersHeight != titles + Added || Added != height)
             {
-                baseHeight = grid.ColumnHeadersHeight;
+                if (grid.ColumnHeadersHeight != titles + Added) titles = grid.ColumnHeadersHeight;
+                Added = height;
                 grid.ColumnHeadersHeightSizeMode = WF.DataGridViewColumnHeadersHeightSizeMode.DisableResizing;
-                grid.ColumnHeadersHeight = baseHeight + height;
+                grid.ColumnHeadersHeight = titles + height;
             }
             var left = new Dictionary<int, int>();
             int x = (grid.RowHeadersVisible ? grid.RowHeadersWidth : 0) - grid.HorizontalScrollingOffset;
