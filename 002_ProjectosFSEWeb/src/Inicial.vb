@@ -23,13 +23,15 @@ Public Class Inicial
   Private Sub Inicial_Load(sender As Object, e As EventArgs) Handles Me.Load
     SessionData.Initialize()
     WeakReferenceBus.Instance().Register(Of MenuItemClicked)(Me)
-    WeakReferenceBus.Instance().Register(Of MedidaChanged)(Me)
 
     ' The minor part goes through DaMinorVersion, while the major number is used as is.
     Text += " (" & My.Application.Info.Version.Major.ToString & "." & DaMinorVersion(My.Application.Info.Version.Minor) & ")"
 
     ' Definir o menu principal por default
     GetControlFromPanel(MenuItem.Projectos)
+    ' Registered after the default area is built, so the measure it selects on loading does not
+    ' destroy it.
+    WeakReferenceBus.Instance().Register(Of MedidaChanged)(Me)
   End Sub
 
 
@@ -166,15 +168,15 @@ Public Class Inicial
   End Sub
 
   ''' <summary>
-  ''' Only the actions area survives a measure change; every other area is rebuilt the next time it
-  ''' is opened.
+  ''' Only the actions area and the area on screen (where the measure was chosen) survive a measure
+  ''' change; every other area is rebuilt the next time it is opened.
   ''' </summary>
   Private Sub DestroiMenusQuandoMedidaMuda()
     Dim remover As New List(Of MenuItem)
 
     'Destroi todos excepto o menu acções
     For Each kvp As KeyValuePair(Of MenuItem, UserControl) In allControls
-      If kvp.Key = MenuItem.Accoes Then
+      If kvp.Key = MenuItem.Accoes OrElse kvp.Value.Visible Then
         Continue For
       End If
       kvp.Value.DisposeChildrenOwn()
