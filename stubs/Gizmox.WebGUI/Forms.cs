@@ -37,6 +37,22 @@ namespace Gizmox.WebGUI.Forms
             ClientSize = size;
         }
 
+        /// <summary>
+        /// As in Visual WebGUI, ShowDialog returns at once and the code goes on through the dialog's events; the
+        /// dialog stays in front and the program's other windows take no input until it closes.
+        /// </summary>
+        public new WF.DialogResult ShowDialog()
+        {
+            var others = new System.Collections.Generic.List<WF.Form>();
+            foreach (WF.Form f in WF.Application.OpenForms)
+                if (f != this && f.Enabled) others.Add(f);
+            foreach (var f in others) f.Enabled = false;
+            FormClosed += (s, e) => { foreach (var f in others) if (!f.IsDisposed) f.Enabled = true; };
+            TopMost = true;
+            Show();
+            return WF.DialogResult.None;
+        }
+
         protected override void OnFormClosing(WF.FormClosingEventArgs e)
         {
             var args = new FormClosingEventArgs(e.CloseReason, e.Cancel);

@@ -8,7 +8,10 @@ using System.Configuration;
 using System.IO;
 using System.Linq;
 using System.Reflection;
+using System.Globalization;
+using System.Threading;
 using System.Web;
+using System.Web.Configuration;
 using System.Security.Principal;
 using System.Web.Security;
 using System.Web.SessionState;
@@ -40,6 +43,12 @@ namespace Gizmox.WebGUI.Forms
             }
             Session.isLoggedOn = false;
             NewSession();
+            // Every request ran in the culture of the settings' globalization section.
+            var globalization = (GlobalizationSection)ConfigurationManager.GetSection("system.web/globalization");
+            if (!string.IsNullOrEmpty(globalization?.Culture))
+                CultureInfo.DefaultThreadCurrentCulture = Thread.CurrentThread.CurrentCulture = new CultureInfo(globalization.Culture);
+            if (!string.IsNullOrEmpty(globalization?.UICulture))
+                CultureInfo.DefaultThreadCurrentUICulture = Thread.CurrentThread.CurrentUICulture = new CultureInfo(globalization.UICulture);
         }
 
         static void NewSession()
