@@ -1,0 +1,47 @@
+Imports System.IO
+Imports Gizmox.WebGUI.Forms
+
+''' <summary>
+''' What the program's start gives each test: its databases created afresh from the schema files,
+''' in a folder of their own, and a new session of the host in the settings' culture.
+''' </summary>
+Public Module Ambiente
+
+    ''' <summary>
+    ''' Points the databases at a new empty folder and starts a new session.
+    ''' </summary>
+    Public Sub NovoArranque()
+        SqlServer.SqlServerFactory.DataFolder = Path.Combine(Path.GetTempPath(), "ProjectosFSE.Tests", Guid.NewGuid().ToString("N"))
+        Host.CreateContext(Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Logs the user in through the login window, as the program's start shows it.
+    ''' </summary>
+    Public Function Entra(login As String, senha As String) As ProjectosFSE.Web.NewLogin
+        SqlServer.SqlServerFactory.DataFolder = Path.Combine(Path.GetTempPath(), "ProjectosFSE.Tests", Guid.NewGuid().ToString("N"))
+        Dim janela = DirectCast(Host.Start(Nothing), ProjectosFSE.Web.NewLogin)
+        janela.Show()
+        janela.txtLogin.Text = login
+        janela.txtSenha.Text = senha
+        janela.cmdOK.PerformClick()
+        Return janela
+    End Function
+
+    ''' <summary>
+    ''' The open windows of a type (dialogs open without blocking, as in the web host).
+    ''' </summary>
+    Public Function Janelas(Of T As System.Windows.Forms.Form)() As List(Of T)
+        Return System.Windows.Forms.Application.OpenForms.OfType(Of T)().ToList()
+    End Function
+
+    ''' <summary>
+    ''' Closes every open window, so the next test starts with none.
+    ''' </summary>
+    Public Sub FechaJanelas()
+        For Each janela In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+            janela.Close()
+        Next
+    End Sub
+
+End Module
