@@ -194,7 +194,7 @@ Public Class ListaProjectos
 
         ' The returned value is kept in a field because Finalizar publishes it after the task
         ' ends.
-        dataDeSincro = serv.FazSincronizacao(_IDMedida, _ProjectoActivo, _Ano, _temContab, Nothing, dataAte, _incluirFaltasRecuperadas, _incluirFCT, _recuperacaoPelaDataDaFalta, _sincIBANS)
+        dataDeSincro = serv.FazSincronizacao(_IDMedida, _ProjectoActivo, _Ano, _temContab, Nothing, dataAte, _incluirFaltasRecuperadas, _incluirFCT, _recuperacaoPelaDataDaFalta)
     End Sub
     Private Sub Finalizar()
 

@@ -212,7 +212,7 @@ Public Class MenuAccoesNew
 
     Private Sub Sincroniza(ByVal data As Date)
         ' The label shows whatever text the sync service returns.
-        lblData.Text = New SincronizacaoService().FazSincronizacao(p.Fk_Medida, p, p.DataInicio.Year, _temContab, lTurmas, data, _incluirFaltasRecuperadas, _incluirFCT, _recuperacaoPelaDataDaFalta, _sincIBANs)
+        lblData.Text = New SincronizacaoService().FazSincronizacao(p.Fk_Medida, p, p.DataInicio.Year, _temContab, lTurmas, data, _incluirFaltasRecuperadas, _incluirFCT, _recuperacaoPelaDataDaFalta)
     End Sub
 
     Private Sub OpenErro()
