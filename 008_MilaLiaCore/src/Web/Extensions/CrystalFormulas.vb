@@ -10,6 +10,12 @@ Namespace MilaLia.Core.Web.Extensions
             Return "'" & If(s, "").Replace("'", "''") & "'"
         End Function
 
+        ''' <summary>The text to write between the quotes of a Crystal formula string literal: inner quotes doubled.</summary>
+        <Extension()>
+        Public Function FazTexto(s As String) As String
+            Return If(s, "").Replace("'", "''")
+        End Function
+
     End Module
 
 End Namespace
