@@ -168,14 +168,14 @@ Public Class DocumentosFormandoServices
     ''' Distinct keeps each key once, so a trainee enrolled in several actions of the project
     ''' appears once.
     ''' </summary>
-    Public Function GetAlunosDoProjecto(Pk_Projecto As Integer) As FormandoCollection
+    Public Function GetAlunosDoProjecto(Pk_Projecto As Integer) As List(Of Domain.DAL.Formando)
         Dim ListaAcc As New AccaoCollection
         ListaAcc = New AccaoCollection().Where(Accao.Columns.Fk_Projecto, Pk_Projecto).Load
         Dim listaFkAcc As IEnumerable(Of Integer) = ListaAcc.Distinct(Of Integer)(Accao.Columns.Pk_Accao)
 
         Dim listaFEA As FormandoEmAccaoCollection = DB.Select.From(FormandoEmAccao.Schema).Where(FormandoEmAccao.Columns.Fk_Accao).In(listaFkAcc).ExecuteAsCollection(Of FormandoEmAccaoCollection)
         Dim listaFkForm As IEnumerable(Of Integer) = listaFEA.Distinct(Of Integer)(FormandoEmAccao.Columns.Fk_Formando)
-        Return DB.Select.From(Formando.Schema).Where(Formando.Columns.Pk_FormandoFSE).In(listaFkForm).ExecuteAsCollection(Of FormandoCollection)
+        Return Domain.Factorys.FormandoFactory.GetByIds(listaFkForm.ToList())
     End Function
     ''' <summary>
     ''' Pk_Fornecedor is a Formando key. On these documents the trainee is the supplier, so its NIF
