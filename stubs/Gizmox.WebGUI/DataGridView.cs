@@ -46,6 +46,20 @@ namespace Gizmox.WebGUI.Forms
             }
         }
 
+        WF.DataGridViewCell movingTo;
+        /// <summary>Setting the cell that is current, or that it is moving to, changes nothing (Mono moves it anew and raises
+        /// SelectionChanged again, so a handler that sets the current cell would never end).</summary>
+        public new WF.DataGridViewCell CurrentCell
+        {
+            get => base.CurrentCell;
+            set
+            {
+                if (value != null && (value == base.CurrentCell || value == movingTo)) return;
+                movingTo = value;
+                try { base.CurrentCell = value; } finally { movingTo = null; }
+            }
+        }
+
         public DataGridView()
         {
             RowTemplate = new DataGridViewRow();

@@ -85,11 +85,11 @@ Public Class UtilService
 #Region "Números e textos"
 
     ''' <summary>
-    ''' The value as a Double in the program's culture; Nothing and DBNull give 0. Text that is no
-    ''' number, the empty text included, throws.
+    ''' The value as a Double in the program's culture; Nothing, DBNull and blank text give 0. Other
+    ''' text that is no number throws.
     ''' </summary>
     Public Shared Function CDouble(ByVal valor As Object) As Double
-        If valor Is Nothing OrElse IsDBNull(valor) Then Return 0
+        If valor Is Nothing OrElse IsDBNull(valor) OrElse (TypeOf valor Is String AndAlso CStr(valor).Trim() = "") Then Return 0
         Return CDbl(valor)
     End Function
 
