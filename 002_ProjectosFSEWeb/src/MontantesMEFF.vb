@@ -103,8 +103,8 @@ Public Class MontantesMEFF
 
         If dgtValorMEFF.CurrentRow Is Nothing Then Exit Sub
 
-        Dim mrc As DAL.MontantesRecebidos = dgtValorMEFF.CurrentRow.Tag
-        Dim frm As New J_InserirMontanteRecebido With {.MontanteRecebido = mrc}
+        Dim mrc As DAL.ValoresMEFF = dgtValorMEFF.CurrentRow.Tag
+        Dim frm As New J_InserirValorMEFF With {.ValoresMEFF = mrc}
         frm.PopulateForm(_Projecto)
         AddHandler frm.Disposed, Sub()
                                      FillDGMontantesRecebidos()
