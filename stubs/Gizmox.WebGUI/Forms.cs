@@ -47,10 +47,20 @@ namespace Gizmox.WebGUI.Forms
             foreach (WF.Form f in WF.Application.OpenForms)
                 if (f != this && f.Enabled) others.Add(f);
             foreach (var f in others) f.Enabled = false;
-            FormClosed += (s, e) => { foreach (var f in others) if (!f.IsDisposed) f.Enabled = true; };
+            FormClosed += (s, e) => { dialogOpen = false; foreach (var f in others) if (!f.IsDisposed) f.Enabled = true; };
+            dialogOpen = true;
             TopMost = true;
             Show();
             return WF.DialogResult.None;
+        }
+
+        bool dialogOpen;
+
+        /// <summary>An open dialog outlives the Using block around its ShowDialog, as in Visual WebGUI: closing it disposes it.</summary>
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing && dialogOpen) return;
+            base.Dispose(disposing);
         }
 
         protected override void OnFormClosing(WF.FormClosingEventArgs e)
