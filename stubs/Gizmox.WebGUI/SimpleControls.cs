@@ -123,6 +123,9 @@ namespace Gizmox.WebGUI.Forms
         public bool AllowDrag { get; set; }
         public void UnregisterClientAction() { }
         public BorderStyle BorderStyle { get; set; }
+        /// <summary>No value selects nothing, and no item has an empty text (Mono's list control throws for both).</summary>
+        public new object SelectedValue { get => base.SelectedValue; set { if (value == null) SelectedIndex = -1; else base.SelectedValue = value; } }
+        public new string GetItemText(object item) => item == null ? "" : base.GetItemText(item);
     }
 
     public class ListBox : WF.ListBox, ListControl
