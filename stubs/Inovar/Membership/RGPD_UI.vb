@@ -61,7 +61,7 @@ Namespace RGPD_UI
             _registar = mustLog
             _log = logConfig
             For Each c As WF.Control In _painel.Controls
-                If c.Visible Then _escondidos.Add(c)
+                If Visivel(c) Then _escondidos.Add(c)
             Next
             _escondidos.ForEach(Sub(c) c.Visible = False)
 
@@ -79,6 +79,12 @@ Namespace RGPD_UI
             _painel.Controls.Add(_capa)
             _capa.BringToFront()
         End Sub
+
+        ''' <summary>The control's own Visible setting, also before its window is shown (Visible then reads False).</summary>
+        Private Shared Function Visivel(c As WF.Control) As Boolean
+            Dim proprio = GetType(WF.Control).GetField("is_visible", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Return If(proprio Is Nothing, c.Visible, CBool(proprio.GetValue(c)))
+        End Function
 
         Private Sub Mostrar(sender As Object, e As EventArgs)
             Dim registar = _registar
