@@ -87,7 +87,7 @@ Partial Public Class J_Formando
         cmbSituacaoFormando.SelectedValue = _formando.Fk_SituacaoFormando
         cmbTurma.SelectedValue = _formandoNoCurso.Fk_Accao
         cmbSexo.SelectedValue = _formando.Sexo
-        dtpMatricula.Value = _formando.DataMatricula
+        If _formando.DataMatricula.HasValue Then dtpMatricula.Value = _formando.DataMatricula
         chkAbrangidoASE.Checked = _formando.AbrangidoASE
         If _formando.Financiado.HasValue Then _
             ckbFinanciado.Checked = _formando.Financiado
