@@ -24,7 +24,7 @@ Public Module Ambiente
         janela.Show()
         janela.txtLogin.Text = login
         janela.txtSenha.Text = senha
-        janela.cmdOK.PerformClick()
+        DirectCast(DirectCast(janela, System.Windows.Forms.Form).Controls.Find("cmdOK", True).Single(), System.Windows.Forms.Button).PerformClick()
         Return janela
     End Function
 
