@@ -57,11 +57,16 @@ namespace Gizmox.WebGUI.Forms
             // this it fails to read any setting while a context is current. The program's .config stays the source.
             AppDomain.CurrentDomain.SetData(".appVPath", "/");
             AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory);
+            // Mono's System.Web also puts its own configuration system in place, which reads the settings of the
+            // process's entry program; the settings stay those of the program's (or the tests') .config file.
+            var configSystem = typeof(ConfigurationManager).GetField("configSystem", BindingFlags.NonPublic | BindingFlags.Static);
+            var settings = configSystem?.GetValue(null);
             var context = new HttpContext(new HttpRequest("", "http://localhost/", ""), new HttpResponse(TextWriter.Null));
             var state = new HttpSessionStateContainer(Guid.NewGuid().ToString("N"), new SessionStateItemCollection(),
                 new HttpStaticObjectsCollection(), 20, true, HttpCookieMode.UseCookies, SessionStateMode.InProc, false);
             SessionStateUtility.AddHttpSessionStateToContext(context, state);
             HttpContext.Current = context;
+            if (settings != null) configSystem.SetValue(null, settings);
         }
 
         static WF.Form CreateForm(string setting)
