@@ -94,9 +94,9 @@ INSERT INTO FSE_AccoesFormandos (Fk_Turma, FK_Aluno, Situacao_Aluno, HorasFCT_Se
   (1, 9, 2, 0.0, 0.0, 0.0, 0.0, 368.0, 504.0, 62.0, 96.0, 158.0, 872.0);
 
 INSERT INTO FSE_AccoesCaracterizacao (Fk_Turma, FK_OfertaCurricular, Valor_TP, Aprovado_Normal, Aprovado_Desd, Profissional_Normal, Realizado_Normal, Realizado_Desd, SetDez_Normal, SetDez_Desd, JanJul_Normal, JanJul_Desd, LE_FormacaoGeral, LE_FormacaoTecnica) VALUES
-  (1, 1, 'T', 180.0, 0.0, 62.0, 60.0, 0.0, 27.0, 0.0, 33.0, 0.0, 0, 0),
-  (1, 2, 'T', 150.0, 0.0, 50.0, 49.0, 0.0, 22.0, 0.0, 27.0, 0.0, 0, 0),
-  (1, 3, 'P', 330.0, 330.0, 110.0, 108.0, 104.0, 48.0, 46.0, 60.0, 58.0, 0, 1);
+  (1, 1, '1', 180.0, 0.0, 62.0, 60.0, 0.0, 27.0, 0.0, 33.0, 0.0, 0, 0),
+  (1, 2, '1', 150.0, 0.0, 50.0, 49.0, 0.0, 22.0, 0.0, 27.0, 0.0, 0, 0),
+  (1, 3, '2', 330.0, 330.0, 110.0, 108.0, 104.0, 48.0, 46.0, 60.0, 58.0, 0, 1);
 
 INSERT INTO SumarioNaoLectivo (NIF, DataSumario) VALUES
   (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+30 days')),

@@ -227,10 +227,10 @@ INSERT INTO FSE_AccoesFormandos (Fk_Turma, FK_Aluno, DataAte, Situacao_Aluno, Ho
   (1, 6, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+333 days'), 2, 0.0, 0.0, 0.0, 0.0, 350.0, 480.0, 59.0, 93.0, 152.0, 830.0);
 
 INSERT INTO FSE_AccoesCaracterizacao (Fk_Turma, FK_OfertaCurricular, Valor_TP, Aprovado_Normal, Aprovado_Desd, Profissional_Normal, Realizado_Normal, Realizado_Desd, SetDez_Normal, SetDez_Desd, JanJul_Normal, JanJul_Desd, LE_FormacaoGeral, LE_FormacaoTecnica) VALUES
-  (1, 1, 'T', 320.0, 0.0, 110.0, 108.0, 0.0, 46.0, 0.0, 62.0, 0.0, 0, 0),
-  (1, 2, 'T', 220.0, 0.0, 75.0, 74.0, 0.0, 32.0, 0.0, 42.0, 0.0, 1, 0),
-  (1, 3, 'T', 300.0, 0.0, 100.0, 99.0, 0.0, 42.0, 0.0, 57.0, 0.0, 0, 0),
-  (1, 4, 'P', 480.0, 480.0, 160.0, 158.0, 150.0, 68.0, 64.0, 90.0, 86.0, 0, 1);
+  (1, 1, '1', 320.0, 0.0, 110.0, 108.0, 0.0, 46.0, 0.0, 62.0, 0.0, 0, 0),
+  (1, 2, '1', 220.0, 0.0, 75.0, 74.0, 0.0, 32.0, 0.0, 42.0, 0.0, 1, 0),
+  (1, 3, '1', 300.0, 0.0, 100.0, 99.0, 0.0, 42.0, 0.0, 57.0, 0.0, 0, 0),
+  (1, 4, '2', 480.0, 480.0, 160.0, 158.0, 150.0, 68.0, 64.0, 90.0, 86.0, 0, 1);
 
 INSERT INTO FSE_TemposNaoLetivos (NIFDocente, Data, Tempos) VALUES
   (201234569, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+44 days'), 5.0),
