@@ -134,6 +134,23 @@ Public Class J_AlteraHorasFormacaoFormando
         End If
 
 
+        Dim lig = oDL.GetLigacaoAccaoFormando(Me.fkAccao, Me.regAluno.idFormando)
+        lig.HorasSala1Semestre = Me.regAluno.HorasSalaAno1
+        lig.HorasFCT1Semestre = Me.regAluno.HorasFctAno1
+        lig.DiasSala1Semestre = Me.regAluno.DiasSalaAno1
+        lig.DiasFCT1Semestre = Me.regAluno.DiasFctAno1
+        lig.HorasSala2Semestre = Me.regAluno.HorasSalaAno2
+        lig.HorasFCT2Semestre = Me.regAluno.HorasFctAno2
+        lig.DiasSala2Semestre = Me.regAluno.DiasSalaAno2
+        lig.DiasFCT2Semestre = Me.regAluno.DiasFctAno2
+        lig.HorasSala3Semestre = Me.regAluno.HorasSalaAno3
+        lig.HorasFCT3Semestre = Me.regAluno.HorasFctAno3
+        lig.DiasSala3Semestre = Me.regAluno.DiasSalaAno3
+        lig.DiasFCT3Semestre = Me.regAluno.DiasFctAno3
+        lig.TotalHoras = Me.regAluno.HorasTotal
+        lig.TotalDias = Me.regAluno.DiasTotal
+        oDL.SaveLigacaoFormando(lig)
+
         ' Raised only after every field and total has been set, so handlers see the finished
         ' record.
         RaiseEvent HorasDeFormacaoAlteradas(Me.regAluno)
