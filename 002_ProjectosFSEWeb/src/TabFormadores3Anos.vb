@@ -157,7 +157,7 @@ Public Class TabFormadores3Anos
         If DGListaFormadores.CurrentRow Is Nothing Then Exit Sub
         Dim reg As DadosFormadorAccao = DGListaFormadores.CurrentRow.Tag
         Dim frm As New J_AlterarHorasFormacao
-        frm.PopulateForm(reg, _Curso.Pk_Accao, False)
+        frm.PopulateForm(reg, _Curso.Pk_Accao, True)
         ' Each double-click creates a new dialog and subscribes ActualizaGrid to it, so only the
         ' edited row refreshes.
         AddHandler frm.HorasDeFormacaoAlteradas, AddressOf ActualizaGrid
