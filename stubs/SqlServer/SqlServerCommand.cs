@@ -1,7 +1,9 @@
 // Stands in for SQL Server: a command that adapts the T-SQL text it is given to SQLite before it runs.
 using System;
 using System.Data;
+using System.Collections.Generic;
 using System.Data.Common;
+using System.Linq;
 using System.Globalization;
 using System.Text;
 using System.Text.RegularExpressions;
@@ -85,7 +87,7 @@ namespace SqlServer
         {
             inner.Connection = connection == null ? null : connection.Inner;
             inner.Transaction = transaction == null || transaction.Inner.Connection == null ? null : transaction.Inner;
-            inner.CommandText = Adapt(commandText);
+            inner.CommandText = NestJoins(Adapt(commandText));
             foreach (SqliteParameter p in inner.Parameters)
             {
                 if (!string.IsNullOrEmpty(p.ParameterName) && "@:$".IndexOf(p.ParameterName[0]) < 0)
@@ -146,6 +148,41 @@ namespace SqlServer
                 i = end;
                 afterLiteral = true;
             }
+            return sb.ToString();
+        }
+
+        static readonly Regex JoinTokens = new Regex(@"'(?:[^']|'')*'|\(|\)|\b(CROSS\s+)?JOIN\b|\bON\b", RegexOptions.IgnoreCase);
+
+        /// <summary>
+        /// T-SQL lets a join's ON come after further joins ("A JOIN B JOIN C ON b_c ON a_b"): the joins
+        /// in between belong to the right side. SQLite wants that side in brackets:
+        /// "A JOIN (B JOIN C ON b_c) ON a_b".
+        /// </summary>
+        internal static string NestJoins(string sql)
+        {
+            var inserts = new List<KeyValuePair<int, string>>();
+            var frames = new Stack<Stack<int[]>>();
+            var open = new Stack<int[]>();
+            foreach (Match m in JoinTokens.Matches(sql))
+            {
+                string t = m.Value.ToUpperInvariant();
+                if (t == "(") { frames.Push(open); open = new Stack<int[]>(); }
+                else if (t == ")") { if (frames.Count > 0) open = frames.Pop(); }
+                else if (t == "JOIN")
+                {
+                    if (open.Count > 0) open.Peek()[1] = 1;
+                    open.Push(new[] { m.Index + m.Length, 0 });
+                }
+                else if (t == "ON" && open.Count > 0)
+                {
+                    int[] join = open.Pop();
+                    if (join[1] == 0) continue;
+                    inserts.Add(new KeyValuePair<int, string>(join[0], " ("));
+                    inserts.Add(new KeyValuePair<int, string>(m.Index, ") "));
+                }
+            }
+            var sb = new StringBuilder(sql);
+            foreach (var i in inserts.OrderByDescending(i => i.Key)) sb.Insert(i.Key, i.Value);
             return sb.ToString();
         }
 
