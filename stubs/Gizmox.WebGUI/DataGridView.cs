@@ -73,6 +73,22 @@ namespace Gizmox.WebGUI.Forms
         protected override void OnScroll(WF.ScrollEventArgs e) { base.OnScroll(e); ExtendedColumnHeaders?.Layout(); }
 
         protected override WF.DataGridViewColumnCollection CreateColumnsInstance() => new ColumnCollection(this);
+        protected override WF.DataGridViewRowCollection CreateRowsInstance() => new RowCollection(this);
+
+        bool addingValues;
+
+        /// <summary>Mono raises CellValueChanged for each value of a row being added; as in .NET the values of a new row raise none.</summary>
+        class RowCollection : WF.DataGridViewRowCollection
+        {
+            readonly DataGridView grid;
+            public RowCollection(DataGridView grid) : base(grid) { this.grid = grid; }
+
+            public override int Add(params object[] values)
+            {
+                grid.addingValues = true;
+                try { return base.Add(values); } finally { grid.addingValues = false; }
+            }
+        }
 
         /// <summary>The columns a data source generates are Gizmox columns too (the code reads every column as one).</summary>
         class ColumnCollection : WF.DataGridViewColumnCollection
@@ -114,7 +130,7 @@ namespace Gizmox.WebGUI.Forms
         protected override void OnCellClick(WF.DataGridViewCellEventArgs e) => base.OnCellClick(Wrap(e));
         protected override void OnCellDoubleClick(WF.DataGridViewCellEventArgs e) => base.OnCellDoubleClick(Wrap(e));
         protected override void OnCellContentClick(WF.DataGridViewCellEventArgs e) => base.OnCellContentClick(Wrap(e));
-        protected override void OnCellValueChanged(WF.DataGridViewCellEventArgs e) => base.OnCellValueChanged(Wrap(e));
+        protected override void OnCellValueChanged(WF.DataGridViewCellEventArgs e) { if (!addingValues) base.OnCellValueChanged(Wrap(e)); }
         protected override void OnCellEndEdit(WF.DataGridViewCellEventArgs e) => base.OnCellEndEdit(Wrap(e));
         protected override void OnCellValidated(WF.DataGridViewCellEventArgs e) => base.OnCellValidated(Wrap(e));
         protected override void OnCellEnter(WF.DataGridViewCellEventArgs e) => base.OnCellEnter(Wrap(e));
