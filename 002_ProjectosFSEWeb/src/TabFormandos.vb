@@ -34,7 +34,7 @@ Inherits UserControlBase
         ' title is the course year plus one.
         spanList.Add(New DataGridViewExtenderizer.Header With {.Title = _curso.Ano, .ColSpan = 4, .StartIndex = col3.Index})
         spanList.Add(New DataGridViewExtenderizer.Header With {.Title = _curso.Ano + 1, .ColSpan = 4, .StartIndex = col7.Index})
-        spanList.Add(New DataGridViewExtenderizer.Header With {.Title = "Total", .ColSpan = 4, .StartIndex = col9.Index})
+        spanList.Add(New DataGridViewExtenderizer.Header With {.Title = "Total", .ColSpan = 2, .StartIndex = col11.Index})
         spanList.Add(New DataGridViewExtenderizer.Header With {.Title = "", .ColSpan = 1, .StartIndex = dgtScroll.Index})
 
         DataGridViewExtenderizer.Extend(DGListaFormandos, spanList)
