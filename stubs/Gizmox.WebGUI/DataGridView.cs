@@ -168,7 +168,12 @@ namespace Gizmox.WebGUI.Forms
         string ToolTipText { get; set; }
     }
 
-    public class DataGridViewTextBoxCell : WF.DataGridViewTextBoxCell, DataGridViewCell { }
+    /// <summary>A text cell; setting the value it already holds changes nothing and raises no CellValueChanged (the code sets
+    /// a row's computed cells from that event).</summary>
+    public class DataGridViewTextBoxCell : WF.DataGridViewTextBoxCell, DataGridViewCell
+    {
+        protected override bool SetValue(int rowIndex, object value) => Equals(GetValue(rowIndex), value) || base.SetValue(rowIndex, value);
+    }
     public class DataGridViewCheckBoxCell : WF.DataGridViewCheckBoxCell, DataGridViewCell { }
     public class DataGridViewComboBoxCell : WF.DataGridViewComboBoxCell, DataGridViewCell { }
 
