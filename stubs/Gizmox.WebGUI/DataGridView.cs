@@ -77,11 +77,15 @@ namespace Gizmox.WebGUI.Forms
 
         bool addingValues;
 
-        /// <summary>Mono raises CellValueChanged for each value of a row being added; as in .NET the values of a new row raise none.</summary>
-        class RowCollection : WF.DataGridViewRowCollection
+        /// <summary>Mono raises CellValueChanged for each value of a row being added; as in .NET the values of a new row raise none.
+        /// As in Visual WebGUI, rows may be moved while the rows are enumerated: the loop goes over the rows as they were.</summary>
+        class RowCollection : WF.DataGridViewRowCollection, System.Collections.IEnumerable
         {
             readonly DataGridView grid;
             public RowCollection(DataGridView grid) : base(grid) { this.grid = grid; }
+
+            System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() =>
+                Enumerable.Range(0, Count).Select(i => this[i]).ToList().GetEnumerator();
 
             public override int Add(params object[] values)
             {
