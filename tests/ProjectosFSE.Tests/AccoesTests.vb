@@ -93,6 +93,17 @@ Public Class AccoesTests
         Assert.Equal({33.0, 12, 53, 12}, {lig.HorasSala1Semestre, lig.HorasFCT2Semestre, lig.TotalSala, lig.TotalFCT})
     End Sub
 
+    ''' <summary>EP and CEF take their subjects from the school's vocational and basic-education modules, which the sample has.</summary>
+    <Theory>
+    <InlineData("btnEP")>
+    <InlineData("btnCEF")>
+    Public Sub CaracterizacaoNaoAcrescentaDisciplinasQuandoVemDosModulosDaEscola(medida As String)
+        Dim ini = Abre(medida)
+        Call New AccoesServices().SaveAccao(New Accao With {.Fk_Projecto = SessionData.ProjectoActivo.Pk_Projecto, .NumeroCurso = 1, .NumeroAccao = 1, .Designacao = "TIG", .DesignacaoTurma = "10.º TIG"})
+
+        Assert.False(AchaEm(Of TabCaracterizacao)(Accoes(ini)).CmdInserirDadosAccao.Visible)
+    End Sub
+
     ''' <summary>Measures other than 1 take the 3- or 4-year tabs when the project spans 3 or 4 calendar years.</summary>
     <Theory>
     <InlineData(2, GetType(TabCaracterizacao), GetType(TabFormandos), GetType(TabFormadores))>
