@@ -198,7 +198,7 @@ Public Class TabFormadores4Anos : Inherits UserControlBase
         Dim dto = CType(DGListaFormadores.CurrentRow.Tag, DadosFormadorAccao)
 
         Dim frm As New J_AlterarHorasFormacao
-        frm.PopulateForm(dto, _Curso.Pk_Accao, False)
+        frm.PopulateForm(dto, _Curso.Pk_Accao, True)
         ' The handler is attached before ShowDialog, so a change saved in the dialog reaches
         ' ActualizaGrid.
         AddHandler frm.HorasDeFormacaoAlteradas, AddressOf ActualizaGrid

@@ -117,22 +117,24 @@ Public Class AccoesTests
         Assert.Equal({car, fos, fes}, {m.tabCaraterizacao, m.tabFormandos, m.tabFormadores}.Select(Function(t) t.Controls(0).GetType))
     End Sub
 
-    <Fact>
-    Public Sub NumProjetoDe3AnosAsHorasDoTerceiroAnoContamNosTotais()
+    <Theory>
+    <InlineData(3)>
+    <InlineData(4)>
+    Public Sub NumProjetoDe3Ou4AnosAsHorasDoTerceiroAnoContamNosTotais(anos As Integer)
         Dim ini = Abre("btnFM")
-        NovoProjecto(ini, 3)
+        NovoProjecto(ini, anos)
         Dim ac = NovaTurma(ini, "7")
         Dim fo = NovoFormando(ac, "Ana Costa", "")
         Dim fr = NovoFormador(ac, "Rui Lopes", 1, "123456789")
         Dim m = Accoes(ini)
 
         m.TabControl1.SelectedTab = m.tabFormandos
-        DuploClique(AchaEm(Of TabFormandos3Anos)(m).DGListaFormandos)
+        DuploClique(AchaEm(Of SWF.DataGridView)(m.tabFormandos))
         Dim jf = Ambiente.Janelas(Of J_AlteraHorasFormacaoFormando).Single
         jf.txtHorasSala3Ano.Text = "40"
         jf.cmdGravar.PerformClick()
         m.TabControl1.SelectedTab = m.tabFormadores
-        DuploClique(AchaEm(Of TabFormadores3Anos)(m).DGListaFormadores)
+        DuploClique(AchaEm(Of SWF.DataGridView)(m.tabFormadores))
         Dim jr = Ambiente.Janelas(Of J_AlterarHorasFormacao).Single
         jr.txtHorasSala3Ano.Text = "15"
         jr.cmdGravar.PerformClick()
