@@ -201,6 +201,24 @@ namespace Gizmox.WebGUI.Forms
         public bool AllowDrag { get; set; }
         public void UnregisterClientAction() { }
         public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+
+        WF.TabControl hiddenFrom;
+        int hiddenAt;
+        /// <summary>Hiding a page takes its tab out of the tab control; showing it puts the tab back in its place.</summary>
+        public new void Hide()
+        {
+            if (!(Parent is WF.TabControl tabs)) return;
+            hiddenFrom = tabs;
+            hiddenAt = tabs.TabPages.IndexOf(this);
+            tabs.TabPages.Remove(this);
+        }
+
+        public new void Show()
+        {
+            if (hiddenFrom == null) return;
+            hiddenFrom.TabPages.Insert(System.Math.Min(hiddenAt, hiddenFrom.TabPages.Count), this);
+            hiddenFrom = null;
+        }
     }
 
     public class PictureBox : WF.PictureBox, Control
