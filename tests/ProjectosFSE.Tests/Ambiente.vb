@@ -16,15 +16,21 @@ Public Module Ambiente
     End Sub
 
     ''' <summary>
-    ''' Logs the user in through the login window, as the program's start shows it.
+    ''' Logs the user in through the login window, as the program's start shows it; once the session
+    ''' is logged on, the main window takes its place.
     ''' </summary>
     Public Function Entra(login As String, senha As String) As ProjectosFSE.Web.NewLogin
+        FechaJanelas()
         SqlServer.SqlServerFactory.DataFolder = Path.Combine(Path.GetTempPath(), "ProjectosFSE.Tests", Guid.NewGuid().ToString("N"))
         Dim janela = DirectCast(Host.Start(Nothing), ProjectosFSE.Web.NewLogin)
+        ' The earlier tests' screens answer to the session current when a message goes out: they
+        ' leave the bus, as at "Sair".
+        MilaLia.Core.Bus.WeakReferenceBus.Instance().ClearFor(System.Web.HttpContext.Current.Session.SessionID)
         janela.Show()
         janela.txtLogin.Text = login
         janela.txtSenha.Text = senha
         DirectCast(DirectCast(janela, System.Windows.Forms.Form).Controls.Find("cmdOK", True).Single(), System.Windows.Forms.Button).PerformClick()
+        System.Windows.Forms.Application.RaiseIdle(EventArgs.Empty)
         Return janela
     End Function
 
