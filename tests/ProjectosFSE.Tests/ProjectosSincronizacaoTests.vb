@@ -1,0 +1,223 @@
+Imports Xunit
+Imports MilaLia.Core.Extensions
+Imports ProjectosFSE.DAL
+Imports ProjectosFSE.Web
+Imports DAL = ProjectosFSE.DAL
+Imports WF = System.Windows.Forms
+
+''' <summary>
+''' Projects, their courses and the synchronisation from the school-management suite, through the
+''' screens of the Projetos and Ações areas as the logged-in administrator reaches them.
+''' </summary>
+Public Class ProjectosSincronizacaoTests
+
+    <Fact>
+    Public Sub CriaEditaEApagaUmProjecto()
+        Dim lista = AbreProjetos("btnEP").ListaProjectos1
+        lista.CmdAdicionarProjecto.PerformClick()
+        Dim tipo = Ambiente.Janelas(Of JTipoProjeto)().Single()
+        tipo.rbtAnual.Checked = True
+        tipo.btEscolher.PerformClick()
+        Dim j = Ambiente.Janelas(Of J_InserirProjecto)().Single()
+        j.txtNumeroProjecto.Text = "TESTE-1"
+        j.txtDataInicio.Text = "01-09-2030"
+        j.txtDataFim.Text = "31-08-2031"
+        j.txtNMeses.Text = "14"
+        j.txtNumMin.Text = "50"
+        j.CmdGravar.PerformClick()
+        Dim p = (New ProjectoCollection).Where(Projecto.Columns.Numero, "TESTE-1").Load().Single()
+        Assert.Equal("1/2030", (New MEFFCollection).Where(MEFF.Columns.Fk_Projecto, p.Pk_Projecto).Load().Single().Designacao)
+        Assert.Equal(12, (New MesesImputacaoCollection).Where(MesesImputacao.Columns.Fk_Projecto, p.Pk_Projecto).Load().Count)
+        Ambiente.Janelas(Of J_EstruturaCustos)().Single().btnGuardar.PerformClick()
+        Assert.NotEmpty((New ResumoMontantesRubricaCollection).Where(DAL.ResumoMontantesRubrica.Columns.Fk_Projecto, p.Pk_Projecto).Load())
+
+        DuploClique(lista.DGListaProjectos, LinhaDo(lista.DGListaProjectos, "TESTE-1"))
+        j = Ambiente.Janelas(Of J_InserirProjecto)().Single()
+        j.txtTaxaImputacao.Text = "75"
+        j.CmdGravar.PerformClick()
+        Assert.Equal(75.0, New Projecto(p.Pk_Projecto).TaxaImputacao)
+
+        lista.DGListaProjectos.CurrentCell = lista.DGListaProjectos.Rows(LinhaDo(lista.DGListaProjectos, "TESTE-1")).Cells(1)
+        lista.CmdRemoverProjecto.PerformClick()
+        Ambiente.Janelas(Of MyYesOrNoMessageBox)().Single().BtSim.PerformClick()
+        Assert.Empty((New ProjectoCollection).Where(Projecto.Columns.Numero, "TESTE-1").Load())
+        Assert.Empty((New MEFFCollection).Where(MEFF.Columns.Fk_Projecto, p.Pk_Projecto).Load())
+    End Sub
+
+    <Fact>
+    Public Sub UmProjectoComDocumentosNaoSeApagaEOsOutrosLevamAsSuasAccoes()
+        Dim lista = AbreProjetos("btnEP").ListaProjectos1
+        Dim p As Projecto = lista.DGListaProjectos.Rows(0).Tag
+        Dim doc As New Documento With {.Fk_Projecto = p.Pk_Projecto}
+        doc.Save()
+        lista.CmdRemoverProjecto.PerformClick()
+        Assert.Equal("Não pode apagar um projecto com documentos!", Ambiente.Janelas(Of MyOwnMessageBox)().Single().LblMessageText.Text)
+        Assert.Single((New ProjectoCollection).Where(Projecto.Columns.Pk_Projecto, p.Pk_Projecto).Load())
+
+        Documento.Delete(doc.Pk_Documento)
+        Dim a As New Accao With {.Fk_Projecto = p.Pk_Projecto, .Designacao = "A apagar"}
+        a.Save()
+        Call New FormandoEmAccao With {.Fk_Accao = a.Pk_Accao, .Fk_Formando = 1}.Save()
+        Call New ProjectosServices().DeleteProjecto(p.Pk_Projecto)
+        Assert.Empty((New AccaoCollection).Where(Accao.Columns.Pk_Accao, a.Pk_Accao).Load())
+        Assert.Empty((New FormandoEmAccaoCollection).Where(FormandoEmAccao.Columns.Fk_Accao, a.Pk_Accao).Load())
+    End Sub
+
+    <Fact>
+    Public Sub AdicionaEditaEApagaUmCurso()
+        Dim menu = AbreProjetos("btnFM")
+        Dim cursos = menu.ListaCursos1
+        Assert.True(cursos.CmdInserirCurso.Visible)
+        cursos.CmdInserirCurso.PerformClick()
+        Dim j = Ambiente.Janelas(Of J_InserirCurso)().Single()
+        j.txtNumeroCurso.Text = "7"
+        j.txtNumeroAccao.Text = "1"
+        j.txtDesignacao.Text = "Curso de teste"
+        j.txtNumeroAlunos.Text = "12"
+        j.txtHoras.Text = "300"
+        j.CmdGravar.PerformClick()
+        Dim r = cursos.DGListaCursos.Rows.Cast(Of WF.DataGridViewRow).Single(Function(x) CStr(x.Cells(2).Value) = "Curso de teste")
+        Assert.Equal("12", CStr(r.Cells(4).Value))
+        Assert.Equal("300", CStr(r.Cells(5).Value))
+        Dim a As Accao = r.Tag
+
+        DuploClique(cursos.DGListaCursos, r.Index)
+        j = Ambiente.Janelas(Of J_InserirCurso)().Single()
+        j.txtHoras.Text = "320"
+        j.CmdGravar.PerformClick()
+        Assert.Equal(320.0, CDbl(New Accao(a.Pk_Accao).HorasEmCandidatura))
+
+        Call New FormadorEmAccao With {.Fk_Accao = a.Pk_Accao, .Fk_Formador = 1}.Save()
+        cursos.DGListaCursos.CurrentCell = cursos.DGListaCursos.Rows(cursos.DGListaCursos.Rows.Cast(Of WF.DataGridViewRow).Single(Function(x) CStr(x.Cells(2).Value) = "Curso de teste").Index).Cells(2)
+        cursos.CmdRemoverCurso.PerformClick()
+        Ambiente.Janelas(Of MyYesOrNoMessageBox)().Single().BtSim.PerformClick()
+        Assert.Empty((New AccaoCollection).Where(Accao.Columns.Pk_Accao, a.Pk_Accao).Load())
+        Assert.Empty((New FormadorEmAccaoCollection).Where(FormadorEmAccao.Columns.Fk_Accao, a.Pk_Accao).Load())
+    End Sub
+
+    ''' <summary>Each measure takes its own branch of the service: EP, CEF, Vocacional, EFA-E, EFA-P.</summary>
+    <Theory>
+    <InlineData("btnEP", 1)>
+    <InlineData("btnCEF", 1)>
+    <InlineData("btnVoc", 0)>
+    <InlineData("btnEFA_E", 1)>
+    <InlineData("btnEFA_P", 1)>
+    Public Sub SincronizaUmProjectoDeCadaMedida(botao As String, turmas As Integer)
+        Dim menu = AbreProjetos(botao)
+        Dim p = Sincroniza(menu.ListaProjectos1)
+        Dim accoes = (New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p.Pk_Projecto).Load()
+        Assert.Equal(turmas, accoes.Count)
+        If turmas > 0 Then Assert.NotEmpty((New FormadorEmAccaoCollection).Where(FormadorEmAccao.Columns.Fk_Accao, accoes(0).Pk_Accao).Load())
+        Assert.Equal(Now.Date.ToString, New DataSincronizacao(DataSincronizacao.Columns.Fk_Projecto, p.Pk_Projecto).Data)
+        Assert.Equal(accoes.Count, menu.ListaCursos1.DGListaCursos.Rows.Count)
+    End Sub
+
+    ''' <summary>The sample EP class: its subject figures from the suite, the trainers' and trainees' hours.</summary>
+    <Fact>
+    Public Sub AsHorasSincronizadasDoProfissionalChegamAsDisciplinasFormadoresEFormandos()
+        Dim p = Sincroniza(AbreProjetos("btnEP").ListaProjectos1)
+        Dim a = (New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p.Pk_Projecto).Load().Single()
+        Dim discs = (New DisciplinaDaAccaoCollection).Where(DisciplinaDaAccao.Columns.Fk_Accao, a.Pk_Accao).Load()
+        Dim d1 = discs.Single(Function(d) d.Fk_OfertaCurricular = 1)
+        Assert.Equal("1", d1.TP)
+        Assert.Equal(320.0, CDbl(d1.NormalAprovado))
+        Dim d4 = discs.Single(Function(d) d.Fk_OfertaCurricular = 4)
+        Assert.Equal("2", d4.TP)
+        Assert.Equal(480.0, CDbl(d4.DesdobradoAprovado))
+        Dim formadores = (New FormadorEmAccaoCollection).Where(FormadorEmAccao.Columns.Fk_Accao, a.Pk_Accao).Load()
+        Assert.True(formadores.All(Function(f) f.TotalSala > 0))
+    End Sub
+
+    <Fact>
+    Public Sub ProfessoresSemNifSaoListadosEImpressosSemSincronizar()
+        Dim lista = AbreProjetos("btnEP").ListaProjectos1
+        Dim prof = New InovarDal.DALIDENT.ProfessorCollection().Load().First()
+        prof.NumeroContribuinte = ""
+        prof.Save()
+        lista.btnSincronisacao.PerformClick()
+        Ambiente.Janelas(Of JPedidoDeDatas)().Single().CmdGravar.PerformClick()
+        Dim erros = Ambiente.Janelas(Of JErrosProgressBar)().Single()
+        Assert.Contains("O professor '" & prof.Nome & "' não tem NIF preenchido.", erros.txtErros.Text)
+        Dim p As Projecto = lista.DGListaProjectos.CurrentRow.Tag
+        Assert.Empty((New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p.Pk_Projecto).Load())
+        Dim pasta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads")
+        Dim antes = If(IO.Directory.Exists(pasta), IO.Directory.GetFiles(pasta).Length, 0)
+        erros.btImprimir.PerformClick()
+        Assert.True(IO.Directory.GetFiles(pasta, "*.pdf").Length > 0 AndAlso IO.Directory.GetFiles(pasta).Length > antes)
+    End Sub
+
+    <Fact>
+    Public Sub ResincronizaAsTurmasDasAccoes()
+        Dim inicial = Entra()
+        Dim menu = Acha(Of MenuProjectos)(inicial)
+        DirectCast(DirectCast(menu.MenuMedidas1, WF.Control).Controls.Find("btnEFA_E", True).Single(), WF.Button).PerformClick()
+        Dim p = Sincroniza(menu.ListaProjectos1)
+        DataSincronizacao.Delete(DataSincronizacao.Columns.Fk_Projecto, p.Pk_Projecto)
+        FechaAvisos()
+        inicial.GetControlFromPanel(BarraMenu.MenuItem.Accoes)
+        Dim accoes = Acha(Of MenuAccoesNew)(inicial)
+        Assert.True(accoes.btnSincro.Visible)
+        accoes.btnSincro.PerformClick()
+        Ambiente.Janelas(Of JPedidoDeDatas)().Single().CmdGravar.PerformClick()
+        Espera(Function() accoes.lblData.Text = Now.Date.To_ddmmyyyyhhmmss)
+        Assert.Equal(Now.Date.ToString, New DataSincronizacao(DataSincronizacao.Columns.Fk_Projecto, p.Pk_Projecto).Data)
+    End Sub
+
+    Private Shared Function Sincroniza(lista As ListaProjectos) As Projecto
+        Assert.True(lista.btnSincronisacao.Visible)
+        lista.btnSincronisacao.PerformClick()
+        Ambiente.Janelas(Of JPedidoDeDatas)().Single().CmdGravar.PerformClick()
+        Espera(Function() Ambiente.Janelas(Of MyOwnMessageBox)().Any())
+        Assert.Equal("Os dados foram sincronizados com sucesso!", Ambiente.Janelas(Of MyOwnMessageBox)().Single().LblMessageText.Text)
+        Return DirectCast(lista.DGListaProjectos.CurrentRow.Tag, Projecto)
+    End Function
+
+    Private Shared Sub FechaAvisos()
+        For Each f In Ambiente.Janelas(Of MyOwnMessageBox)()
+            f.Close()
+        Next
+    End Sub
+
+    ''' <summary>Lets the host's timers run (the synchronisation ends through one) until done.</summary>
+    Private Shared Sub Espera(feito As Func(Of Boolean))
+        Dim fim = Now.AddSeconds(120)
+        Do Until feito() OrElse Now > fim
+            WF.Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+    End Sub
+
+    Private Shared Function Entra() As Inicial
+        ' The windows of an earlier test leave the bus; with no session current, all of them.
+        MilaLia.Core.Bus.WeakReferenceBus.Instance.ClearFor(System.Web.HttpContext.Current?.Session?.SessionID)
+        Ambiente.FechaJanelas()
+        Ambiente.Entra("admin", "admin123!")
+        WF.Application.RaiseIdle(EventArgs.Empty)
+        Return Ambiente.Janelas(Of Inicial)().Last()
+    End Function
+
+    Private Shared Function AbreProjetos(medida As String) As MenuProjectos
+        Dim menu = Acha(Of MenuProjectos)(Entra())
+        DirectCast(DirectCast(menu.MenuMedidas1, WF.Control).Controls.Find(medida, True).Single(), WF.Button).PerformClick()
+        Return menu
+    End Function
+
+    Private Shared Function LinhaDo(g As WF.DataGridView, numero As String) As Integer
+        Return g.Rows.Cast(Of WF.DataGridViewRow).First(Function(r) DirectCast(r.Tag, Projecto).Numero = numero).Index
+    End Function
+
+    Private Shared Sub DuploClique(g As WF.DataGridView, linha As Integer)
+        g.CurrentCell = g.Rows(linha).Cells(1)
+        GetType(WF.DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New WF.DataGridViewCellEventArgs(1, linha)})
+    End Sub
+
+    Private Shared Function Acha(Of T As WF.Control)(raiz As WF.Control) As T
+        For Each c As WF.Control In raiz.Controls
+            If TypeOf c Is T Then Return DirectCast(c, T)
+            Dim r = Acha(Of T)(c)
+            If r IsNot Nothing Then Return r
+        Next
+        Return Nothing
+    End Function
+
+End Class
