@@ -17,7 +17,7 @@ Public Module Ambiente
 
     ''' <summary>
     ''' Logs the user in through the login window, as the program's start shows it; once the session
-    ''' is logged on, the main window takes its place.
+    ''' is logged on, the main window takes its place when the program is next idle.
     ''' </summary>
     Public Function Entra(login As String, senha As String) As ProjectosFSE.Web.NewLogin
         FechaJanelas()
@@ -30,7 +30,6 @@ Public Module Ambiente
         janela.txtLogin.Text = login
         janela.txtSenha.Text = senha
         DirectCast(DirectCast(janela, System.Windows.Forms.Form).Controls.Find("cmdOK", True).Single(), System.Windows.Forms.Button).PerformClick()
-        System.Windows.Forms.Application.RaiseIdle(EventArgs.Empty)
         Return janela
     End Function
 
