@@ -112,10 +112,10 @@ Public Class ProjectosSincronizacaoTests
         Assert.Equal(accoes.Count, menu.ListaCursos1.DGListaCursos.Rows.Count)
     End Sub
 
-    ''' <summary>The sample EP class: its subject figures from the suite, the trainers' and trainees' hours.</summary>
+    ''' <summary>The sample EP class up to the school year's end: its subject figures from the suite, the trainers' and trainees' hours.</summary>
     <Fact>
     Public Sub AsHorasSincronizadasDoProfissionalChegamAsDisciplinasFormadoresEFormandos()
-        Dim p = Sincroniza(AbreProjetos("btnEP").ListaProjectos1)
+        Dim p = Sincroniza(AbreProjetos("btnEP").ListaProjectos1, New Date(If(Now.Month >= 9, Now.Year, Now.Year - 1) + 1, 8, 31))
         Dim a = (New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p.Pk_Projecto).Load().Single()
         Dim discs = (New DisciplinaDaAccaoCollection).Where(DisciplinaDaAccao.Columns.Fk_Accao, a.Pk_Accao).Load()
         Dim d1 = discs.Single(Function(d) d.Fk_OfertaCurricular = 1)
@@ -126,6 +126,13 @@ Public Class ProjectosSincronizacaoTests
         Assert.Equal(480.0, CDbl(d4.DesdobradoAprovado))
         Dim formadores = (New FormadorEmAccaoCollection).Where(FormadorEmAccao.Columns.Fk_Accao, a.Pk_Accao).Load()
         Assert.True(formadores.All(Function(f) f.TotalSala > 0))
+        ' The school leaves placement (FCT) hours out by default: 935 less its 35.
+        Dim formandos = (New FormandoEmAccaoCollection).Where(FormandoEmAccao.Columns.Fk_Accao, a.Pk_Accao).Load()
+        Assert.Equal(6, formandos.Count)
+        Dim f1 = formandos.Single(Function(f) New Formando(f.Fk_Formando).Fk_Aluno = 1)
+        Assert.Equal(520.0, f1.HorasSala2Semestre)
+        Assert.Equal(900.0, f1.TotalHoras)
+        Assert.Equal(formandos.Sum(Function(f) f.TotalHoras), CDbl(a.VolumeRealizado))
     End Sub
 
     <Fact>
@@ -163,10 +170,12 @@ Public Class ProjectosSincronizacaoTests
         Assert.Equal(Now.Date.ToString, New DataSincronizacao(DataSincronizacao.Columns.Fk_Projecto, p.Pk_Projecto).Data)
     End Sub
 
-    Private Shared Function Sincroniza(lista As ListaProjectos) As Projecto
+    Private Shared Function Sincroniza(lista As ListaProjectos, Optional ate As Date = Nothing) As Projecto
         Assert.True(lista.btnSincronisacao.Visible)
         lista.btnSincronisacao.PerformClick()
-        Ambiente.Janelas(Of JPedidoDeDatas)().Single().CmdGravar.PerformClick()
+        Dim datas = Ambiente.Janelas(Of JPedidoDeDatas)().Single()
+        If ate <> Nothing Then datas.dtp.Value = ate
+        datas.CmdGravar.PerformClick()
         Espera(Function() Ambiente.Janelas(Of MyOwnMessageBox)().Any())
         Assert.Equal("Os dados foram sincronizados com sucesso!", Ambiente.Janelas(Of MyOwnMessageBox)().Single().LblMessageText.Text)
         Return DirectCast(lista.DGListaProjectos.CurrentRow.Tag, Projecto)

@@ -213,6 +213,12 @@ INSERT INTO ConfigTurmaPeriodo (Fk_Turma, PeriodoClassico, Inicio, Fim) VALUES
   (1, 3, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+233 days'), datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+299 days'));
 
 INSERT INTO FSE_AccoesFormandos (Fk_Turma, FK_Aluno, DataAte, Situacao_Aluno, HorasFCT_SetDez, HorasFCT_JanJul, DiasFCT_SetDez, DiasFCT_JanJul, HorasSala_SetDez, HorasSala_JanJul, DiasSala_SetDez, DiasSala_JanJul, Total_Dias, Total_Horas) VALUES
+  (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), 2, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0),
+  (1, 2, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), 2, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0),
+  (1, 3, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), 2, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0),
+  (1, 4, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), 2, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0),
+  (1, 5, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), 2, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0),
+  (1, 6, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+1 days'), 2, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0, 0.0),
   (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+121 days'), 2, 0.0, 0.0, 0.0, 0.0, 380.0, 0.0, 64.0, 0.0, 64.0, 380.0),
   (1, 1, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+333 days'), 2, 0.0, 35.0, 0.0, 5.0, 380.0, 520.0, 64.0, 98.0, 167.0, 935.0),
   (1, 2, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+121 days'), 2, 0.0, 0.0, 0.0, 0.0, 374.0, 0.0, 63.0, 0.0, 63.0, 374.0),
