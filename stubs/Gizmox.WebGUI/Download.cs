@@ -17,14 +17,15 @@ namespace Gizmox.WebGUI.Forms
             Directory.CreateDirectory(folder);
             string path = Path.Combine(folder, Path.GetFileName(fileName));
             File.WriteAllBytes(path, data);
-            Tell(path);
+            Tell("Ficheiro", "O ficheiro foi guardado em:\n" + path);
             return path;
         }
 
-        static void Tell(string path)
+        /// <summary>A notice that does not block the program (as a message of the web page).</summary>
+        internal static void Tell(string title, string text)
         {
-            var form = new WF.Form { Text = "Ficheiro", Size = new Size(460, 150), StartPosition = WF.FormStartPosition.CenterScreen, TopMost = true };
-            var label = new WF.Label { Text = "O ficheiro foi guardado em:\n" + path, Dock = WF.DockStyle.Fill, Padding = new WF.Padding(10) };
+            var form = new WF.Form { Text = title, Size = new Size(460, 150), StartPosition = WF.FormStartPosition.CenterScreen, TopMost = true };
+            var label = new WF.Label { Text = text, Dock = WF.DockStyle.Fill, Padding = new WF.Padding(10) };
             var ok = new WF.Button { Text = "OK", Dock = WF.DockStyle.Bottom };
             ok.Click += (s, e) => form.Close();
             form.Controls.Add(label);

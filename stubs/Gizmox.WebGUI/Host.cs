@@ -28,9 +28,14 @@ namespace Gizmox.WebGUI.Forms
         /// <summary>Creates the context and returns the logon form to show first.</summary>
         public static WF.Form Start(IEnumerable<string> args)
         {
+            // As in the web host, an error in one event is shown to the user and the session goes on.
+            WF.Application.ThreadException -= ShowError;
+            WF.Application.ThreadException += ShowError;
             CreateContext(args);
             return current = CreateForm("LogonForm");
         }
+
+        static void ShowError(object sender, ThreadExceptionEventArgs e) => Download.Tell("Erro", e.Exception.Message);
 
         /// <summary>Creates HttpContext.Current with a new session, and the arguments from name=value pairs.</summary>
         public static void CreateContext(IEnumerable<string> args)
