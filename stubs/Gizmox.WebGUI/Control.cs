@@ -91,6 +91,8 @@ namespace Gizmox.WebGUI.Forms
                 var order = inner.Cast<WF.Control>().ToList();
                 var slots = docked.Select(c => order.IndexOf(c)).OrderByDescending(i => i).ToList();
                 for (int i = 0; i < docked.Count; i++) order[slots[i]] = docked[i];
+                // The page shows the children placed by position above the docked ones (buttons over a grid's header).
+                order = order.Where(c => c.Dock == WF.DockStyle.None).Concat(order.Where(c => c.Dock != WF.DockStyle.None)).ToList();
                 for (int i = 0; i < order.Count; i++)
                     if (inner.GetChildIndex(order[i]) != i) inner.SetChildIndex(order[i], i);
             }

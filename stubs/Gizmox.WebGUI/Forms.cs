@@ -22,6 +22,19 @@ namespace Gizmox.WebGUI.Forms
         /// <summary>The request: its arguments are the program's command-line name=value pairs.</summary>
         public Host.ContextHandle Context => Host.Context;
 
+        /// <summary>The page drew a popup's frame around its content: framing a borderless form keeps the size of its content.</summary>
+        public new WF.FormBorderStyle FormBorderStyle
+        {
+            get => base.FormBorderStyle;
+            set
+            {
+                var size = ClientSize;
+                bool framed = base.FormBorderStyle == WF.FormBorderStyle.None && value != WF.FormBorderStyle.None;
+                base.FormBorderStyle = value;
+                if (framed) ClientSize = size;
+            }
+        }
+
         /// <summary>A "PopUpMove" popup, drawn by the page with a title bar to move it, gets a tool window frame.</summary>
         protected override void OnLoad(EventArgs e)
         {
