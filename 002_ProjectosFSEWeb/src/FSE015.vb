@@ -80,7 +80,7 @@ Public Class FSE015
                 Try
                     ' If the year column can't be read, the cell gets 0 and the row is still
                     ' added.
-                    row.Add(r.Try(CStr(i), 0))
+                    row.Add(r.Try(CStr(i), 0.0))
                 Catch ex As Exception
                     row.Add(0)
                 End Try

@@ -108,9 +108,9 @@ Public Class ExecucaoFinanceiraMeffTests
         Dim ecra = Menu(Of MenuExecucaoFinanceira)(ini, "LblExecucaoFinanceira")
         Todos(Of FSE015)(ecra).Single().btFSE03.PerformClick()
         Dim texto = TextoDoPdf(Descarregado())
-        Assert.Contains("Outros encargos (Ano: " & p.DataInicio.Year & ")", texto)
-        Assert.Contains("350,5", texto)
-        Assert.Contains("FSE15", texto)
+        ' The heading's approved amount, its spending in each of the four years and its total.
+        Assert.Matches("1\.8 - Outros encargos \(Ano: " & p.DataInicio.Year & "\) +1000 +350,5 +0 +0 +0 +350,5", texto)
+        Assert.Contains("NomeMod: FSE15", texto)
     End Sub
 
     <Fact>
