@@ -203,9 +203,9 @@ Public Class ExecucaoFinanceiraMeffTests
         Dim ecra = Menu(Of MenuMeff)(ini, "LblMEFF")
         Todos(Of FSE016)(ecra).Single().btFSE16.PerformClick()
         Dim texto = TextoDoPdf(Descarregado())
-        Assert.Contains("1.8 - Outros encargos", texto)
-        Assert.Contains("250,75", texto)
-        Assert.Contains("1/" & p.DataInicio.Year, texto)
+        ' One column a MEFF, headed by its name.
+        Assert.Contains("Ano1: 1/" & p.DataInicio.Year, texto)
+        Assert.Matches("1\.8 - Outros encargos +250,75 +0 ", texto)
     End Sub
 
     <Fact>
