@@ -95,21 +95,24 @@ Public Class ProjectosSincronizacaoTests
         Assert.Empty((New FormadorEmAccaoCollection).Where(FormadorEmAccao.Columns.Fk_Accao, a.Pk_Accao).Load())
     End Sub
 
-    ''' <summary>Each measure takes its own branch of the service: EP, CEF, Vocacional, EFA-E, EFA-P.</summary>
+    ''' <summary>Each measure takes its own branch of the service: EP, CEF, Vocacional, EFA-E, EFA-P; each creates its class with trainers and trainees.</summary>
     <Theory>
-    <InlineData("btnEP", 1)>
-    <InlineData("btnCEF", 1)>
-    <InlineData("btnVoc", 0)>
-    <InlineData("btnEFA_E", 1)>
-    <InlineData("btnEFA_P", 1)>
-    Public Sub SincronizaUmProjectoDeCadaMedida(botao As String, turmas As Integer)
+    <InlineData("btnEP")>
+    <InlineData("btnCEF")>
+    <InlineData("btnVoc")>
+    <InlineData("btnEFA_E")>
+    <InlineData("btnEFA_P")>
+    Public Sub SincronizaUmProjectoDeCadaMedida(botao As String)
         Dim menu = AbreProjetos(botao)
         Dim p = Sincroniza(menu.ListaProjectos1)
-        Dim accoes = (New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p.Pk_Projecto).Load()
-        Assert.Equal(turmas, accoes.Count)
-        If turmas > 0 Then Assert.NotEmpty((New FormadorEmAccaoCollection).Where(FormadorEmAccao.Columns.Fk_Accao, accoes(0).Pk_Accao).Load())
+        Dim a = (New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p.Pk_Projecto).Load().Single()
+        Assert.NotEmpty((New FormadorEmAccaoCollection).Where(FormadorEmAccao.Columns.Fk_Accao, a.Pk_Accao).Load())
+        Dim formandos = (New FormandoEmAccaoCollection).Where(FormandoEmAccao.Columns.Fk_Accao, a.Pk_Accao).Load()
+        Assert.NotEmpty(formandos)
+        ' The done volume is the sum of the trainees' hours.
+        Assert.Equal(formandos.Sum(Function(f) f.TotalHoras), CDbl(a.VolumeRealizado), 0)
         Assert.Equal(Now.Date.ToString, New DataSincronizacao(DataSincronizacao.Columns.Fk_Projecto, p.Pk_Projecto).Data)
-        Assert.Equal(accoes.Count, menu.ListaCursos1.DGListaCursos.Rows.Count)
+        Assert.Equal(1, menu.ListaCursos1.DGListaCursos.Rows.Count)
     End Sub
 
     ''' <summary>The sample EP class up to the school year's end: its subject figures from the suite, the trainers' and trainees' hours.</summary>

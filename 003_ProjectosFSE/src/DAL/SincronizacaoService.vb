@@ -1678,6 +1678,7 @@ Public Class SincronizacaoService
 
             ' CInt rounds half to even: 12.5 becomes 12 and 13.5 becomes 14.
             Turma.VolumeRealizado = CInt(volume)
+            Turma.Save()
         Next
 
         qrFAA.BatchSave()
@@ -2219,6 +2220,7 @@ Public Class SincronizacaoService
 
             ' CInt rounds half to even: 12.5 becomes 12 and 13.5 becomes 14.
             Turma.VolumeRealizado = CInt(volume)
+            Turma.Save()
         Next
 
         qrFAA.BatchSave()
