@@ -1,0 +1,185 @@
+Imports System.IO
+Imports Xunit
+Imports MilaLia.Core.Bus
+Imports ProjectosFSE.DAL
+Imports ProjectosFSE.Web
+Imports ProjectosFSE.Web.Message
+Imports WF = System.Windows.Forms
+
+''' <summary>
+''' The session: logging in and out, the manual, and the measure and project chosen in the header.
+''' </summary>
+Public Class SessaoTests
+
+    <Fact>
+    Public Sub OAdministradorEntraComOsSeusDadosNaSessaoEORegistoDeAcesso()
+        Dim inicial = Entra("admin", "admin123!")
+
+        Assert.True(inicial.Visible)
+        Dim sessao = UserSession.GetFromSession()
+        Assert.Equal({1, "admin", "Supervisor"}, {CObj(sessao.IDUtilizadorPrograma), sessao.NomeUtilizador, sessao.TipoTipoUtilizadorPrograma})
+        Assert.True(sessao.TipoUtilizadorProgramaAdministrador)
+        Dim acesso = New ControloAcessosFSE(sessao.IDControloDeAcesso)
+        Assert.Equal({1, "Supervisor"}, {CObj(acesso.Fk_Utilizador), acesso.TipoUtilizador})
+        Assert.True(acesso.DataEntradaHasValue)
+        Assert.False(acesso.DataSaidaHasValue)
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
+    Public Sub CamposVaziosSenhaErradaEUtilizadorSemPerfilSaoRecusados()
+        Dim janela = Ambiente.Entra("", "")
+        Assert.Equal("Login/Senha inválidos!", Mensagem())
+
+        Tenta(janela, "admin", "errada")
+        Assert.Equal("Login/Senha inválidos!", Mensagem())
+        Assert.Empty(New ControloAcessosFSECollection().Load())
+
+        ' A user of the users database without a profile of the program.
+        ProjectosFSE.GalmelioMembership.CreateUser("semperfil", "semPerfil1", "semperfil@escola.example")
+        Tenta(janela, "semperfil", "semPerfil1")
+        Assert.Equal("Login/Senha inválidos!", Mensagem())
+
+        Assert.False(Gizmox.WebGUI.Forms.Host.Session.IsLoggedOn)
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
+    Public Sub OArgumentoDeEntradaDoSuporteERecusado()
+        ' A token without the signature part is refused before the support service is asked.
+        Ambiente.NovoArranque()
+        Dim token = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("suporte")).TrimEnd("="c)
+        Gizmox.WebGUI.Forms.Host.Start({"inovar=" & token}).Show()
+
+        Assert.Equal("Login/Senha inválidos!", Mensagem())
+        Assert.False(Gizmox.WebGUI.Forms.Host.Session.IsLoggedOn)
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
+    Public Sub OsPerfisDaoOTipoDeUtilizadorSemGuardarOsDeOutraEntrada()
+        Ambiente.NovoArranque()
+        Vars.Variaveis.PreencheDadosUtilizador({"supervisor", "PessoalAdministrativo"}, "utilizador", False)
+        Dim sessao = UserSession.GetFromSession()
+        Assert.Equal({2, "utilizador", "Supervisor/PESSOALADMINISTRATIVO"}, {CObj(sessao.IDUtilizadorPrograma), sessao.NomeUtilizador, sessao.TipoTipoUtilizadorPrograma})
+        Assert.True(sessao.TipoUtilizadorProgramaAdministrador And sessao.TipoUtilizadorProgramaPessoalAdministrativo)
+
+        Vars.Variaveis.PreencheDadosUtilizador({"Outro"}, "utilizador", True)
+        sessao = UserSession.GetFromSession()
+        Assert.False(sessao.TipoUtilizadorProgramaAdministrador Or sessao.TipoUtilizadorProgramaPessoalAdministrativo)
+    End Sub
+
+    <Fact>
+    Public Sub SairGravaASaidaLimpaASessaoEVoltaAoLogin()
+        Dim inicial = Entra("admin", "admin123!")
+        Dim idAcesso = UserSession.GetFromSession().IDControloDeAcesso
+
+        Clica(Por(Of WF.Label)(inicial, "LblSair"))
+        WF.Application.RaiseIdle(EventArgs.Empty)
+
+        Assert.True(New ControloAcessosFSE(idAcesso).DataSaidaHasValue)
+        Assert.Null(UserSession.GetFromSession().NomeUtilizador)
+        Assert.Empty(Ambiente.Janelas(Of Inicial)())
+        Assert.Single(Ambiente.Janelas(Of NewLogin)())
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
+    Public Sub OManualEEnviadoParaOsDownloads()
+        Dim inicial = Entra("admin", "admin123!")
+        Dim ficheiro = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", "manual.pdf")
+        File.Delete(ficheiro)
+
+        Dim link = Por(Of WF.LinkLabel)(inicial, "LinkLabel1")
+        GetType(WF.LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New WF.LinkLabelLinkClickedEventArgs(link.Links(0))})
+
+        Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(ficheiro), 0, 4))
+        Assert.Contains(Ambiente.Janelas(Of WF.Form)(), Function(f) f.Controls.OfType(Of WF.Label)().Any(Function(l) l.Text.EndsWith(ficheiro)))
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
+    Public Sub AMedidaEscolhidaDaAoCabecalhoOsSeusProjectosEOProjectoDaSessao()
+        Dim inicial = Entra("admin", "admin123!")
+        Dim recebido As New Recebe(Of ProjectoChanged)
+        WeakReferenceBus.Instance.Register(recebido)
+
+        Acha(Of MenuMedidas)(inicial).btnCEF.PerformClick()
+
+        Dim cef = SessionData.MedidaCorrente
+        Assert.Equal("CEF", cef.Abreviatura)
+        Dim numeros = ProjectosServices.GetListaProjetosAtivosNaMedida(cef.Pk_Medida).Select(Function(p) p.Numero).ToList()
+        Dim combo = Por(Of WF.ComboBox)(inicial, "cmbProjeto")
+        Assert.Equal(numeros, combo.Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("Value"))).ToList())
+        Assert.Equal(combo.Text, SessionData.ProjectoActivo.Numero)
+        Assert.Equal(SessionData.ProjectoActivo.Pk_Projecto, recebido.Mensagens.Single().Projecto.Pk_Projecto)
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
+    Public Sub OBarramentoSoEntregaAMensagemASessaoQueAEnviou()
+        Dim inicial = Entra("admin", "admin123!")
+        Dim projecto = SessionData.ProjectoActivo
+        Dim cef = New MedidaCollection().Load().Single(Function(m) m.Abreviatura = "CEF")
+
+        WeakReferenceBus.Instance.Publish(New MedidaChanged("outra sessão", cef))
+        Assert.Equal(projecto.Numero, Por(Of WF.ComboBox)(inicial, "cmbProjeto").Text)
+
+        WeakReferenceBus.Instance.Publish(New MedidaChanged(System.Web.HttpContext.Current.Session.SessionID, cef))
+        Assert.Equal(cef.Pk_Medida, SessionData.ProjectoActivo.Fk_Medida)
+        Ambiente.FechaJanelas()
+    End Sub
+
+    ''' <summary>Takes the messages of type T sent by the current session.</summary>
+    Private Class Recebe(Of T)
+        Implements IHandle(Of T)
+        Public ReadOnly Mensagens As New List(Of T)
+        Public ReadOnly Property Identity As String Implements IHandle(Of T).Identity
+            Get
+                Return System.Web.HttpContext.Current.Session.SessionID
+            End Get
+        End Property
+        Public Sub React(message As T) Implements IHandle(Of T).React
+            Mensagens.Add(message)
+        End Sub
+    End Class
+
+    ''' <summary>Logs in through the login window and returns the main window that replaces it.</summary>
+    Private Shared Function Entra(login As String, senha As String) As Inicial
+        If System.Web.HttpContext.Current IsNot Nothing Then WeakReferenceBus.Instance.ClearFor(System.Web.HttpContext.Current.Session.SessionID)
+        Ambiente.FechaJanelas()
+        Ambiente.Entra(login, senha)
+        WF.Application.RaiseIdle(EventArgs.Empty)
+        Return Ambiente.Janelas(Of Inicial)().Single()
+    End Function
+
+    Private Shared Sub Tenta(janela As NewLogin, login As String, senha As String)
+        janela.txtLogin.Text = login
+        janela.txtSenha.Text = senha
+        Por(Of WF.Button)(janela, "cmdOK").PerformClick()
+    End Sub
+
+    ''' <summary>The text of the open warning, which is then closed.</summary>
+    Private Shared Function Mensagem() As String
+        Dim aviso = Ambiente.Janelas(Of MyOwnMessageBox)().Single()
+        Mensagem = aviso.LblMessageText.Text
+        aviso.Close()
+    End Function
+
+    Private Shared Sub Clica(c As WF.Control)
+        GetType(WF.Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Por(Of T As WF.Control)(c As WF.Control, nome As String) As T
+        Return DirectCast(c.Controls.Find(nome, True).Single(), T)
+    End Function
+
+    Private Shared Function Acha(Of T As WF.Control)(c As WF.Control) As T
+        For Each filho As WF.Control In c.Controls
+            Dim r = If(TryCast(filho, T), Acha(Of T)(filho))
+            If r IsNot Nothing Then Return r
+        Next
+        Return Nothing
+    End Function
+
+End Class
