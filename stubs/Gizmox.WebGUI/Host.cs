@@ -47,6 +47,8 @@ namespace Gizmox.WebGUI.Forms
                 if (i > 0) Context.Arguments[arg.Substring(0, i)] = arg.Substring(i + 1);
             }
             Session.isLoggedOn = false;
+            // A new session drops a switch of forms still pending from the last one.
+            WF.Application.Idle -= SwitchWhenIdle;
             NewSession();
             // Every request ran in the culture of the settings' globalization section.
             var globalization = (GlobalizationSection)ConfigurationManager.GetSection("system.web/globalization");
@@ -122,6 +124,8 @@ namespace Gizmox.WebGUI.Forms
                 {
                     if (value == isLoggedOn) return;
                     isLoggedOn = value;
+                    // At most one switch pending: it shows the form of the state it finds when it runs.
+                    WF.Application.Idle -= SwitchWhenIdle;
                     if (current != null) WF.Application.Idle += SwitchWhenIdle;
                 }
             }
