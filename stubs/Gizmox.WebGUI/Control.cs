@@ -60,6 +60,7 @@ namespace Gizmox.WebGUI.Forms
 
             public void Add(Control value)
             {
+                Unspaced((WF.Control)value);
                 inner.Add((WF.Control)value);
                 added.Add((WF.Control)value);
                 DockInAddedOrder();
@@ -68,6 +69,7 @@ namespace Gizmox.WebGUI.Forms
             public void Add(Control value, int column, int row)
             {
                 owner.SuspendLayout();
+                Unspaced((WF.Control)value);
                 ((WF.TableLayoutControlCollection)inner).Add((WF.Control)value, column, row);
                 owner.ResumeLayout(false);
             }
@@ -76,6 +78,13 @@ namespace Gizmox.WebGUI.Forms
                 inner.AddRange(controls.Cast<WF.Control>().ToArray());
                 added.AddRange(controls.Cast<WF.Control>());
                 DockInAddedOrder();
+            }
+
+            // Visual WebGUI puts no margin around the children of a flow or table layout (its designers sized them to
+            // fill their cells); WinForms' default of 3 pixels a side is taken off, a margin set by the code stays.
+            void Unspaced(WF.Control c)
+            {
+                if ((owner is WF.FlowLayoutPanel || owner is WF.TableLayoutPanel) && c.Margin == new WF.Padding(3)) c.Margin = WF.Padding.Empty;
             }
 
             // Visual WebGUI docks the children in the order they were added, those that fill last; WinForms docks
