@@ -101,6 +101,9 @@ namespace Gizmox.WebGUI.Forms
                 var ticket = string.IsNullOrEmpty(cookie?.Value) ? null : FormsAuthentication.Decrypt(cookie.Value);
                 if (ticket != null) HttpContext.Current.User = new GenericPrincipal(new FormsIdentity(ticket), new string[0]);
                 current = CreateForm("MainForm");
+                // The main form filled the browser window.
+                current.StartPosition = WF.FormStartPosition.Manual;
+                current.Bounds = WF.Screen.FromControl(old).WorkingArea;
             }
             else
             {
