@@ -66,8 +66,9 @@ namespace Gizmox.WebGUI.Forms
             {
                 if (!inner.Contains(header)) inner.Add(header);
                 var spanned = Enumerable.Range(header.ColIndex, header.ColSpan).Where(left.ContainsKey).ToList();
+                // Read back, Visible is also false while the grid is hidden (a tab not shown yet): that one must be placed too.
                 header.Visible = spanned.Count > 0;
-                if (!header.Visible) continue;
+                if (spanned.Count == 0) continue;
                 int from = left[spanned[0]], to = left[spanned.Last()] + grid.Columns[spanned.Last()].Width;
                 header.SetBounds(from + 1, 1, to - from, rowHeight);
             }
