@@ -146,8 +146,6 @@ Public Class SessaoTests
 
     ''' <summary>Logs in through the login window and returns the main window that replaces it.</summary>
     Private Shared Function Entra(login As String, senha As String) As Inicial
-        If System.Web.HttpContext.Current IsNot Nothing Then WeakReferenceBus.Instance.ClearFor(System.Web.HttpContext.Current.Session.SessionID)
-        Ambiente.FechaJanelas()
         Ambiente.Entra(login, senha)
         WF.Application.RaiseIdle(EventArgs.Empty)
         Return Ambiente.Janelas(Of Inicial)().Single()
