@@ -29,9 +29,9 @@ namespace Gizmox.WebGUI.Forms
         public void UnregisterClientAction() { }
         public BorderStyle BorderStyle { get; set; }
         public new FlatStyle FlatStyle { get => (FlatStyle)base.FlatStyle; set => base.FlatStyle = Map.Flat(value); }
-        /// <summary>The page's button writes its text over its whole area; WinForms keeps 4 pixels around it, wraps
-        /// a short text in a narrow button and draws none in a button too low for a line.</summary>
-        protected override WF.Padding DefaultPadding => new WF.Padding(-4);
+        /// <summary>The page's button writes its text over its whole area inside its border; WinForms keeps 4 pixels
+        /// around it, wraps a short text in a narrow button and draws none in a button too low for a line.</summary>
+        protected override WF.Padding DefaultPadding => new WF.Padding(-3);
     }
 
     public class Panel : WF.Panel, Control
