@@ -96,8 +96,12 @@ namespace Gizmox.WebGUI.Forms
 
     public static class Link
     {
-        /// <summary>Opens the address in the user's browser.</summary>
-        public static void Open(string url) => Process.Start(url);
+        /// <summary>Opens the address in the user's browser; where no browser can be started, the user is told the address.</summary>
+        public static void Open(string url)
+        {
+            try { Process.Start(url); }
+            catch (Win32Exception) { Download.Tell("Endereço", "Abra este endereço no navegador:\n" + url); }
+        }
     }
 
     namespace Extenders
