@@ -41,10 +41,11 @@ Public Module Ambiente
     End Function
 
     ''' <summary>
-    ''' Closes every open window, so the next test starts with none.
+    ''' Closes every open window, so the next test starts with none: the newest first, as an open
+    ''' dialog keeps the windows under it from closing.
     ''' </summary>
     Public Sub FechaJanelas()
-        For Each janela In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+        For Each janela In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Reverse().ToList()
             janela.Close()
         Next
     End Sub
