@@ -107,11 +107,13 @@ namespace SqlServer
         static readonly Regex NPrefix = new Regex(@"(^|[^\w])N$", RegexOptions.IgnoreCase);
         static readonly Regex PlusBefore = new Regex(@"\+\s*$");
         static readonly Regex PlusAfter = new Regex(@"^\s*\+");
+        static readonly Regex SpacedOperator = new Regex(@"([<>!])\s+([=>])");
 
         /// <summary>
         /// Rewrites the T-SQL that SQLite cannot parse, outside string literals: the dbo schema
-        /// prefix, N'..' literals, ISNULL( (a keyword in SQLite), CONVERT's type argument, and a +
-        /// beside a string literal (string concatenation).
+        /// prefix, N'..' literals, ISNULL( (a keyword in SQLite), CONVERT's type argument, a +
+        /// beside a string literal (string concatenation), and a comparison written with a space
+        /// inside it ("> =", "< >").
         /// </summary>
         internal static string Adapt(string sql)
         {
@@ -125,6 +127,7 @@ namespace SqlServer
                 code = Dbo.Replace(code, "");
                 code = IsNull.Replace(code, "IFNULL(");
                 code = Convert.Replace(code, "CONVERT('$1',");
+                code = SpacedOperator.Replace(code, "$1$2");
                 if (afterLiteral) code = PlusAfter.Replace(code, " ||");
                 if (quote >= 0)
                 {
