@@ -10,6 +10,14 @@ Imports WF = System.Windows.Forms
 ''' screens of the Projetos and Ações areas as the logged-in administrator reaches them.
 ''' </summary>
 Public Class ProjectosSincronizacaoTests
+    Implements IDisposable
+
+    ''' <summary>Closes the test's windows, dialogs first: a window a dialog disables does not close.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In WF.Application.OpenForms.Cast(Of WF.Form)().Reverse().ToList()
+            f.Close()
+        Next
+    End Sub
 
     <Fact>
     Public Sub CriaEditaEApagaUmProjecto()
@@ -42,6 +50,88 @@ Public Class ProjectosSincronizacaoTests
         Ambiente.Janelas(Of MyYesOrNoMessageBox)().Single().BtSim.PerformClick()
         Assert.Empty((New ProjectoCollection).Where(Projecto.Columns.Numero, "TESTE-1").Load())
         Assert.Empty((New MEFFCollection).Where(MEFF.Columns.Fk_Projecto, p.Pk_Projecto).Load())
+    End Sub
+
+    ''' <summary>A triennial project: its first save gives the MEFF and months, then the cost structure of each of its years.</summary>
+    <Fact>
+    Public Sub CriaUmProjectoTrienalComOsCustosDeCadaAno()
+        Dim lista = AbreProjetos("btnEP").ListaProjectos1
+        lista.CmdAdicionarProjecto.PerformClick()
+        Dim tipo = Ambiente.Janelas(Of JTipoProjeto)().Single()
+        tipo.rbtTrienal.Checked = True
+        tipo.btEscolher.PerformClick()
+        Dim j = Ambiente.Janelas(Of JProjectoPT2020)().Single()
+        j.txtNumeroProjecto.Text = "TRI-1"
+        j.txtDataInicio.Text = "01-09-2030"
+        j.txtDataFim.Text = "31-08-2033"
+        j.txtNMeses.Text = "14"
+        j.txtNumMin.Text = "50"
+        j.CmdGravar.PerformClick()
+        Dim p = (New ProjectoCollection).Where(Projecto.Columns.Numero, "TRI-1").Load().Single()
+        Assert.True(p.ProjetoPT2020)
+        Assert.Equal(163.0, p.TaxaEscalaoA)
+        Assert.Equal("1/2030", (New MEFFCollection).Where(MEFF.Columns.Fk_Projecto, p.Pk_Projecto).Load().Single().Designacao)
+        Assert.Equal(12, (New MesesImputacaoCollection).Where(MesesImputacao.Columns.Fk_Projecto, p.Pk_Projecto).Load().Count)
+        Dim custos = Ambiente.Janelas(Of J_EstruturaCustos)().Single()
+        Assert.Equal(4, custos.cmbAno.Items.Count)
+        custos.cmbAno.SelectedIndex = 3
+        custos.btnGuardar.PerformClick()
+        Dim anos = (New ResumoMontantesRubricaCollection).Where(DAL.ResumoMontantesRubrica.Columns.Fk_Projecto, p.Pk_Projecto).Load()
+        Assert.True(anos.Count > 0 AndAlso anos.All(Function(r) r.Ano = 2033))
+        Assert.Empty(Ambiente.Janelas(Of JProjectoPT2020)())
+        Assert.Equal(p.Pk_Projecto, DirectCast(lista.DGListaProjectos.Rows(LinhaDo(lista.DGListaProjectos, "TRI-1")).Tag, Projecto).Pk_Projecto)
+    End Sub
+
+    ''' <summary>The bracket amounts of the session's project: its trainees' ASE brackets, priced, saved and shown again.</summary>
+    <Fact>
+    Public Sub OsValoresDosEscaloesGravamSeEVoltamAoEcra()
+        Dim lista = AbreProjetos("btnEP").ListaProjectos1
+        Sincroniza(lista)
+        FechaAvisos()
+        DuploClique(lista.DGListaProjectos, 0)
+        Dim j = Ambiente.Janelas(Of JProjectoPT2020)().Single()
+        j.btValorEsc.PerformClick()
+        Dim v = Ambiente.Janelas(Of J_ValorEscaloes)().Single()
+        Assert.Equal({"0", "1", "2"}, v.DGEscaloes.Rows.Cast(Of WF.DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).OrderBy(Function(x) x))
+        For Each r As WF.DataGridViewRow In v.DGEscaloes.Rows
+            r.Cells(1).Value = CStr(r.Cells(0).Value) & "0,5"
+        Next
+        v.CmdGravar.PerformClick()
+        j.btValorEsc.PerformClick()
+        v = Ambiente.Janelas(Of J_ValorEscaloes)().Single()
+        Assert.All(v.DGEscaloes.Rows.Cast(Of WF.DataGridViewRow), Sub(r) Assert.Equal(CDbl(CStr(r.Cells(0).Value) & "0,5"), CDbl(r.Cells(1).Value)))
+        ' Saved again, the amounts are updated in place.
+        Dim escalao = CStr(v.DGEscaloes.Rows(0).Cells(0).Value)
+        v.DGEscaloes.Rows(0).Cells(1).Value = "7"
+        v.CmdGravar.PerformClick()
+        Dim p As Projecto = lista.DGListaProjectos.Rows(0).Tag
+        Dim tabela = (New TabelaEscalaoPrecoCollection).Where(TabelaEscalaoPreco.Columns.FK_Projecto, p.Pk_Projecto).Load()
+        Assert.Equal(3, tabela.Count)
+        Assert.Equal(7.0, tabela.Single(Function(t) t.Escalao = escalao).Valor)
+    End Sub
+
+    ''' <summary>With the accounting module on, a heading's economic classification is picked from that year's budget classifications.</summary>
+    <Fact>
+    Public Sub AClassificacaoEconomicaEscolheSeDaContabilidade()
+        Dim lista = AbreProjetos("btnEP").ListaProjectos1
+        Dim config = Domain.Factorys.ConfiguracoesFactory.Get()
+        config.UsaContabPessoal = True
+        Domain.Factorys.ConfiguracoesFactory.Save(config)
+        ApplicationHelper.Refresh()
+        DuploClique(lista.DGListaProjectos, 0)
+        Ambiente.Janelas(Of JProjectoPT2020)().Single().CmdEstruturaCustos.PerformClick()
+        Dim custos = Ambiente.Janelas(Of J_EstruturaCustos)().Single()
+        Dim g = custos.DGEstruturaCustos
+        DuploClique(g, 0, 4)
+        Dim escolhe = Ambiente.Janelas(Of J_EscolheClassifEconomica)().Single()
+        Assert.True(escolhe.cmbClassificacaoEconomica.Visible)
+        Assert.Equal(4, escolhe.cmbClassificacaoEconomica.Items.Count)
+        escolhe.cmbClassificacaoEconomica.SelectedIndex = 1
+        escolhe.btnGuardar.PerformClick()
+        Assert.Equal("02.02.10B", CStr(g.Rows(0).Cells(4).Value))
+        Dim rv As Dto.RubricaView = g.Rows(0).Tag
+        custos.btnGuardar.PerformClick()
+        Assert.Equal("02.02.10B", New DAL.ResumoMontantesRubrica(rv.Pk_RubricaNoProjecto).ClassificacaoEconomica)
     End Sub
 
     <Fact>
@@ -218,9 +308,9 @@ Public Class ProjectosSincronizacaoTests
         Return g.Rows.Cast(Of WF.DataGridViewRow).First(Function(r) DirectCast(r.Tag, Projecto).Numero = numero).Index
     End Function
 
-    Private Shared Sub DuploClique(g As WF.DataGridView, linha As Integer)
-        g.CurrentCell = g.Rows(linha).Cells(1)
-        GetType(WF.DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New WF.DataGridViewCellEventArgs(1, linha)})
+    Private Shared Sub DuploClique(g As WF.DataGridView, linha As Integer, Optional coluna As Integer = 1)
+        g.CurrentCell = g.Rows(linha).Cells(coluna)
+        GetType(WF.DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New WF.DataGridViewCellEventArgs(coluna, linha)})
     End Sub
 
     Private Shared Function Acha(Of T As WF.Control)(raiz As WF.Control) As T
