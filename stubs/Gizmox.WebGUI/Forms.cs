@@ -22,6 +22,9 @@ namespace Gizmox.WebGUI.Forms
         /// <summary>The request: its arguments are the program's command-line name=value pairs.</summary>
         public Host.ContextHandle Context => Host.Context;
 
+        /// <summary>The size of the form's content: the page drew any frame around it.</summary>
+        public new System.Drawing.Size Size { get => ClientSize; set => ClientSize = value; }
+
         /// <summary>The page drew a popup's frame around its content: framing a borderless form keeps the size of its content.</summary>
         public new WF.FormBorderStyle FormBorderStyle
         {
