@@ -1,6 +1,7 @@
 -- Sample data for trying the jobs on a new FSE database: one active project of each measure for the
--- current year (the vocational one for the school year, September to August, as it must span two
--- calendar years), each with its first MEFF, its twelve months and every cost heading in use.
+-- current year (the EP, CEF and Vocacional ones for the school year, September to August, as their
+-- synchronisation splits them at the turn of the calendar year), each with its first MEFF, its twelve
+-- months and every cost heading in use.
 
 INSERT INTO Projecto (Fk_Medida, Numero, DataInicio, DataFim, Activo, PercentagemFSE, CreatedOn, ModifiedOn, CreatedBy, ModifiedBy,
   AlimentacaoEspecie, AlojamentoEspecie, TransporteEspecie, NumAlunosProjecto, NumTotalAlunosProjecto, NumTurmasProjecto,
@@ -8,9 +9,9 @@ INSERT INTO Projecto (Fk_Medida, Numero, DataInicio, DataFim, Activo, Percentage
   NumMinParaCalculos, ProjetoPT2020)
 SELECT Pk_Medida,
   'FSE-' || Abreviatura || '-' || strftime('%Y', 'now'),
-  CASE WHEN Pk_Medida = 1 THEN date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months')
+  CASE WHEN Pk_Medida IN (1, 2, 11) THEN date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months')
     ELSE date('now', 'start of year') END || ' 00:00:00',
-  CASE WHEN Pk_Medida = 1 THEN date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months', '+1 year', '-1 day')
+  CASE WHEN Pk_Medida IN (1, 2, 11) THEN date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months', '+1 year', '-1 day')
     ELSE date('now', 'start of year', '+1 year', '-1 day') END || ' 00:00:00',
   1, 85, datetime('now'), datetime('now'), 'admin', 'admin',
   0, 0, 0, 20, 20, 1, 1, 100, 14, 163, 81.5, 0, '', 50, 1
