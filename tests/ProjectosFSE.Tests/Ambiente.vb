@@ -26,6 +26,9 @@ Public Module Ambiente
         ' The earlier tests' screens answer to the session current when a message goes out: they
         ' leave the bus, as at "Sair".
         MilaLia.Core.Bus.WeakReferenceBus.Instance().ClearFor(System.Web.HttpContext.Current.Session.SessionID)
+        ' The school's settings and modules are kept for the whole program: they are read again from
+        ' this test's databases.
+        ProjectosFSE.Web.ApplicationHelper.Refresh()
         janela.Show()
         janela.txtLogin.Text = login
         janela.txtSenha.Text = senha
