@@ -87,15 +87,17 @@ namespace Gizmox.WebGUI.Forms
                 if ((owner is WF.FlowLayoutPanel || owner is WF.TableLayoutPanel) && c.Margin == new WF.Padding(3)) c.Margin = WF.Padding.Empty;
             }
 
-            // Visual WebGUI docks the children in the order they were added, those that fill last; WinForms docks
-            // from the last child to the first. The docked children swap places among themselves to match
-            // (docked children do not overlap, so the stacking of the others is kept). Tabs and flow or table
-            // layouts keep their order.
+            // Visual WebGUI docks the children at the top and bottom first, then those at the sides, each from the
+            // last added to the first (as WinForms does), those that fill last; WinForms docks them all from the last
+            // child to the first, whatever their side (the designers' positions show the page's order). The docked
+            // children swap places among themselves to match (docked children do not overlap, so the stacking of the
+            // others is kept). Tabs and flow or table layouts keep their order.
             void DockInAddedOrder()
             {
                 if (owner is WF.TabControl || owner is WF.FlowLayoutPanel || owner is WF.TableLayoutPanel) return;
                 added.RemoveAll(c => c.Parent != owner);
-                var docked = added.Where(c => c.Dock != WF.DockStyle.None && c.Dock != WF.DockStyle.Fill)
+                var docked = added.Where(c => c.Dock == WF.DockStyle.Top || c.Dock == WF.DockStyle.Bottom).Reverse()
+                    .Concat(added.Where(c => c.Dock == WF.DockStyle.Left || c.Dock == WF.DockStyle.Right).Reverse())
                     .Concat(added.Where(c => c.Dock == WF.DockStyle.Fill)).ToList();
                 var order = inner.Cast<WF.Control>().ToList();
                 var slots = docked.Select(c => order.IndexOf(c)).OrderByDescending(i => i).ToList();
