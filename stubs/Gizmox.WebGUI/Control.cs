@@ -63,6 +63,7 @@ namespace Gizmox.WebGUI.Forms
                 Unspaced((WF.Control)value);
                 inner.Add((WF.Control)value);
                 added.Add((WF.Control)value);
+                ((WF.Control)value).DockChanged += Redock;
                 DockInAddedOrder();
             }
             /// <summary>Adds to a table layout cell; the table is laid out later, once the designer code has set it up.</summary>
@@ -77,8 +78,12 @@ namespace Gizmox.WebGUI.Forms
             {
                 inner.AddRange(controls.Cast<WF.Control>().ToArray());
                 added.AddRange(controls.Cast<WF.Control>());
+                foreach (WF.Control c in controls) c.DockChanged += Redock;
                 DockInAddedOrder();
             }
+
+            // A child docked after it was added (the designer sets its Dock further down) takes its place then.
+            void Redock(object sender, EventArgs e) => DockInAddedOrder();
 
             // Visual WebGUI puts no margin around the children of a flow or table layout (its designers sized them to
             // fill their cells); WinForms' default of 3 pixels a side is taken off, a margin set by the code stays.
