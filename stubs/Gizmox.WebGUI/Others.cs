@@ -23,6 +23,9 @@ namespace Gizmox.WebGUI.Forms
         public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
         /// <summary>The address opened when the link is clicked.</summary>
         public string Url { get; set; }
+        /// <summary>Kept as a value: Mono draws a link label's text in its place only when it is aligned top left (else
+        /// partly or not at all, and the link cannot be clicked).</summary>
+        public new System.Drawing.ContentAlignment TextAlign { get; set; } = System.Drawing.ContentAlignment.TopLeft;
 
         protected override void OnLinkClicked(WF.LinkLabelLinkClickedEventArgs e)
         {
