@@ -132,6 +132,7 @@ Public Class J_CriaDocumentoTurmaAlimentacao
                 ' The endpoint address comes from the application setting CnnSIGE, not from the
                 ' client configuration.
                 s3Service.Endpoint.Address = New System.ServiceModel.EndpointAddress(ApplicationHelper.GetFromApplication.CnnSIGE)
+                sSige3.SetUrl(ApplicationHelper.GetFromApplication.CnnSIGE)
 
                 For Each AlunoTuple As Tuple(Of Integer, Integer) In TodosoAlunos
                     Dim MyPkAluno = AlunoTuple.Item1
