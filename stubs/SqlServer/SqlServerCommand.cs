@@ -88,6 +88,8 @@ namespace SqlServer
             inner.Connection = connection == null ? null : connection.Inner;
             inner.Transaction = transaction == null || transaction.Inner.Connection == null ? null : transaction.Inner;
             inner.CommandText = NestJoins(Adapt(commandText));
+            if (connection != null && connection.State == ConnectionState.Open)
+                inner.CommandText = QualifyOnColumns(inner.CommandText, connection.Columns);
             foreach (SqliteParameter p in inner.Parameters)
             {
                 if (!string.IsNullOrEmpty(p.ParameterName) && "@:$".IndexOf(p.ParameterName[0]) < 0)
@@ -186,6 +188,70 @@ namespace SqlServer
             }
             var sb = new StringBuilder(sql);
             foreach (var i in inserts.OrderByDescending(i => i.Key)) sb.Insert(i.Key, i.Value);
+            return sb.ToString();
+        }
+
+        static readonly Regex ScopeTokens = new Regex(@"'(?:[^']|'')*'|\(|\)|;|(?:\b(?:FROM|JOIN)\s+|(?<=\bJOIN\s*\(\s*))\[?([A-Za-z_]\w*)\]?(?:\s+(?:AS\s+)?(?!(?:ON|JOIN|INNER|LEFT|RIGHT|FULL|CROSS|OUTER|WHERE|GROUP|ORDER|HAVING|UNION|WITH)\b)([A-Za-z_]\w*))?|\b(?:SELECT|JOIN|INNER|LEFT|RIGHT|FULL|CROSS|WHERE|GROUP|ORDER|HAVING|UNION|ON)\b", RegexOptions.IgnoreCase);
+        static readonly Regex OnColumn = new Regex(@"'(?:[^']|'')*'|(?<![\w.@:$\[])[A-Za-z_]\w*(?![\w.\]]|\s*[.(])");
+
+        sealed class Scope
+        {
+            public List<string[]> Joined = new List<string[]>(), All = new List<string[]>(), OnJoined;
+            public int On = -1;
+        }
+
+        /// <summary>
+        /// SQL Server looks for an unqualified column of a join's ON among the tables joined up to that
+        /// ON; SQLite among all the tables of the query, and calls it ambiguous when another has it too.
+        /// Such a column is qualified with the one table (or its alias) joined up to that ON that has it.
+        /// Brackets of a join ("A JOIN (B JOIN C ON b_c) ON a_b") hand their tables on; a subquery keeps its own.
+        /// </summary>
+        internal static string QualifyOnColumns(string sql, Func<string, ICollection<string>> columns)
+        {
+            var ons = new List<Tuple<int, int, List<string[]>, List<string[]>>>();
+            var scopes = new Stack<Scope>();
+            var scope = new Scope();
+            Action<int> endOn = at =>
+            {
+                if (scope.On >= 0) ons.Add(Tuple.Create(scope.On, at, scope.OnJoined, scope.All));
+                scope.On = -1;
+            };
+            foreach (Match m in ScopeTokens.Matches(sql))
+            {
+                string t = m.Value.ToUpperInvariant();
+                if (t[0] == '\'') continue;
+                if (t == "(") { scopes.Push(scope); scope = new Scope { All = scope.All }; continue; }
+                endOn(m.Index);
+                if (t == ")")
+                {
+                    if (scopes.Count == 0) continue;
+                    var inner = scope;
+                    scope = scopes.Pop();
+                    if (inner.All == scope.All) scope.Joined.AddRange(inner.Joined);
+                }
+                else if (t == "SELECT") { scope.Joined = new List<string[]>(); scope.All = new List<string[]>(); }
+                else if (t == "ON") { scope.On = m.Index + m.Length; scope.OnJoined = scope.Joined.ToList(); }
+                else if (m.Groups[1].Success)
+                {
+                    var table = new[] { m.Groups[1].Value, m.Groups[2].Success ? m.Groups[2].Value : m.Groups[1].Value };
+                    scope.Joined.Add(table);
+                    scope.All.Add(table);
+                }
+            }
+            endOn(sql.Length);
+            while (scopes.Count > 0) { scope = scopes.Pop(); endOn(sql.Length); }
+            if (ons.Count == 0) return sql;
+            var inserts = new SortedDictionary<int, string>();
+            foreach (var on in ons.OrderByDescending(o => o.Item1))
+                foreach (Match c in OnColumn.Matches(sql.Substring(on.Item1, on.Item2 - on.Item1)))
+                {
+                    if (c.Value[0] == '\'' || inserts.ContainsKey(on.Item1 + c.Index)) continue;
+                    if (on.Item4.Count(tb => columns(tb[0]).Contains(c.Value)) < 2) continue;
+                    var owners = on.Item3.Where(tb => columns(tb[0]).Contains(c.Value)).ToList();
+                    if (owners.Count == 1) inserts[on.Item1 + c.Index] = owners[0][1] + ".";
+                }
+            var sb = new StringBuilder(sql);
+            foreach (var i in inserts.Reverse()) sb.Insert(i.Key, i.Value);
             return sb.ToString();
         }
 

@@ -1,5 +1,7 @@
 // Stands in for SQL Server: a connection on the SQLite file that "Database=<Name>" names.
 using System;
+using System.Collections.Concurrent;
+using System.Collections.Generic;
 using System.Data;
 using System.Data.Common;
 using Mono.Data.Sqlite;
@@ -10,6 +12,8 @@ namespace SqlServer
     {
         internal SqliteConnection Inner;
         string connectionString = "";
+        string file;
+        static readonly ConcurrentDictionary<string, HashSet<string>> TableColumns = new ConcurrentDictionary<string, HashSet<string>>();
 
         public override string ConnectionString
         {
@@ -45,9 +49,23 @@ namespace SqlServer
         public override void Open()
         {
             if (State == ConnectionState.Open) return;
-            string file = SqlServerFactory.EnsureDatabase(connectionString);
+            file = SqlServerFactory.EnsureDatabase(connectionString);
             Inner = new SqliteConnection("Data Source=" + file + ";Version=3;Default Timeout=30");
             Inner.Open();
+        }
+
+        /// <summary>The columns of a table of the database (none for a name that is no table), kept per database file.</summary>
+        internal ICollection<string> Columns(string table)
+        {
+            string key = file + "|" + table.ToLowerInvariant();
+            HashSet<string> names;
+            if (TableColumns.TryGetValue(key, out names)) return names;
+            names = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+            using (var cmd = new SqliteCommand("PRAGMA table_info([" + table + "])", Inner))
+            using (var reader = cmd.ExecuteReader())
+                while (reader.Read()) names.Add(reader.GetString(1));
+            if (names.Count > 0) TableColumns[key] = names;
+            return names;
         }
 
         public override void Close()
