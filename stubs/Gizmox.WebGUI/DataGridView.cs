@@ -134,7 +134,18 @@ namespace Gizmox.WebGUI.Forms
         protected override void OnCellClick(WF.DataGridViewCellEventArgs e) => base.OnCellClick(Wrap(e));
         protected override void OnCellDoubleClick(WF.DataGridViewCellEventArgs e) => base.OnCellDoubleClick(Wrap(e));
         protected override void OnCellContentClick(WF.DataGridViewCellEventArgs e) => base.OnCellContentClick(Wrap(e));
-        protected override void OnCellValueChanged(WF.DataGridViewCellEventArgs e) { if (!addingValues) base.OnCellValueChanged(Wrap(e)); }
+        protected override void OnCellValueChanged(WF.DataGridViewCellEventArgs e)
+        {
+            if (addingValues) return;
+            var args = (DataGridViewCellEventArgs)Wrap(e);
+            base.OnCellValueChanged(args);
+            cellValueChanged?.Invoke(this, args);
+        }
+
+        DataGridViewCellEventHandler cellValueChanged;
+        /// <summary>With Visual WebGUI's argument type, so that a handler taking it is removed by RemoveHandler (a handler
+        /// converted to WinForms' event type is a new delegate each time and would never be removed).</summary>
+        public new event DataGridViewCellEventHandler CellValueChanged { add => cellValueChanged += value; remove => cellValueChanged -= value; }
         protected override void OnCellEndEdit(WF.DataGridViewCellEventArgs e) => base.OnCellEndEdit(Wrap(e));
         protected override void OnCellValidated(WF.DataGridViewCellEventArgs e) => base.OnCellValidated(Wrap(e));
         protected override void OnCellEnter(WF.DataGridViewCellEventArgs e) => base.OnCellEnter(Wrap(e));

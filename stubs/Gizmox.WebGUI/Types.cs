@@ -71,6 +71,8 @@ namespace Gizmox.WebGUI.Forms
     }
     public delegate void KeyEventHandler(object sender, KeyEventArgs e);
 
+    public delegate void DataGridViewCellEventHandler(object sender, DataGridViewCellEventArgs e);
+
     public class DataGridViewCellEventArgs : WF.DataGridViewCellEventArgs
     {
         public DataGridViewCellEventArgs(int columnIndex, int rowIndex) : base(columnIndex, rowIndex) { }

@@ -94,6 +94,13 @@ Public Class DocumentosTests
         Dim ias = DocumentosServices.GetIAS(2026)
         Assert.Equal(Math.Round(ias * 12 / (52 * 5 * 7) * 100, 2), CDbl(bolsa.DGBolsa.Rows(0).Cells("dgtTotal").Value), 6)
 
+        ' Meals: the count typed in one row reaches the rows still at zero; total = meals x unit price.
+        Dim alimentacao = DirectCast(DocumentosDaTurma(menu, 5, Nothing, Nothing), J_CriaDocumentoTurmaAlimentacao)
+        Edita(alimentacao.DG, 0, "dgtVUni", "1,46")
+        Edita(alimentacao.DG, 0, "dgtNRefeicao", "20")
+        Assert.Equal(29.2, CDbl(alimentacao.DG.Rows(0).Cells("dgtVTotal").Value), 6)
+        Assert.Equal(20, CInt(alimentacao.DG.Rows(1).Cells("dgtNRefeicao").Value))
+
         Ambiente.FechaJanelas()
     End Sub
 
