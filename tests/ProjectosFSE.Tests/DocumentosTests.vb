@@ -105,6 +105,31 @@ Public Class DocumentosTests
     End Sub
 
     <Fact>
+    Public Sub RefeicoesDaTurmaContadasPeloServicoSIGE3()
+        Dim menu = AbreFormandos(False)
+        Dim endereco = "http://127.0.0.1:8036/SIGE3WebService.asmx"
+        Dim servico = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "Inovar", "Sige3Service", "bin", "Debug", "net48", "Sige3Service.exe"))
+        Dim sige = Process.Start(New ProcessStartInfo("mono", """" & servico & """ " & endereco & " """ & SqlServer.SqlServerFactory.DataFolder & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True})
+        Try
+            sige.StandardOutput.ReadLine()
+            Dim config = ProjectosFSE.Domain.Factorys.ConfiguracoesFactory.Get()
+            config.EnderecoSIGE = endereco
+            ProjectosFSE.Domain.Factorys.ConfiguracoesFactory.Save(config)
+            ApplicationHelper.Refresh()
+            Dim painel = DirectCast(DocumentosDaTurma(menu, 5, Nothing, Nothing), J_CriaDocumentoTurmaAlimentacao)
+            ' The service's replies come on the thread pool, not through the test runner's context.
+            Dim contexto = Threading.SynchronizationContext.Current
+            Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+            painel.btnRecalcular.PerformClick()
+            Threading.SynchronizationContext.SetSynchronizationContext(contexto)
+            Assert.Equal({15, 14, 15, 16, 0, 0}, painel.DG.Rows.Cast(Of WF.DataGridViewRow).Select(Function(r) CInt(r.Cells("dgtNRefeicao").Value)))
+        Finally
+            sige.Kill()
+        End Try
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub FicheiroDoBancoDaTransferenciasAosAlunosESEPAValido()
         Dim menu = AbreFormandos(False)
         DocumentosDaTurma(menu, 8, "12,5", "dgtTotal")
