@@ -53,4 +53,23 @@ Public Module Ambiente
         Next
     End Sub
 
+    ''' <summary>
+    ''' The first control of a type among a control's children, at any depth.
+    ''' </summary>
+    Public Function Acha(Of T As System.Windows.Forms.Control)(raiz As System.Windows.Forms.Control) As T
+        For Each c As System.Windows.Forms.Control In raiz.Controls
+            If TypeOf c Is T Then Return DirectCast(c, T)
+            Dim r = Acha(Of T)(c)
+            If r IsNot Nothing Then Return r
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Clicks a control as the user does, labels used as buttons included.
+    ''' </summary>
+    Public Sub Clica(c As System.Windows.Forms.Control)
+        GetType(System.Windows.Forms.Control).GetMethod("OnClick", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
 End Module

@@ -225,20 +225,10 @@ Public Class DiversosTests
         Return g.Rows.Cast(Of WF.DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToList()
     End Function
 
-    Private Shared Sub Clica(c As WF.Control)
-        GetType(WF.Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
 
     Private Shared Function Por(Of T As WF.Control)(c As WF.Control, nome As String) As T
         Return DirectCast(c.Controls.Find(nome, True).Single(), T)
     End Function
 
-    Private Shared Function Acha(Of T As WF.Control)(c As WF.Control) As T
-        For Each filho As WF.Control In c.Controls
-            Dim r = If(TryCast(filho, T), Acha(Of T)(filho))
-            If r IsNot Nothing Then Return r
-        Next
-        Return Nothing
-    End Function
 
 End Class

@@ -43,13 +43,5 @@ Public Class DocumentosFormadoresEFATests
         Ambiente.FechaJanelas()
     End Sub
 
-    Private Shared Function Acha(Of T As WF.Control)(raiz As WF.Control) As T
-        For Each c As WF.Control In raiz.Controls
-            If TypeOf c Is T Then Return DirectCast(c, T)
-            Dim r = Acha(Of T)(c)
-            If r IsNot Nothing Then Return r
-        Next
-        Return Nothing
-    End Function
 
 End Class

@@ -366,14 +366,6 @@ Public Class DocumentosTests
         Return Ambiente.Janelas(Of T)().Last()
     End Function
 
-    Private Shared Function Acha(Of T As WF.Control)(raiz As WF.Control) As T
-        For Each c As WF.Control In raiz.Controls
-            If TypeOf c Is T Then Return DirectCast(c, T)
-            Dim r = Acha(Of T)(c)
-            If r IsNot Nothing Then Return r
-        Next
-        Return Nothing
-    End Function
 
     Private Shared Sub Sim()
         Janela(Of MyYesOrNoMessageBox)().BtSim.PerformClick()
@@ -385,9 +377,6 @@ Public Class DocumentosTests
         Next
     End Sub
 
-    Private Shared Sub Clica(c As WF.Control)
-        GetType(WF.Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
 
     Private Shared Sub Liga(l As WF.LinkLabel)
         GetType(WF.LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l, {New WF.LinkLabelLinkClickedEventArgs(Nothing)})

@@ -261,9 +261,6 @@ Public Class ExecucaoFinanceiraMeffTests
         Return l
     End Function
 
-    Private Shared Sub Clica(c As WF.Control)
-        GetType(WF.Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
 
     Private Shared Sub DuploClique(grelha As WF.DataGridView, linha As Integer, Optional coluna As Integer = 0)
         grelha.CurrentCell = grelha.Rows(linha).Cells(coluna)

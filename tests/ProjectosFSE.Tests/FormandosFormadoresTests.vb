@@ -275,9 +275,6 @@ Public Class FormandosFormadoresTests
         Return DirectCast(janela.Controls.Find("btRGPDMostrar", True).Single(), WF.Button)
     End Function
 
-    Private Shared Sub Clica(c As WF.Control)
-        GetType(WF.Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
 
     Private Shared Sub Tecla(c As WF.Control, k As WF.Keys)
         GetType(WF.Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New WF.KeyEventArgs(k)})

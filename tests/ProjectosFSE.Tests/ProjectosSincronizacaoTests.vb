@@ -313,13 +313,5 @@ Public Class ProjectosSincronizacaoTests
         GetType(WF.DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New WF.DataGridViewCellEventArgs(coluna, linha)})
     End Sub
 
-    Private Shared Function Acha(Of T As WF.Control)(raiz As WF.Control) As T
-        For Each c As WF.Control In raiz.Controls
-            If TypeOf c Is T Then Return DirectCast(c, T)
-            Dim r = Acha(Of T)(c)
-            If r IsNot Nothing Then Return r
-        Next
-        Return Nothing
-    End Function
 
 End Class
