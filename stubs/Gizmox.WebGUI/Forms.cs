@@ -55,14 +55,18 @@ namespace Gizmox.WebGUI.Forms
 
         /// <summary>
         /// As in Visual WebGUI, ShowDialog returns at once and the code goes on through the dialog's events; the
-        /// dialog stays in front and the program's other windows take no input until it closes.
+        /// dialog stays in front and the program's other windows take no input until it closes. A window still
+        /// loading is disabled once shown: WinForms gives a window being created the state it has when its load
+        /// ends, and enabling the program's main window again does not reach its window.
         /// </summary>
         public new WF.DialogResult ShowDialog()
         {
             var others = new System.Collections.Generic.List<WF.Form>();
             foreach (WF.Form f in WF.Application.OpenForms)
                 if (f != this && f.Enabled) others.Add(f);
-            foreach (var f in others) f.Enabled = false;
+            foreach (var f in others)
+                if (f is Form loading && !loading.shown) loading.Shown += (s, e) => { if (dialogOpen) loading.Enabled = false; };
+                else f.Enabled = false;
             FormClosed += (s, e) => { dialogOpen = false; foreach (var f in others) if (!f.IsDisposed) f.Enabled = true; };
             dialogOpen = true;
             TopMost = true;
@@ -70,7 +74,13 @@ namespace Gizmox.WebGUI.Forms
             return WF.DialogResult.None;
         }
 
-        bool dialogOpen;
+        bool dialogOpen, shown;
+
+        protected override void OnShown(EventArgs e)
+        {
+            shown = true;
+            base.OnShown(e);
+        }
 
         /// <summary>An open dialog outlives the Using block around its ShowDialog, as in Visual WebGUI: closing it disposes it.</summary>
         protected override void Dispose(bool disposing)

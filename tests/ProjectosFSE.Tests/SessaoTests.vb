@@ -49,10 +49,29 @@ Public Class SessaoTests
         ' A token without the signature part is refused before the support service is asked.
         Ambiente.NovoArranque()
         Dim token = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("suporte")).TrimEnd("="c)
-        Gizmox.WebGUI.Forms.Host.Start({"inovar=" & token}).Show()
+        Dim janela = DirectCast(Gizmox.WebGUI.Forms.Host.Start({"inovar=" & token}), NewLogin)
+        Dim aviso As String = Nothing, recusado, recebeEntrada As Boolean
+        ' As at the program's start, the login window runs in the message loop, which ends when the
+        ' window closes: when the main window replaces it, or else here. The window system drops the
+        ' clicks and keys of a disabled window.
+        Dim entra As EventHandler =
+            Sub()
+                RemoveHandler WF.Application.Idle, entra
+                Try
+                    aviso = Mensagem()
+                    recusado = Not Gizmox.WebGUI.Forms.Host.Session.IsLoggedOn
+                    recebeEntrada = CBool(GetType(WF.Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("IsEnabled", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {janela.Handle}))
+                    Tenta(janela, "admin", "admin123!")
+                Finally
+                    If Not Gizmox.WebGUI.Forms.Host.Session.IsLoggedOn Then janela.Close()
+                End Try
+            End Sub
+        AddHandler WF.Application.Idle, entra
+        WF.Application.Run(janela)
 
-        Assert.Equal("Login/Senha inválidos!", Mensagem())
-        Assert.False(Gizmox.WebGUI.Forms.Host.Session.IsLoggedOn)
+        Assert.Equal("Login/Senha inválidos!", aviso)
+        Assert.True(recusado And recebeEntrada)
+        Assert.Single(Ambiente.Janelas(Of Inicial)())
         Ambiente.FechaJanelas()
     End Sub
 
