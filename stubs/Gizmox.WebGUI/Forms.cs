@@ -89,6 +89,13 @@ namespace Gizmox.WebGUI.Forms
             base.Dispose(disposing);
         }
 
+        /// <summary>The page let the user take a dialog away: one shown without a close box is closed with Esc.</summary>
+        protected override bool ProcessDialogKey(WF.Keys keyData)
+        {
+            if (keyData == WF.Keys.Escape && dialogOpen && FormBorderStyle == WF.FormBorderStyle.None) { Close(); return true; }
+            return base.ProcessDialogKey(keyData);
+        }
+
         protected override void OnFormClosing(WF.FormClosingEventArgs e)
         {
             var args = new FormClosingEventArgs(e.CloseReason, e.Cancel);

@@ -43,7 +43,9 @@ Public Class DiversosTests
         Dim exemplo = Ambiente.Janelas(Of JExemplo)().Single()
         Dim ficheiro = Path.Combine(Path.GetTempPath(), "vencimentos.txt")
         File.WriteAllLines(ficheiro, {exemplo.TextBox1.Text})
-        exemplo.Close()
+        ' The example has no close box: the user presses Esc in it.
+        exemplo.TextBox1.PreProcessMessage(WF.Message.Create(exemplo.TextBox1.Handle, &H100, New IntPtr(WF.Keys.Escape), IntPtr.Zero))
+        Assert.Empty(Ambiente.Janelas(Of JExemplo)())
 
         EscolheFicheiro(ficheiro)
         Clica(importacao.txtCaminho)
