@@ -115,6 +115,8 @@ namespace Gizmox.WebGUI.Forms
         public bool AllowDrag { get; set; }
         public void UnregisterClientAction() { }
         public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
+        /// <summary>Content larger than the user control scrolls, as on the page; WinForms cuts it off.</summary>
+        public UserControl() { AutoScroll = true; }
     }
 
     namespace Authentication

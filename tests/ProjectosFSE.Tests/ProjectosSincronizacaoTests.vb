@@ -300,7 +300,12 @@ Public Class ProjectosSincronizacaoTests
 
     Private Shared Function AbreProjetos(medida As String) As MenuProjectos
         Dim menu = Acha(Of MenuProjectos)(Entra())
-        DirectCast(DirectCast(menu.MenuMedidas1, WF.Control).Controls.Find(medida, True).Single(), WF.Button).PerformClick()
+        Dim botao = DirectCast(DirectCast(menu.MenuMedidas1, WF.Control).Controls.Find(medida, True).Single(), WF.Button)
+        ' The user scrolls the Medidas box down to the measure's button: it then lies inside the box.
+        Dim onde = Function() menu.MenuMedidas1.RectangleToClient(botao.RectangleToScreen(botao.ClientRectangle))
+        menu.MenuMedidas1.AutoScrollPosition = New Drawing.Point(0, onde().Y)
+        Assert.True(menu.MenuMedidas1.ClientRectangle.Contains(onde()), medida)
+        botao.PerformClick()
         Return menu
     End Function
 
