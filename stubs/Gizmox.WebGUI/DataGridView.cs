@@ -48,12 +48,15 @@ namespace Gizmox.WebGUI.Forms
 
         WF.DataGridViewCell movingTo;
         /// <summary>Setting the cell that is current, or that it is moving to, changes nothing (Mono moves it anew and raises
-        /// SelectionChanged again, so a handler that sets the current cell would never end).</summary>
+        /// SelectionChanged again, so a handler that sets the current cell would never end). A cell of a hidden column makes its
+        /// row current, as in Visual WebGUI; WinForms ignores it, so the row's first visible cell becomes current.</summary>
         public new WF.DataGridViewCell CurrentCell
         {
             get => base.CurrentCell;
             set
             {
+                if (value != null && !value.OwningColumn.Visible)
+                    value = value.OwningRow.Cells.Cast<WF.DataGridViewCell>().FirstOrDefault(c => c.OwningColumn.Visible) ?? value;
                 if (value != null && (value == base.CurrentCell || value == movingTo)) return;
                 movingTo = value;
                 try { base.CurrentCell = value; } finally { movingTo = null; }

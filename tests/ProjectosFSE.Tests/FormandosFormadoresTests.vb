@@ -124,10 +124,17 @@ Public Class FormandosFormadoresTests
     <Fact>
     Public Sub ListaDeFormadoresMostraComRegistoEExportaParaExcel()
         Dim menu = Abre(Of MenuFormadores)("RVC", {})
-        Formador("Ana Pinto", "201234569")
+        Dim ana = Formador("Ana Pinto", "201234569")
+        ana.NumeroDocumentoIdentificacao = "12345678"
+        ana.Save()
         Formador("Rui Manuel Azevedo", "204567892")
         menu.PopulateForm()
         Dim grelha = menu.ListaFormadores1.DGFormadores
+        ' By the hidden ID number, the trainer found comes first, selected.
+        menu.Pesquisa.txtPesquisa.Text = "12345678"
+        menu.Pesquisa.Button2.PerformClick()
+        Assert.Equal("Ana Pinto", grelha.Rows(0).Cells(0).Value)
+        Assert.True(grelha.Rows(0).Selected)
         menu.Pesquisa.txtPesquisa.Text = "azevedo"
         menu.Pesquisa.Button2.PerformClick()
         Assert.Equal("Rui Manuel Azevedo", grelha.Rows(0).Cells(0).Value)
