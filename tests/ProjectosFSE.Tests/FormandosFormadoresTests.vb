@@ -121,6 +121,23 @@ Public Class FormandosFormadoresTests
         Ambiente.FechaJanelas()
     End Sub
 
+    ''' <summary>Once the trainers were shown, another measure and then EP again: the project list and the trainers follow.</summary>
+    <Fact>
+    Public Sub DepoisDeMostradosOsFormadoresCadaEcraSegueAMedida()
+        Abre(Of MenuFormadores)("EP", {})
+        Dim projecto = SessionData.ProjectoActivo
+        Formador("Ana Pinto", "201234569")
+        Dim inicial = Ambiente.Janelas(Of Inicial)().Single()
+        Clica(inicial.Cabecalho.BarraMenu1.LblProjectos)
+        Dim projectos = Area(Of MenuProjectos)()
+        projectos.MenuMedidas1.btRVC.PerformClick()
+        projectos.MenuMedidas1.btnEP.PerformClick()
+        Assert.Equal(projecto.Pk_Projecto, DirectCast(projectos.ListaProjectos1.DGListaProjectos.Rows(0).Tag, Projecto).Pk_Projecto)
+        Clica(inicial.Cabecalho.BarraMenu1.LblFormadores)
+        Assert.Equal("Ana Pinto", Area(Of MenuFormadores)().ListaFormadores1.DGFormadores.Rows(0).Cells(0).Value)
+        Ambiente.FechaJanelas()
+    End Sub
+
     <Fact>
     Public Sub ListaDeFormadoresMostraComRegistoEExportaParaExcel()
         Dim menu = Abre(Of MenuFormadores)("RVC", {})

@@ -41,7 +41,7 @@ Namespace MilaLia.Core.Bus
                 Next
             End SyncLock
             For Each h In handlers
-                If h.Identity = message.Source Then h.React(message)
+                If h.Identity = message.Source AndAlso Not IsDisposed(h) Then h.React(message)
             Next
         End Sub
 
@@ -51,6 +51,12 @@ Namespace MilaLia.Core.Bus
                 _registrations.RemoveAll(Function(r) Not r.Handler.IsAlive OrElse IdentityOf(r) = identity)
             End SyncLock
         End Sub
+
+        ''' <summary>A disposed control drops out before it is collected (WinForms may still hold it, as through a tool tip);
+        ''' an earlier handler of the same message may have disposed it.</summary>
+        Private Shared Function IsDisposed(h As Object) As Boolean
+            Return TypeOf h Is System.Windows.Forms.Control AndAlso DirectCast(h, System.Windows.Forms.Control).IsDisposed
+        End Function
 
         Private Shared Function IdentityOf(r As Registration) As String
             Dim h As Object = r.Handler.Target
