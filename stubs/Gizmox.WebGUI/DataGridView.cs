@@ -187,10 +187,13 @@ namespace Gizmox.WebGUI.Forms
     }
 
     /// <summary>A text cell; setting the value it already holds changes nothing and raises no CellValueChanged (the code sets
-    /// a row's computed cells from that event).</summary>
+    /// a row's computed cells from that event). In a column without a value type the text typed is kept as it is (Mono would
+    /// convert it to the type of the value it replaces).</summary>
     public class DataGridViewTextBoxCell : WF.DataGridViewTextBoxCell, DataGridViewCell
     {
         protected override bool SetValue(int rowIndex, object value) => Equals(GetValue(rowIndex), value) || base.SetValue(rowIndex, value);
+        public override object ParseFormattedValue(object formattedValue, WF.DataGridViewCellStyle cellStyle, TypeConverter formattedValueTypeConverter, TypeConverter valueTypeConverter) =>
+            ValueType == typeof(object) ? formattedValue : base.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter);
     }
     public class DataGridViewCheckBoxCell : WF.DataGridViewCheckBoxCell, DataGridViewCell { }
     public class DataGridViewComboBoxCell : WF.DataGridViewComboBoxCell, DataGridViewCell { }

@@ -68,10 +68,11 @@ Public Class DocumentosTests
         Dim guardados As New List(Of Integer)
         Dim ouvinte = New Ouvinte(Sub(m) guardados.AddRange(m.listaIdDocumento))
         MilaLia.Core.Bus.WeakReferenceBus.Instance().Register(Of Message.DocumentoAlunoSaved)(ouvinte)
-        DocumentosDaTurma(menu, 8, "12,5", "dgtTotal")
+        DocumentosDaTurma(menu, 8, "12,50", "dgtTotal")
 
         Assert.Equal(6, menu.DG.Rows.Count)
         Assert.All(menu.DG.Rows.Cast(Of WF.DataGridViewRow), Sub(r) Assert.Equal("12.50", r.Cells(5).FormattedValue))
+        Assert.All((New DocumentoCollection).Load(), Sub(d) Assert.Equal(12.5, d.ValorDocumento))
         Assert.Equal((New DocumentoCollection).Load().Select(Function(d) d.Pk_Documento).OrderBy(Function(x) x), guardados.OrderBy(Function(x) x))
         GC.KeepAlive(ouvinte)
         Ambiente.FechaJanelas()
@@ -342,9 +343,12 @@ Public Class DocumentosTests
         Return painel
     End Function
 
+    ''' <summary>Types the value in the cell, as the user does.</summary>
     Private Shared Sub Edita(g As WF.DataGridView, linha As Integer, coluna As String, valor As String)
         g.CurrentCell = g.Rows(linha).Cells(coluna)
-        g.Rows(linha).Cells(coluna).Value = valor
+        g.BeginEdit(True)
+        g.EditingControl.Text = valor
+        g.EndEdit()
     End Sub
 
     Private Shared Function Encargo() As DataRow
