@@ -195,7 +195,19 @@ namespace Gizmox.WebGUI.Forms
         public override object ParseFormattedValue(object formattedValue, WF.DataGridViewCellStyle cellStyle, TypeConverter formattedValueTypeConverter, TypeConverter valueTypeConverter) =>
             ValueType == typeof(object) ? formattedValue : base.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter);
     }
-    public class DataGridViewCheckBoxCell : WF.DataGridViewCheckBoxCell, DataGridViewCell { }
+
+    /// <summary>A check box cell: as in the web grid, a click stores the tick before the click events and CellValidated
+    /// (WinForms keeps it in the cell's edit until the cell is left); setting the value it already holds raises nothing.</summary>
+    public class DataGridViewCheckBoxCell : WF.DataGridViewCheckBoxCell, DataGridViewCell
+    {
+        protected override bool SetValue(int rowIndex, object value) => Equals(GetValue(rowIndex), value) || base.SetValue(rowIndex, value);
+        protected override void OnContentClick(WF.DataGridViewCellEventArgs e)
+        {
+            base.OnContentClick(e);
+            Value = EditedFormattedValue;
+            DataGridView.EndEdit();
+        }
+    }
     public class DataGridViewComboBoxCell : WF.DataGridViewComboBoxCell, DataGridViewCell { }
 
     /// <summary>A button cell that shows the text of its column when it has no value.</summary>

@@ -72,4 +72,14 @@ Public Module Ambiente
         GetType(System.Windows.Forms.Control).GetMethod("OnClick", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Clicks a point of a control with the mouse's left button, as the window system tells it.
+    ''' </summary>
+    Public Sub ClicaEm(c As System.Windows.Forms.Control, x As Integer, y As Integer)
+        For Each mensagem In {&H201, &H202}
+            Dim m = System.Windows.Forms.Message.Create(c.Handle, mensagem, New IntPtr(If(mensagem = &H201, 1, 0)), New IntPtr(y << 16 Or x))
+            GetType(System.Windows.Forms.Control).GetMethod("WndProc", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance).Invoke(c, {m})
+        Next
+    End Sub
+
 End Module

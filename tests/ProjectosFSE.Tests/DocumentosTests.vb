@@ -142,6 +142,8 @@ Public Class DocumentosTests
         j.Button1.PerformClick()
         j.chkTodos.Checked = True
         Assert.Equal("75", j.txtTotal.Text)
+        CliqueCelula(j.DGRecibos, 5, j.dgtUsar.Index)
+        Assert.Equal("62,5", j.txtTotal.Text)
         j.txtIban.Text = "PT50003300004531234567890"
         j.txtBicSwift.Text = "BCOMPTPL"
         j.txtReferenciaEscola.Text = "Escola Profissional do Minho"
@@ -149,7 +151,7 @@ Public Class DocumentosTests
         Liga(j.LinkLabel1)
 
         Dim txt = File.ReadAllLines(Path.Combine(downloads, "Transferencias_.txt"))
-        Assert.Equal(6, txt.Length)
+        Assert.Equal(5, txt.Length)
         Assert.StartsWith("Ana Beatriz Costa          " & vbTab & "PT50003500000000000000097" & vbTab & "12,5", txt(0))
         Dim esquema As New XmlReaderSettings With {.ValidationType = ValidationType.Schema}
         esquema.Schemas.Add(Nothing, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SEPA_Util", "pain.001.001.03.xsd"))
@@ -159,8 +161,8 @@ Public Class DocumentosTests
         End Using
         Dim ns As New XmlNamespaceManager(sepa.NameTable)
         ns.AddNamespace("p", "urn:iso:std:iso:20022:tech:xsd:pain.001.001.03")
-        Assert.Equal("75.00", sepa.SelectSingleNode("//p:GrpHdr/p:CtrlSum", ns).InnerText)
-        Assert.Equal(6, sepa.SelectNodes("//p:CdtTrfTxInf", ns).Count)
+        Assert.Equal("62.50", sepa.SelectSingleNode("//p:GrpHdr/p:CtrlSum", ns).InnerText)
+        Assert.Equal(5, sepa.SelectNodes("//p:CdtTrfTxInf", ns).Count)
         Assert.Equal("PT50003300004531234567890", ProjectosFSE.Domain.Factorys.ConfiguracoesFactory.Get().IBAN)
         Ambiente.FechaJanelas()
     End Sub
@@ -390,9 +392,10 @@ Public Class DocumentosTests
         GetType(WF.Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New WF.KeyEventArgs(WF.Keys.Enter)})
     End Sub
 
-    Private Shared Sub CliqueCelula(g As WF.DataGridView, linha As Integer)
-        g.Rows(linha).Cells(0).Value = True
-        GetType(WF.DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New WF.DataGridViewCellEventArgs(0, linha)})
+    ''' <summary>Clicks the middle of a cell with the mouse.</summary>
+    Private Shared Sub CliqueCelula(g As WF.DataGridView, linha As Integer, Optional coluna As Integer = 0)
+        Dim r = g.GetCellDisplayRectangle(coluna, linha, False)
+        ClicaEm(g, r.X + r.Width \ 2, r.Y + r.Height \ 2)
     End Sub
 
     ''' <summary>Hears the documents saved for the pupils.</summary>
