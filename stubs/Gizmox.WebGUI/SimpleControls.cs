@@ -144,8 +144,10 @@ namespace Gizmox.WebGUI.Forms
         public new BorderStyle BorderStyle { get => (BorderStyle)base.BorderStyle; set => base.BorderStyle = Map.Border(value); }
     }
 
+    /// <summary>A list of check boxes; as in the web host, one click ticks an item (WinForms first selects it).</summary>
     public class CheckedListBox : WF.CheckedListBox, ListControl
     {
+        public CheckedListBox() { CheckOnClick = true; }
         Control.ControlCollection controls;
         public new Control.ControlCollection Controls => controls ?? (controls = new Control.ControlCollection(this));
         public BorderColor BorderColor { get; set; }

@@ -256,7 +256,8 @@ Public Class DocumentosTests
         Assert.Equal("100", j.txtValorImputado.Text)
         j.btnCursos.PerformClick()
         Dim cursos = Janela(Of J_AdicionaCursosDocumentos)()
-        cursos.ListaTurmas.SetItemChecked(0, True)
+        Dim turma = cursos.ListaTurmas.GetItemRectangle(0)
+        ClicaEm(cursos.ListaTurmas, turma.X + 5, turma.Y + turma.Height \ 2)
         cursos.CmdGravar.PerformClick()
         j.CmdGravar.PerformClick()
 
