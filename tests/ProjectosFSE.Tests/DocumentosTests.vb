@@ -118,11 +118,7 @@ Public Class DocumentosTests
             ProjectosFSE.Domain.Factorys.ConfiguracoesFactory.Save(config)
             ApplicationHelper.Refresh()
             Dim painel = DirectCast(DocumentosDaTurma(menu, 5, Nothing, Nothing), J_CriaDocumentoTurmaAlimentacao)
-            ' The service's replies come on the thread pool, not through the test runner's context.
-            Dim contexto = Threading.SynchronizationContext.Current
-            Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
             painel.btnRecalcular.PerformClick()
-            Threading.SynchronizationContext.SetSynchronizationContext(contexto)
             Assert.Equal({15, 14, 15, 16, 0, 0}, painel.DG.Rows.Cast(Of WF.DataGridViewRow).Select(Function(r) CInt(r.Cells("dgtNRefeicao").Value)))
         Finally
             sige.Kill()

@@ -35,15 +35,27 @@ Namespace InovarServices.Sige3ws36
         End Sub
 
         Public Function GetCodeVersion() As String Implements SIGE3WebServiceSoap.GetCodeVersion
-            Return Channel.GetCodeVersion()
+            Return SemContexto(Function() Channel.GetCodeVersion())
         End Function
 
         Public Function GetUtilizadorByExternalID(ByVal externalID As Integer) As WSUtilizador Implements SIGE3WebServiceSoap.GetUtilizadorByExternalID
-            Return Channel.GetUtilizadorByExternalID(externalID)
+            Return SemContexto(Function() Channel.GetUtilizadorByExternalID(externalID))
         End Function
 
         Public Function GetRefeicoes(ByVal idUtilizador As Long, ByVal dataInicio As DateTime, ByVal dataFim As DateTime) As WSRefeicao() Implements SIGE3WebServiceSoap.GetRefeicoes
-            Return Channel.GetRefeicoes(idUtilizador, dataInicio, dataFim)
+            Return SemContexto(Function() Channel.GetRefeicoes(idUtilizador, dataInicio, dataFim))
+        End Function
+
+        ''' <summary>A call waits for its reply, as on .NET; Mono would post the reply to the caller's
+        ''' synchronization context, which the waiting UI thread never runs.</summary>
+        Private Shared Function SemContexto(Of T)(chamada As Func(Of T)) As T
+            Dim contexto = Threading.SynchronizationContext.Current
+            Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+            Try
+                Return chamada()
+            Finally
+                Threading.SynchronizationContext.SetSynchronizationContext(contexto)
+            End Try
         End Function
 
     End Class
