@@ -106,6 +106,22 @@ Public Class DocumentosTests
     End Sub
 
     <Fact>
+    Public Sub BolsaDaTurmaComAsHorasDeFCTDoMesGuardada()
+        Dim menu = AbreFormandos(False)
+        ' June, the month of the class's placements (FCT).
+        Dim bolsa = DirectCast(DocumentosDaTurma(menu, 2, Nothing, Nothing, 6), J_CriaDocumentoTurmaBolsa)
+        bolsa.btCarregarHoras.PerformClick()
+        Assert.Equal({"7", "7", "7", "6", "6", "6"}, bolsa.DGBolsa.Rows.Cast(Of WF.DataGridViewRow).Select(Function(r) CStr(r.Cells("dgtMedia").FormattedValue)))
+        For i = 0 To bolsa.DGBolsa.Rows.Count - 1
+            Edita(bolsa.DGBolsa, i, "dgtHForm", "70")
+        Next
+        bolsa.btnGuardar.PerformClick()
+        Janela(Of J_EscolheMEFFParaGuardarSemContabilidade)().btnGuardar.PerformClick()
+        Assert.Equal(6, (New DocumentoCollection).Load().Count)
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub RefeicoesDaTurmaContadasPeloServicoSIGE3()
         Dim menu = AbreFormandos(False)
         Dim endereco = "http://127.0.0.1:8036/SIGE3WebService.asmx"
@@ -324,12 +340,12 @@ Public Class DocumentosTests
         cc.btnGuardar.PerformClick()
     End Sub
 
-    ''' <summary>"T": the sub-rubric, October and the class; the amount, when given, in every row's column; then saved without accounting.</summary>
-    Private Shared Function DocumentosDaTurma(menu As MenuDocFormandoNew, subRubrica As Integer, valor As String, coluna As String) As WF.Control
+    ''' <summary>"T": the sub-rubric, the month (October unless given) and the class; the amount, when given, in every row's column; then saved without accounting.</summary>
+    Private Shared Function DocumentosDaTurma(menu As MenuDocFormandoNew, subRubrica As Integer, valor As String, coluna As String, Optional mes As Integer = 10) As WF.Control
         menu.btnDocTurmas.PerformClick()
         Dim j = Janela(Of J_CriaDocumentoTurma)()
         j.cmbRubrica.SelectedValue = subRubrica
-        j.cmbMeses.SelectedValue = 10
+        j.cmbMeses.SelectedValue = mes
         j.cmbTurma.SelectedIndex = 0
         Dim painel = DirectCast(j.PAControls.Controls(0), WF.Control)
         If valor Is Nothing Then Return painel

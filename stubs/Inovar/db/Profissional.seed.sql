@@ -165,7 +165,10 @@ INSERT INTO P_ProfessorSumario (Fk_Professor, Fk_Turma, DataSumario, HoraInicio,
 INSERT INTO M_MatriculaAlunoFCT (Pk_MatriculaAlunoFCT, Fk_Turma, Fk_Aluno) VALUES
   (1, 1, 1),
   (2, 1, 2),
-  (3, 1, 3);
+  (3, 1, 3),
+  (4, 1, 4),
+  (5, 1, 5),
+  (6, 1, 6);
 
 INSERT INTO M_MatriculaAlunoFCTEstagio (Pk_MatriculaAlunoFCTEstagio, Fk_MatriculaAlunoFCT, Fk_ProfessorOrientador) VALUES
   (1, 1, 4),
@@ -202,7 +205,22 @@ INSERT INTO M_SumarioOrientadorAluno (Fk_MatriculaAlunoFCT, DataSumario, HoraIni
   (3, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+296 days'), '09:00', '16:00'),
   (3, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+297 days'), '09:00', '16:00'),
   (3, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+298 days'), '09:00', '16:00'),
-  (3, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+299 days'), '09:00', '16:00');
+  (3, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+299 days'), '09:00', '16:00'),
+  (4, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+288 days'), '09:00', '15:00'),
+  (4, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+289 days'), '09:00', '15:00'),
+  (4, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+290 days'), '09:00', '15:00'),
+  (4, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+291 days'), '09:00', '15:00'),
+  (4, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+292 days'), '09:00', '15:00'),
+  (5, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+288 days'), '09:00', '15:00'),
+  (5, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+289 days'), '09:00', '15:00'),
+  (5, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+290 days'), '09:00', '15:00'),
+  (5, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+291 days'), '09:00', '15:00'),
+  (5, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+292 days'), '09:00', '15:00'),
+  (6, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+288 days'), '09:00', '15:00'),
+  (6, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+289 days'), '09:00', '15:00'),
+  (6, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+290 days'), '09:00', '15:00'),
+  (6, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+291 days'), '09:00', '15:00'),
+  (6, datetime(date('now', 'start of month', '-' || ((CAST(strftime('%m', 'now') AS INTEGER) + 3) % 12) || ' months'), '+292 days'), '09:00', '15:00');
 
 INSERT INTO ConfigTurma (Fk_Turma, UsaSemestres, MinutosTempoLectivo) VALUES
   (1, 0, 50);
