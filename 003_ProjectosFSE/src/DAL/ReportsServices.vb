@@ -372,7 +372,7 @@ Public Class ReportsServices
                 'Tenta dar o nome do formado
                 Dim FormandoAssociado As Domain.DAL.Formando = (New DocumentosFormandoServices).GetFormandoDoDocumento(ID)
                 NomeDeducidodoFornecedor = FormandoAssociado.Nome
-                ' A Pk_FormandoFSE of 0 is taken to mean no trainee is linked to this document.
+                ' An Id of 0 is taken to mean no trainee is linked to this document.
                 If FormandoAssociado.Id = 0 Then
                     Dim ListaFormadores As Formador = (New DocumentoImputacoesService).GetFormadorDocImputacoes(ID)
                     NomeDeducidodoFornecedor = ListaFormadores.Nome

@@ -33,7 +33,7 @@ Public Class DadosFormandoView
     Public Property NIB As String
 
     ''' <summary>
-    ''' Only the key is passed on to the data object. Changes made to any other property of this
+    ''' The trainee's record is loaded anew by the key. Changes made to any other property of this
     ''' view are not carried over by this method.
     ''' </summary>
     Public Function MapToDal() As Domain.DAL.Formando
