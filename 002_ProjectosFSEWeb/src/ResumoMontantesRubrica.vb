@@ -335,7 +335,7 @@ Public Class ResumoMontantesRubrica
             Return False
         Else
             MyMsg.W(msg)
-            DGMontantesPorRubrica.CurrentRow.Cells(1).Value = ""
+            DGMontantesPorRubrica.CurrentRow.Cells(2).Value = 0
             Return True
         End If
     End Function

@@ -36,6 +36,11 @@ Public Class ExecucaoFinanceiraMeffTests
         Assert.Equal(350.5, CDbl(linha.Cells("Total").Value))
         Assert.Equal("350,50", r.lblResultadoTotal.Text)
 
+        grelha.CurrentCell = linha.Cells(2)
+        linha.Cells(2).Value = 12.345
+        Assert.Equal("O valor que intruduziu só pode ter duas casas décimais.", Aviso())
+        Assert.StartsWith("1.8 - Outros encargos", CStr(linha.Cells(1).Value))
+        Assert.Equal(0.0, CDbl(linha.Cells(2).Value))
         linha.Cells(2).Value = 1500.25
         Assert.Equal("22500,25", r.lblAprovadoTotal.Text)
         r.CmdGravar.PerformClick()
