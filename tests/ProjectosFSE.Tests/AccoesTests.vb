@@ -24,7 +24,7 @@ Public Class AccoesTests
     Public Sub CaracterizacaoAcrescentaDisciplinaEditaAsHorasAprovadasEApaga()
         Dim ini = Abre("btnFM")
         Dim ac = NovaTurma(ini, "7")
-        Dim tc = AchaEm(Of TabCaracterizacao)(Accoes(ini))
+        Dim tc = Acha(Of TabCaracterizacao)(Accoes(ini))
 
         tc.CmdInserirDadosAccao.PerformClick()
         Dim jd = Ambiente.Janelas(Of J_InsereDisciplinaNaoOficial).Single
@@ -54,7 +54,7 @@ Public Class AccoesTests
         Dim fo = NovoFormando(ac, "Maria da Silva Santos", "")
         Dim m = Accoes(ini)
         m.TabControl1.SelectedTab = m.tabFormandos
-        Dim tf = AchaEm(Of TabFormandos)(m)
+        Dim tf = Acha(Of TabFormandos)(m)
 
         DuploClique(tf.DGListaFormandos)
         Dim j = Ambiente.Janelas(Of J_AlteraHorasFormacaoFormando).Single
@@ -83,7 +83,7 @@ Public Class AccoesTests
         Dim m = Accoes(ini)
         m.TabControl1.SelectedTab = m.tabFormadores
 
-        DuploClique(AchaEm(Of TabFormadores)(m).DGListaFormadores)
+        DuploClique(Acha(Of TabFormadores)(m).DGListaFormadores)
         Dim j = Ambiente.Janelas(Of J_AlterarHorasFormacao).Single
         j.txtHorasSala1Ano.Text = "33"
         j.txtHorasFCT2Ano.Text = "12"
@@ -101,7 +101,7 @@ Public Class AccoesTests
         Dim ini = Abre(medida)
         Call New AccoesServices().SaveAccao(New Accao With {.Fk_Projecto = SessionData.ProjectoActivo.Pk_Projecto, .NumeroCurso = 1, .NumeroAccao = 1, .Designacao = "TIG", .DesignacaoTurma = "10.º TIG"})
 
-        Assert.False(AchaEm(Of TabCaracterizacao)(Accoes(ini)).CmdInserirDadosAccao.Visible)
+        Assert.False(Acha(Of TabCaracterizacao)(Accoes(ini)).CmdInserirDadosAccao.Visible)
     End Sub
 
     ''' <summary>Measures other than 1 take the 3- or 4-year tabs when the project spans 3 or 4 calendar years.</summary>
@@ -129,12 +129,12 @@ Public Class AccoesTests
         Dim m = Accoes(ini)
 
         m.TabControl1.SelectedTab = m.tabFormandos
-        DuploClique(AchaEm(Of SWF.DataGridView)(m.tabFormandos))
+        DuploClique(Acha(Of SWF.DataGridView)(m.tabFormandos))
         Dim jf = Ambiente.Janelas(Of J_AlteraHorasFormacaoFormando).Single
         jf.txtHorasSala3Ano.Text = "40"
         jf.cmdGravar.PerformClick()
         m.TabControl1.SelectedTab = m.tabFormadores
-        DuploClique(AchaEm(Of SWF.DataGridView)(m.tabFormadores))
+        DuploClique(Acha(Of SWF.DataGridView)(m.tabFormadores))
         Dim jr = Ambiente.Janelas(Of J_AlterarHorasFormacao).Single
         jr.txtHorasSala3Ano.Text = "15"
         jr.cmdGravar.PerformClick()
@@ -149,7 +149,7 @@ Public Class AccoesTests
         NovoFormador(NovaTurma(ini, "7"), "João Pereira", 3, "123456789")
         Dim m = Accoes(ini)
 
-        Dim linhas = Exporta("Formadores.xlsx", Sub() AchaEm(Of btExportaFormadores)(m).btExelFormadores.PerformClick())
+        Dim linhas = Exporta("Formadores.xlsx", Sub() Acha(Of btExportaFormadores)(m).btExelFormadores.PerformClick())
 
         Assert.Equal({"N - Nacional", "123456789", "12345678", "1 - BI", "João Pereira", "Rua Direita 1", "4700-123", "191 - Portugal", "", "", "12 - Outros Vínculos Análogos", "Sim"}, linhas.Last.Take(12))
     End Sub
@@ -165,7 +165,7 @@ Public Class AccoesTests
         f.Save()
         Dim m = Accoes(ini)
 
-        Recusa("Formadores.xlsx", aviso, Sub() AchaEm(Of btExportaFormadores)(m).btExelFormadores.PerformClick())
+        Recusa("Formadores.xlsx", aviso, Sub() Acha(Of btExportaFormadores)(m).btExelFormadores.PerformClick())
     End Sub
 
     <Fact>
@@ -176,7 +176,7 @@ Public Class AccoesTests
         Dim m = Accoes(ini)
 
         Dim linhas = Exporta("Formadores - TI1.xlsx", Sub()
-                                                           AchaEm(Of btExportaFormadoresEntsFormAccao)(m).btExelFormadores.PerformClick()
+                                                           Acha(Of btExportaFormadoresEntsFormAccao)(m).btExelFormadores.PerformClick()
                                                            Dim j = Ambiente.Janelas(Of JEscolheAnoExportacao).Single
                                                            Assert.Equal(3, j.cmbAno.Items.Count)
                                                            j.cmbAno.SelectedIndex = 2
@@ -193,7 +193,7 @@ Public Class AccoesTests
         Dim m = Accoes(ini)
 
         Recusa("Formadores - TI1.xlsx", "Não indcou o numero da acção.", Sub()
-                                                                              AchaEm(Of btExportaFormadoresEntsFormAccao)(m).btExelFormadores.PerformClick()
+                                                                              Acha(Of btExportaFormadoresEntsFormAccao)(m).btExelFormadores.PerformClick()
                                                                               Dim j = Ambiente.Janelas(Of JEscolheAnoExportacao).Single
                                                                               j.cmbAno.SelectedIndex = 0
                                                                               j.btnOK.PerformClick()
@@ -206,7 +206,7 @@ Public Class AccoesTests
         Dim ac = NovaTurma(ini, "7")
         Dim fo = NovoFormando(ac, "Maria da Silva Santos", "")
         Dim m = Accoes(ini)
-        Dim clica As Action = Sub() AchaEm(Of btExportaFormandos)(m).btExelFormandos.PerformClick()
+        Dim clica As Action = Sub() Acha(Of btExportaFormandos)(m).btExelFormandos.PerformClick()
 
         Recusa("Formandos.xlsx", "Não indicou o NIF no formando Maria da Silva Santos", clica)
         fo.NIF = "234567890"
@@ -229,7 +229,7 @@ Public Class AccoesTests
         Dim ano = SessionData.ProjectoActivo.DataInicio.Year
         Dim nome = "Resumo final " & ano & ".xls"
         File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", nome))
-        AchaEm(Of btExportaResumoFinal)(m).btExelFormando.PerformClick()
+        Acha(Of btExportaResumoFinal)(m).btExelFormando.PerformClick()
         Dim j = Ambiente.Janelas(Of JEscolheAnoLetivo).Single
         j.cmbAno.SelectedValue = ano
         j.btnOK.PerformClick()
@@ -250,18 +250,18 @@ Public Class AccoesTests
         MilaLia.Core.Bus.WeakReferenceBus.Instance().ClearFor(System.Web.HttpContext.Current.Session.SessionID)
         SWF.Application.RaiseIdle(EventArgs.Empty)
         Dim ini = Ambiente.Janelas(Of Inicial)().Single()
-        AchaEm(Of SWF.Button)(AchaEm(Of MenuMedidas)(ini), medida).PerformClick()
+        Acha(Of SWF.Button)(Acha(Of MenuMedidas)(ini), medida).PerformClick()
         Return ini
     End Function
 
     Private Shared Function Accoes(ini As Inicial) As MenuAccoesNew
         Clica(ini.Cabecalho.BarraMenu1.LblAccoes)
-        Return AchaEm(Of MenuAccoesNew)(ini)
+        Return Acha(Of MenuAccoesNew)(ini)
     End Function
 
     ''' <summary>A project of the measure from September to August, over the given calendar years.</summary>
     Private Shared Sub NovoProjecto(ini As Inicial, anos As Integer)
-        AchaEm(Of ListaProjectos)(ini).CmdAdicionarProjecto.PerformClick()
+        Acha(Of ListaProjectos)(ini).CmdAdicionarProjecto.PerformClick()
         Ambiente.Janelas(Of JTipoProjeto).Single.btEscolher.PerformClick()
         Dim j = Ambiente.Janelas(Of J_InserirProjecto).Single
         j.txtNumeroProjecto.Text = "POCH-" & anos
@@ -276,7 +276,7 @@ Public Class AccoesTests
     End Sub
 
     Private Shared Function NovaTurma(ini As Inicial, numeroAccao As String) As Accao
-        AchaEm(Of ListaCursos)(ini).CmdInserirCurso.PerformClick()
+        Acha(Of ListaCursos)(ini).CmdInserirCurso.PerformClick()
         Dim j = Ambiente.Janelas(Of J_InserirCurso).Single
         j.txtNumeroCurso.Text = "101"
         j.txtNumeroAccao.Text = numeroAccao
@@ -330,23 +330,10 @@ Public Class AccoesTests
         Return c.Text & vbLf & String.Join(vbLf, c.Controls.Cast(Of SWF.Control).Select(AddressOf Textos))
     End Function
 
-    Private Shared Sub Clica(rotulo As SWF.Label)
-        GetType(SWF.Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(rotulo, {EventArgs.Empty})
-    End Sub
-
     Private Shared Sub DuploClique(g As SWF.DataGridView)
         g.CurrentCell = g.Rows(0).Cells(0)
         GetType(SWF.DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New SWF.DataGridViewCellEventArgs(0, 0)})
     End Sub
-
-    Private Shared Function AchaEm(Of T As SWF.Control)(pai As SWF.Control, Optional nome As String = Nothing) As T
-        For Each c As SWF.Control In pai.Controls
-            If TypeOf c Is T AndAlso (nome Is Nothing OrElse c.Name = nome) Then Return DirectCast(c, T)
-            Dim r = AchaEm(Of T)(c, nome)
-            If r IsNot Nothing Then Return r
-        Next
-        Return Nothing
-    End Function
 
 #End Region
 

@@ -54,12 +54,12 @@ Public Module Ambiente
     End Sub
 
     ''' <summary>
-    ''' The first control of a type among a control's children, at any depth.
+    ''' The first control of a type, and of a name if one is given, among a control's children, at any depth.
     ''' </summary>
-    Public Function Acha(Of T As System.Windows.Forms.Control)(raiz As System.Windows.Forms.Control) As T
+    Public Function Acha(Of T As System.Windows.Forms.Control)(raiz As System.Windows.Forms.Control, Optional nome As String = Nothing) As T
         For Each c As System.Windows.Forms.Control In raiz.Controls
-            If TypeOf c Is T Then Return DirectCast(c, T)
-            Dim r = Acha(Of T)(c)
+            If TypeOf c Is T AndAlso (nome Is Nothing OrElse c.Name = nome) Then Return DirectCast(c, T)
+            Dim r = Acha(Of T)(c, nome)
             If r IsNot Nothing Then Return r
         Next
         Return Nothing

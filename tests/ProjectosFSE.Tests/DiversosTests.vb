@@ -126,20 +126,20 @@ Public Class DiversosTests
     <Fact>
     Public Sub OsAcessosFiltramPorUtilizadorEPorDiaESaoExportados()
         Dim inicial = Entra("utilizador", "utilizador1")
-        Clica(Por(Of WF.Label)(inicial, "LblSair"))
+        Clica(Acha(Of WF.Label)(inicial, "LblSair"))
         WF.Application.RaiseIdle(EventArgs.Empty)
         Dim login = Ambiente.Janelas(Of NewLogin)().Single()
         login.txtLogin.Text = "admin"
         login.txtSenha.Text = "admin123!"
-        Por(Of WF.Button)(login, "cmdOK").PerformClick()
+        Acha(Of WF.Button)(login, "cmdOK").PerformClick()
         WF.Application.RaiseIdle(EventArgs.Empty)
         Dim d = Diversos(Ambiente.Janelas(Of Inicial)().Single())
         d.TabControl1.SelectedTab = d.tabUtilizadores
         d.TabControl2.SelectedTab = d.tabAU
         Dim a = d.MenuControloAcessos1
-        Dim grelha = Por(Of WF.DataGridView)(a, "DGControloAcessos")
+        Dim grelha = Acha(Of WF.DataGridView)(a, "DGControloAcessos")
 
-        Por(Of WF.ComboBox)(a, "cmbUtilizadores").SelectedValue = 2
+        Acha(Of WF.ComboBox)(a, "cmbUtilizadores").SelectedValue = 2
         Assert.Equal({"Utilizador de exemplo"}, Nomes(grelha))
         Assert.NotEqual("", grelha.Rows(0).Cells(4).Value)
 
@@ -181,18 +181,18 @@ Public Class DiversosTests
     <Fact>
     Public Sub OBotaoDaBarraListaOsSeusRelatoriosEImprimeOEscolhido()
         Dim inicial = Entra("admin", "admin123!")
-        Clica(Por(Of WF.Label)(inicial, "LblMEFF"))
+        Clica(Acha(Of WF.Label)(inicial, "LblMEFF"))
         Dim downloads = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads")
         Dim antes = If(Directory.Exists(downloads), Directory.GetFiles(downloads, "*.pdf").Length, 0)
-        Por(Of WF.Button)(Acha(Of MenuMeff)(inicial), "btListagemReports").PerformClick()
-        Dim lista = Por(Of WF.DataGridView)(Ambiente.Janelas(Of JListagemRelatorios)().Single(), "DGListagemRelatorios")
+        Acha(Of WF.Button)(Acha(Of MenuMeff)(inicial), "btListagemReports").PerformClick()
+        Dim lista = Acha(Of WF.DataGridView)(Ambiente.Janelas(Of JListagemRelatorios)().Single(), "DGListagemRelatorios")
         Assert.Equal({"FSE16"}, Nomes(lista))
 
         GetType(WF.DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lista, {New WF.DataGridViewCellEventArgs(0, 0)})
         Assert.Empty(Ambiente.Janelas(Of JListagemRelatorios)())
         Assert.Equal(antes + 1, Directory.GetFiles(downloads, "*.pdf").Length)
 
-        Por(Of WF.Button)(Diversos(inicial).BarraImpressoes1, "btListagemReports").PerformClick()
+        Acha(Of WF.Button)(Diversos(inicial).BarraImpressoes1, "btListagemReports").PerformClick()
         Assert.Equal("Não existem relatórios disponíveis.", Ambiente.Janelas(Of MyOwnMessageBox)().Single().LblMessageText.Text)
         Ambiente.FechaJanelas()
     End Sub
@@ -205,7 +205,7 @@ Public Class DiversosTests
     End Function
 
     Private Shared Function Diversos(inicial As Inicial) As MenuDiversos
-        Clica(Por(Of WF.Label)(inicial, "LblDiversos"))
+        Clica(Acha(Of WF.Label)(inicial, "LblDiversos"))
         Return Acha(Of MenuDiversos)(inicial)
     End Function
 
@@ -226,11 +226,5 @@ Public Class DiversosTests
     Private Shared Function Nomes(g As WF.DataGridView) As List(Of String)
         Return g.Rows.Cast(Of WF.DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToList()
     End Function
-
-
-    Private Shared Function Por(Of T As WF.Control)(c As WF.Control, nome As String) As T
-        Return DirectCast(c.Controls.Find(nome, True).Single(), T)
-    End Function
-
 
 End Class

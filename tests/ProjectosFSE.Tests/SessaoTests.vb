@@ -93,7 +93,7 @@ Public Class SessaoTests
         Dim inicial = Entra("admin", "admin123!")
         Dim idAcesso = UserSession.GetFromSession().IDControloDeAcesso
 
-        Clica(Por(Of WF.Label)(inicial, "LblSair"))
+        Clica(Acha(Of WF.Label)(inicial, "LblSair"))
         WF.Application.RaiseIdle(EventArgs.Empty)
 
         Assert.True(New ControloAcessosFSE(idAcesso).DataSaidaHasValue)
@@ -109,7 +109,7 @@ Public Class SessaoTests
         Dim ficheiro = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", "manual.pdf")
         File.Delete(ficheiro)
 
-        Dim link = Por(Of WF.LinkLabel)(inicial, "LinkLabel1")
+        Dim link = Acha(Of WF.LinkLabel)(inicial, "LinkLabel1")
         GetType(WF.LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New WF.LinkLabelLinkClickedEventArgs(link.Links(0))})
 
         Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(ficheiro), 0, 4))
@@ -128,7 +128,7 @@ Public Class SessaoTests
         Dim cef = SessionData.MedidaCorrente
         Assert.Equal("CEF", cef.Abreviatura)
         Dim numeros = ProjectosServices.GetListaProjetosAtivosNaMedida(cef.Pk_Medida).Select(Function(p) p.Numero).ToList()
-        Dim combo = Por(Of WF.ComboBox)(inicial, "cmbProjeto")
+        Dim combo = Acha(Of WF.ComboBox)(inicial, "cmbProjeto")
         Assert.Equal(numeros, combo.Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("Value"))).ToList())
         Assert.Equal(combo.Text, SessionData.ProjectoActivo.Numero)
         Assert.Equal(SessionData.ProjectoActivo.Pk_Projecto, recebido.Mensagens.Single().Projecto.Pk_Projecto)
@@ -142,7 +142,7 @@ Public Class SessaoTests
         Dim cef = New MedidaCollection().Load().Single(Function(m) m.Abreviatura = "CEF")
 
         WeakReferenceBus.Instance.Publish(New MedidaChanged("outra sessão", cef))
-        Assert.Equal(projecto.Numero, Por(Of WF.ComboBox)(inicial, "cmbProjeto").Text)
+        Assert.Equal(projecto.Numero, Acha(Of WF.ComboBox)(inicial, "cmbProjeto").Text)
 
         WeakReferenceBus.Instance.Publish(New MedidaChanged(System.Web.HttpContext.Current.Session.SessionID, cef))
         Assert.Equal(cef.Pk_Medida, SessionData.ProjectoActivo.Fk_Medida)
@@ -173,7 +173,7 @@ Public Class SessaoTests
     Private Shared Sub Tenta(janela As NewLogin, login As String, senha As String)
         janela.txtLogin.Text = login
         janela.txtSenha.Text = senha
-        Por(Of WF.Button)(janela, "cmdOK").PerformClick()
+        Acha(Of WF.Button)(janela, "cmdOK").PerformClick()
     End Sub
 
     ''' <summary>The text of the open warning, which is then closed.</summary>
@@ -182,11 +182,5 @@ Public Class SessaoTests
         Mensagem = aviso.LblMessageText.Text
         aviso.Close()
     End Function
-
-
-    Private Shared Function Por(Of T As WF.Control)(c As WF.Control, nome As String) As T
-        Return DirectCast(c.Controls.Find(nome, True).Single(), T)
-    End Function
-
 
 End Class
