@@ -15,30 +15,9 @@ Public Class Curso
         SetDefaults()
     End Sub
 
-    Public Sub New(ByVal keyID As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByKey(keyID)
-    End Sub
-
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
-
-    Public Shared ReadOnly Property Schema() As TableSchema.Table
-        Get
-            If BaseSchema Is Nothing Then
-                SetSQLProps()
-            End If
-            Return BaseSchema
-        End Get
-    End Property
 
     Private Shared Sub GetTableSchema()
         If Not IsSchemaInitialized Then
@@ -121,24 +100,6 @@ Public Class Curso
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_CursoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NomeColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_NivelEnsinoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
     Public Structure Columns
         Dim x As Integer
         Public Shared Pk_Curso As String = "Pk_Curso"

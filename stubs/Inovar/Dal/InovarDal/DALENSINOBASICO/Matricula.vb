@@ -15,30 +15,9 @@ Public Class Matricula
         SetDefaults()
     End Sub
 
-    Public Sub New(ByVal keyID As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByKey(keyID)
-    End Sub
-
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
-
-    Public Shared ReadOnly Property Schema() As TableSchema.Table
-        Get
-            If BaseSchema Is Nothing Then
-                SetSQLProps()
-            End If
-            Return BaseSchema
-        End Get
-    End Property
 
     Private Shared Sub GetTableSchema()
         If Not IsSchemaInitialized Then
@@ -226,54 +205,6 @@ Public Class Matricula
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_MatriculaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_TurmaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_AlunoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_SituacaoDaMatriculaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(3)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property DataMatriculaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(4)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property DataSituacaoDaMatriculaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(5)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property EscalaoAseColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(6)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property EscalaoAbonoFamiliaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(7)
-        End Get
-    End Property
-
     Public Structure Columns
         Dim x As Integer
         Public Shared Pk_Matricula As String = "Pk_Matricula"

@@ -15,18 +15,6 @@ Public Class ProfessorSumario
         SetDefaults()
     End Sub
 
-    Public Sub New(ByVal keyID As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByKey(keyID)
-    End Sub
-
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
@@ -184,39 +172,9 @@ Public Class ProfessorSumario
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_ProfessorSumarioColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_ProfessorColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
     Public Shared ReadOnly Property Fk_TurmaColumn() As TableSchema.TableColumn
         Get
             Return Schema.Columns(2)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property DataSumarioColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(3)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property HoraInicioColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(4)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property HoraFimColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(5)
         End Get
     End Property
 

@@ -20,18 +20,6 @@ Public Class Ausencia
         SetDefaults()
     End Sub
 
-    Public Sub New(ByVal keyID As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByKey(keyID)
-    End Sub
-
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
@@ -147,30 +135,6 @@ Public Class Ausencia
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_AusenciaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_SumarioColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_AlunoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property HorasAusenciaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(3)
-        End Get
-    End Property
-
     Public Structure Columns
         Dim x As Integer
         Public Shared Pk_Ausencia As String = "Pk_Ausencia"

@@ -15,18 +15,6 @@ Public Class Modulo
         SetDefaults()
     End Sub
 
-    Public Sub New(ByVal keyID As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByKey(keyID)
-    End Sub
-
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
@@ -130,12 +118,6 @@ Public Class Modulo
     Public Shared ReadOnly Property Fk_DisciplinaColumn() As TableSchema.TableColumn
         Get
             Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NomeColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
         End Get
     End Property
 

@@ -15,18 +15,6 @@ Public Class ProfessorModulo
         SetDefaults()
     End Sub
 
-    Public Sub New(ByVal keyID As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByKey(keyID)
-    End Sub
-
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
@@ -121,21 +109,9 @@ Public Class ProfessorModulo
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_ProfessorModuloColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
     Public Shared ReadOnly Property Fk_ModuloTurmaColumn() As TableSchema.TableColumn
         Get
             Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_ProfessorColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
         End Get
     End Property
 

@@ -20,18 +20,6 @@ Public Class Sumario
         SetDefaults()
     End Sub
 
-    Public Sub New(ByVal keyID As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByKey(keyID)
-    End Sub
-
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
@@ -257,18 +245,6 @@ Public Class Sumario
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_SumarioColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_TurmaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
     Public Shared ReadOnly Property Fk_ModuloColumn() As TableSchema.TableColumn
         Get
             Return Schema.Columns(2)
@@ -278,36 +254,6 @@ Public Class Sumario
     Public Shared ReadOnly Property Fk_ProfessorColumn() As TableSchema.TableColumn
         Get
             Return Schema.Columns(3)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_DisciplinaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(4)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property DataColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(5)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property HoraInicioColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(6)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property HoraFimColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(7)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property TipoModuloColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(8)
         End Get
     End Property
 

@@ -21,12 +21,6 @@ Public Class Turma
         LoadByKey(keyID)
     End Sub
 
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
@@ -208,42 +202,6 @@ Public Class Turma
     Public Shared ReadOnly Property Pk_TurmaColumn() As TableSchema.TableColumn
         Get
             Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NomeColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property DesignacaoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property InicioColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(3)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property FimColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(4)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property CodigoReferenciaUFCDColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(5)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property FinanciamentoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(6)
         End Get
     End Property
 

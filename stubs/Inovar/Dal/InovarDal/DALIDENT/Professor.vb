@@ -26,24 +26,9 @@ Public Class Professor
         LoadByKey(keyID)
     End Sub
 
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
-
-    Public Shared ReadOnly Property Schema() As TableSchema.Table
-        Get
-            If BaseSchema Is Nothing Then
-                SetSQLProps()
-            End If
-            Return BaseSchema
-        End Get
-    End Property
 
     Private Shared Sub GetTableSchema()
         If Not IsSchemaInitialized Then
@@ -189,42 +174,6 @@ Public Class Professor
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_ProfessorColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NomeColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NumeroContribuinteColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NumIDColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(3)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property EmailColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(4)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property TelefoneColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(5)
-        End Get
-    End Property
-
     Public Structure Columns
         Dim x As Integer
         Public Shared Pk_Professor As String = "Pk_Professor"

@@ -15,12 +15,6 @@ Public Class LogotiposRelatoriosEnsinoBasico
         SetDefaults()
     End Sub
 
-    Public Sub New(ByVal keyID As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByKey(keyID)
-    End Sub
-
     Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
         SetSQLProps()
         InitSetDefaults()
@@ -30,15 +24,6 @@ Public Class LogotiposRelatoriosEnsinoBasico
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
-
-    Public Shared ReadOnly Property Schema() As TableSchema.Table
-        Get
-            If BaseSchema Is Nothing Then
-                SetSQLProps()
-            End If
-            Return BaseSchema
-        End Get
-    End Property
 
     Private Shared Sub GetTableSchema()
         If Not IsSchemaInitialized Then
@@ -289,72 +274,6 @@ Public Class LogotiposRelatoriosEnsinoBasico
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_LogotiposRelatoriosEnsinoBasicoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_EscolaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property LogotipoEscolaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property LogotipoEscolaNaImpressaoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(3)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property LogotipoEscolaPosicaoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(4)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property LogotipoMinisterioColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(5)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property LogotipoMinisterioNaImpressaoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(6)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property LogotipoMinisterioPosicaoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(7)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property LogotipoFundoSocialEuropeuColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(8)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property LogotipoFundoSocialEuropeuNaImpressaoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(9)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property LogotipoFundoSocialEuropeuPosicaoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(10)
-        End Get
-    End Property
-
     Public Structure Columns
         Dim x As Integer
         Public Shared Pk_LogotiposRelatoriosEnsinoBasico As String = "Pk_LogotiposRelatoriosEnsinoBasico"

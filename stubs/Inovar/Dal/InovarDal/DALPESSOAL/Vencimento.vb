@@ -21,12 +21,6 @@ Public Class Vencimento
         LoadByKey(keyID)
     End Sub
 
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
@@ -499,129 +493,9 @@ Public Class Vencimento
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_VencimentoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
     Public Shared ReadOnly Property Fk_PessoalColumn() As TableSchema.TableColumn
         Get
             Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property AnoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property MesColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(3)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property RubricaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(4)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NumeroFolhaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(5)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property ClassificacaoEconColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(6)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NomeColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(7)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property IndiceColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(8)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property VencimentoBaseColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(9)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property TotalAbonosColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(10)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property TotalDescontosColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(11)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property TotalReceberColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(12)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property ObservacoesColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(13)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property ActividadeColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(14)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property FonteFinanciamentoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(15)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property HorasSemanaisColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(16)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property SubsidioDiaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(17)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property DiasUteisColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(18)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property TotalSubsidioColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(19)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property TaxaDescontoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(20)
         End Get
     End Property
 

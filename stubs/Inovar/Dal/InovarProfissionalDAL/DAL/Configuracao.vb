@@ -21,12 +21,6 @@ Public Class Configuracao
         LoadByKey(keyID)
     End Sub
 
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
@@ -121,24 +115,6 @@ Public Class Configuracao
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_ConfiguracaoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NumMinutosUmTempoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property SumariosPorHoraInicioFimColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
     Public Structure Columns
         Dim x As Integer
         Public Shared Pk_Configuracao As String = "Pk_Configuracao"

@@ -21,24 +21,9 @@ Public Class Escola
         LoadByKey(keyID)
     End Sub
 
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
-
-    Public Shared ReadOnly Property Schema() As TableSchema.Table
-        Get
-            If BaseSchema Is Nothing Then
-                SetSQLProps()
-            End If
-            Return BaseSchema
-        End Get
-    End Property
 
     Private Shared Sub GetTableSchema()
         If Not IsSchemaInitialized Then
@@ -247,60 +232,6 @@ Public Class Escola
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_EscolaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property CodigoEscolaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NomeImpressaoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NifColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(3)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property MoradaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(4)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_CodigoPostalColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(5)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property TelefoneColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(6)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property FaxColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(7)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property EmailColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(8)
-        End Get
-    End Property
-
     Public Structure Columns
         Dim x As Integer
         Public Shared Pk_Escola As String = "Pk_Escola"

@@ -20,18 +20,6 @@ Public Class MatrizCurricular
         SetDefaults()
     End Sub
 
-    Public Sub New(ByVal keyID As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByKey(keyID)
-    End Sub
-
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
@@ -126,24 +114,6 @@ Public Class MatrizCurricular
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_MatrizCurricularColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_CursoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_ComponenteFormacaoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
     Public Structure Columns
         Dim x As Integer
         Public Shared Pk_MatrizCurricular As String = "Pk_MatrizCurricular"

@@ -26,24 +26,9 @@ Public Class T_Codigos_Postai
         LoadByKey(keyID)
     End Sub
 
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
-
-    Public Shared ReadOnly Property Schema() As TableSchema.Table
-        Get
-            If BaseSchema Is Nothing Then
-                SetSQLProps()
-            End If
-            Return BaseSchema
-        End Get
-    End Property
 
     Private Shared Sub GetTableSchema()
         If Not IsSchemaInitialized Then
@@ -168,36 +153,6 @@ Public Class T_Codigos_Postai
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property IdColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property ConcelhoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property CodigoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property CP3Column() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(3)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property LocalidadeColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(4)
-        End Get
-    End Property
-
     Public Structure Columns
         Dim x As Integer
         Public Shared Id As String = "Id"

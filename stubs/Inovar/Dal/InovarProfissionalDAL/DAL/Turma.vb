@@ -21,12 +21,6 @@ Public Class Turma
         LoadByKey(keyID)
     End Sub
 
-    Public Sub New(ByVal columnName As String, ByVal columnValue As Object)
-        SetSQLProps()
-        InitSetDefaults()
-        LoadByParam(columnName, columnValue)
-    End Sub
-
     Protected Shared Sub SetSQLProps()
         GetTableSchema()
     End Sub
@@ -184,42 +178,6 @@ Public Class Turma
 #End Region
 
 #Region "Columns Struct"
-    Public Shared ReadOnly Property Pk_TurmaColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(0)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property AnoLectivoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(1)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property DesignacaoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(2)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property Fk_AnoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(3)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property NumeroOfertaCursoColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(4)
-        End Get
-    End Property
-
-    Public Shared ReadOnly Property ExportarFSEColumn() As TableSchema.TableColumn
-        Get
-            Return Schema.Columns(5)
-        End Get
-    End Property
-
     Public Structure Columns
         Dim x As Integer
         Public Shared Pk_Turma As String = "Pk_Turma"
