@@ -203,10 +203,10 @@ Public Class DocumentosTests
     Public Sub VencimentosDosFormadoresCalculadosDoProcessamentoGuardadosEApagadosPeloAdministrador()
         Dim tab = AbreFormadores()
         tab.CmdRecalcular.PerformClick()
-        ' (4020 + 11 % SS) x 14 + 6 x 42 meal days x 11, over 70 weekly hours x 48 weeks: 19,42 an hour, 2 hours.
+        ' His one payroll record: (2010 + 11 % SS) x 14 + 6 x 21 meal days x 11, over 35 weekly hours x 48 weeks: 19,42 an hour, 2 hours.
         Dim jose = tab.DGListaImputacoes.Rows(0)
         Assert.Equal("José Carlos Barbosa", jose.Cells(0).Value)
-        Assert.Equal({4020, 442.2, 252, 19.42, 2, 38.84}, {1, 3, 6, 8, 11, 12}.Select(Function(c) Math.Round(CDbl(jose.Cells(c).Value), 2)))
+        Assert.Equal({2010, 221.1, 21, 126, 19.42, 2, 38.84}, {1, 3, 5, 6, 8, 11, 12}.Select(Function(c) Math.Round(CDbl(jose.Cells(c).Value), 2)))
         Assert.Equal("140,93", tab.txtTotalImp.Text)
 
         tab.txtPagamento.Text = "31-10-2026"

@@ -15,8 +15,8 @@ Namespace InovarServices.Pessoal
             "FROM Vencimento v JOIN Pessoal p ON v.Fk_Pessoal = p.Pk_Pessoal WHERE p.Deleted = 0 AND v.Mes = @p0 AND v.Ano = @p1"
 
         ''' <summary>
-        ''' The month's salary records of the people with these NIFs under the heading (0: all
-        ''' headings): CF, Nome, VencBase, TotalAbonos, NumeroFolha, ClassificacaoEcon, IDVencimento...
+        ''' The month's salary records of the people with these NIFs under the heading: CF, Nome,
+        ''' VencBase, TotalAbonos, NumeroFolha, ClassificacaoEcon, IDVencimento...
         ''' </summary>
         Public Function DaVencimentosInovarPessoal(ByVal nifs As IEnumerable(Of String), ByVal mes As Integer, ByVal ano As Integer, ByVal rubrica As Integer, ByVal soProcessados As Boolean) As DataTable
             Return Vencimentos(nifs, mes, ano, rubrica)
@@ -51,9 +51,11 @@ Namespace InovarServices.Pessoal
         End Function
 
         Private Function Vencimentos(ByVal nifs As IEnumerable(Of String), ByVal mes As Integer, ByVal ano As Integer, ByVal rubrica As Integer) As DataTable
-            Dim sql As String = SqlVencimentos & " AND p.Cf IN " & BuildIN(InovarProfissionalDAL.DAL.FSEService.NumerosDe(nifs), "")
-            If rubrica <> 0 Then sql &= " AND v.Rubrica = " & rubrica
-            Return Tabela(SubsonicProviderHelpers.Pessoal, sql & " ORDER BY p.Cf, v.Pk_Vencimento", mes, ano)
+            Dim sql As String = SqlVencimentos & " AND v.Rubrica = @p2 AND p.Cf IN " & BuildIN(InovarProfissionalDAL.DAL.FSEService.NumerosDe(nifs), "")
+            Dim dt As DataTable = Tabela(SubsonicProviderHelpers.Pessoal, sql & " ORDER BY p.Cf, v.Pk_Vencimento", mes, ano, rubrica)
+            ' SQLite types a computed column by its first row; as in SQL Server, Docente has its type with no rows too.
+            If dt.Rows.Count = 0 Then dt.Columns("Docente").DataType = GetType(Integer)
+            Return dt
         End Function
 
     End Class
