@@ -111,6 +111,9 @@ namespace Gizmox.WebGUI.Forms
                 current = CreateForm("LogonForm");
             }
             current.Show();
+            // In the web host the old page is gone whatever the new one does while it loads: a dialog it opens
+            // disables the program's windows, and a disabled window is not closed.
+            old.Enabled = true;
             old.Close();
         }
 

@@ -76,6 +76,28 @@ Public Class SessaoTests
     End Sub
 
     <Fact>
+    Public Sub DepoisDoArranqueDoSuporteCadaSaidaDeixaSoOLogin()
+        ' Each new login window asks with the start's token while it loads and is refused, which
+        ' disables the other windows, the main window that is leaving included.
+        Ambiente.NovoArranque()
+        Dim token = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("suporte")).TrimEnd("="c)
+        Dim janela = DirectCast(Gizmox.WebGUI.Forms.Host.Start({"inovar=" & token}), NewLogin)
+        janela.Show()
+        For i = 1 To 2
+            Mensagem()
+            Tenta(janela, "admin", "admin123!")
+            WF.Application.RaiseIdle(EventArgs.Empty)
+            Clica(Acha(Of WF.Label)(Ambiente.Janelas(Of Inicial)().Single(), "LblSair"))
+            WF.Application.RaiseIdle(EventArgs.Empty)
+            janela = Ambiente.Janelas(Of NewLogin)().Single()
+        Next
+
+        Assert.Equal("Login/Senha inválidos!", Mensagem())
+        Assert.Equal({janela}, Ambiente.Janelas(Of WF.Form)())
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub OsPerfisDaoOTipoDeUtilizadorSemGuardarOsDeOutraEntrada()
         Ambiente.NovoArranque()
         Vars.Variaveis.PreencheDadosUtilizador({"supervisor", "PessoalAdministrativo"}, "utilizador", False)
