@@ -46,10 +46,7 @@ Public Class SessaoTests
 
     <Fact>
     Public Sub OArgumentoDeEntradaDoSuporteERecusado()
-        ' A token without the signature part is refused before the support service is asked.
-        Ambiente.NovoArranque()
-        Dim token = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("suporte")).TrimEnd("="c)
-        Dim janela = DirectCast(Gizmox.WebGUI.Forms.Host.Start({"inovar=" & token}), NewLogin)
+        Dim janela = ArranqueComTokenRecusado()
         Dim aviso As String = Nothing, recusado, recebeEntrada As Boolean
         ' As at the program's start, the login window runs in the message loop, which ends when the
         ' window closes: when the main window replaces it, or else here. The window system drops the
@@ -79,9 +76,7 @@ Public Class SessaoTests
     Public Sub DepoisDoArranqueDoSuporteCadaSaidaDeixaSoOLogin()
         ' Each new login window asks with the start's token while it loads and is refused, which
         ' disables the other windows, the main window that is leaving included.
-        Ambiente.NovoArranque()
-        Dim token = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("suporte")).TrimEnd("="c)
-        Dim janela = DirectCast(Gizmox.WebGUI.Forms.Host.Start({"inovar=" & token}), NewLogin)
+        Dim janela = ArranqueComTokenRecusado()
         janela.Show()
         For i = 1 To 2
             Mensagem()
@@ -190,6 +185,16 @@ Public Class SessaoTests
         Ambiente.Entra(login, senha)
         WF.Application.RaiseIdle(EventArgs.Empty)
         Return Ambiente.Janelas(Of Inicial)().Single()
+    End Function
+
+    ''' <summary>
+    ''' Starts the program with the suite's single sign-on argument: a token without the signature
+    ''' part, which is refused before the support service is asked.
+    ''' </summary>
+    Private Shared Function ArranqueComTokenRecusado() As NewLogin
+        Ambiente.NovoArranque()
+        Dim token = Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("suporte")).TrimEnd("="c)
+        Return DirectCast(Gizmox.WebGUI.Forms.Host.Start({"inovar=" & token}), NewLogin)
     End Function
 
     Private Shared Sub Tenta(janela As NewLogin, login As String, senha As String)
