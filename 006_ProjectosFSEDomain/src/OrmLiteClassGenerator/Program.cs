@@ -69,6 +69,7 @@ namespace ProjectosFSE.Domain.OrmLiteClassGenerator
                 LEFT JOIN sys.index_columns ic 
                     ON ic.object_id = OBJECT_ID(c.TABLE_SCHEMA + '.' + c.TABLE_NAME) 
                     AND ic.column_id = COLUMNPROPERTY(OBJECT_ID(c.TABLE_SCHEMA + '.' + c.TABLE_NAME), c.COLUMN_NAME, 'ColumnID')
+                    AND ic.index_id IN (SELECT i.index_id FROM sys.indexes i WHERE i.object_id = ic.object_id AND i.is_primary_key = 1)
                 LEFT JOIN sys.indexes pk 
                     ON ic.object_id = pk.object_id AND ic.index_id = pk.index_id AND pk.is_primary_key = 1
                 WHERE c.TABLE_NAME = @Table
@@ -103,6 +104,7 @@ namespace ProjectosFSE.Domain.OrmLiteClassGenerator
         {
             List<string> output = new List<string>();
 
+            output.Add("using System;");
             output.Add("using ServiceStack.DataAnnotations;");
             output.Add("");
             output.Add("[Alias(\"" + tableName + "\")]");
