@@ -67,12 +67,12 @@ namespace ProjectosFSE.Domain
         #region ExecuteSql
 
         #region OT
-        internal static int ExecuteSql(this IDbConnection db, string sql, int ConnectionTimeOut)
+        internal static int ExecuteSql(this IDbConnection db, string sql, int commandTimeout)
         {
-            return db.ExecuteSql(sql, ConnectionTimeOut, null);
+            return db.ExecuteSql(sql, commandTimeout, null);
         }
 
-        internal static int ExecuteSql(this IDbConnection db, string sql, int ConnectionTimeOut, params IDataParameter[] parameters)
+        internal static int ExecuteSql(this IDbConnection db, string sql, int commandTimeout, params IDataParameter[] parameters)
         {
             // Returns -1 instead of throwing when there is no connection or no SQL text, so
             // callers cannot tell this case from a statement that affected -1 rows.
@@ -80,8 +80,8 @@ namespace ProjectosFSE.Domain
                 return -1;
 
             var cmd = db.CreateCommand();
-            // The value is a command timeout in seconds, despite the parameter name.
-            cmd.CommandTimeout = ConnectionTimeOut;
+            // The value is a command timeout in seconds.
+            cmd.CommandTimeout = commandTimeout;
             cmd.CommandText = sql;
             if (parameters.HasItems())
             {
