@@ -30,20 +30,20 @@ Public Class J_EscolheMEFFParaGuardarSemContabilidade
         'TABELA COM KEYS DA TABELA DE MEFFS E DESCRICAO
         Dim meffs = New DocumentosServices().GetMEFFsDoProjecto(pkProjecto)
 
-        Dim ActionReview = New DataTable
-        ActionReview.Columns.Add("key", GetType(Integer))
-        ActionReview.Columns.Add("val", GetType(String))
-        ActionReview.AcceptChanges()
+        Dim dtMEFFs = New DataTable
+        dtMEFFs.Columns.Add("key", GetType(Integer))
+        dtMEFFs.Columns.Add("val", GetType(String))
+        dtMEFFs.AcceptChanges()
 
         'Apenas se adiciona se m.Submetido = False
         For Each m As MEFF In meffs
             ' Only MEFFs not yet submitted are listed.
             If m.Submetido = False Then
-                ActionReview.Rows.Add(m.Pk_MEFF, m.Designacao)
+                dtMEFFs.Rows.Add(m.Pk_MEFF, m.Designacao)
             End If
         Next
 
-        cmbMEFF.DataSource = ActionReview.DefaultView
+        cmbMEFF.DataSource = dtMEFFs.DefaultView
         cmbMEFF.DisplayMember = "val"
         cmbMEFF.ValueMember = "key"
 
