@@ -144,7 +144,7 @@ Public Class J_Formador
     End Sub
     'guardar formador
     Private Sub CmdGravar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdGravar.Click
-        Dim ehEditGereja As Boolean = True
+        Dim ehEdicao As Boolean = True
         Dim pksTurmasInseridos As New List(Of Integer)
 
 
@@ -167,7 +167,7 @@ Public Class J_Formador
         If _formador Is Nothing Then ' adicionar formador
 
             _formador = New Formador
-            ehEditGereja = False
+            ehEdicao = False
         End If
 
 
@@ -194,7 +194,7 @@ Public Class J_Formador
         Dim ehProMedida1 = (SessionData.ProjectoActivo.Fk_Medida = 1 AndAlso ApplicationHelper.GetFromApplication.TemProfissional)
 
         ' Fechate closes the window but does not leave this handler; the steps below still run.
-        If (ehEditGereja Or ehProMedida1) Then
+        If (ehEdicao Or ehProMedida1) Then
             Fechate()
         End If
         'Preencher tabela de ligação
