@@ -104,7 +104,7 @@ Public Class J_Formador
             _rgpdService.Reset()
         ElseIf _formador IsNot Nothing Then
 
-            Dim userssss = System.Web.Security.Membership.GetUser(UserSession.GetFromSession.IDUtilizadorPrograma)
+            Dim utilizador = System.Web.Security.Membership.GetUser(UserSession.GetFromSession.IDUtilizadorPrograma)
 
             ' Viewing is logged only when the session has a program user id other than 0.
             Dim mustLog = UserSession.GetFromSession().IDUtilizadorPrograma <> 0
