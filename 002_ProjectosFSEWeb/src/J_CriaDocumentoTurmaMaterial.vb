@@ -49,10 +49,10 @@ Public Class J_CriaDocumentoTurmaMaterial
         Dim LstFormando = (New FormandosServices).GetFormandosDoCurso(myFkAccao, incluirNaoFinanciados)
         Dim formandos = LstFormando.Select(Function(x) x.idFormando).ToList()
 
-        Dim sink As New DocumentosFormandoServices
+        Dim sDocumentosFormando As New DocumentosFormandoServices
         ' Links for all students are fetched in one call, then matched per student by student and
         ' course.
-        Dim lFormandos = sink.GetLigacaoAlunoProjectoTurma(formandos, myProjecto.Pk_Projecto).GetList()
+        Dim lFormandos = sDocumentosFormando.GetLigacaoAlunoProjectoTurma(formandos, myProjecto.Pk_Projecto).GetList()
 
         ' Cleared first so repopulating does not duplicate rows.
         DGMaterialEstudo.Clear()
