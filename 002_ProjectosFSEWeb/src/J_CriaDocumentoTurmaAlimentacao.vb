@@ -393,12 +393,12 @@ Public Class J_CriaDocumentoTurmaAlimentacao
 
 
         For Each Row As DataGridViewRow In DG.Rows
-            Dim StudentID As DadosFormandoAccao = Row.Tag
+            Dim myFormando As DadosFormandoAccao = Row.Tag
             If UtilService.CDoublePontosParaVirgula(Row.Cells(dgtVTotal.Index).Value) <> 0 Then
                 myTotalRefeicoes += UtilService.CDoublePontosParaVirgula(Row.Cells(dgtNRefeicao.Index).Value)
                 myTotalValor += UtilService.CDoublePontosParaVirgula(Row.Cells(dgtVTotal.Index).Value)
 
-                myDt.Rows.Add(StudentID.idFormando,
+                myDt.Rows.Add(myFormando.idFormando,
                       UtilService.CDoublePontosParaVirgula(Row.Cells(dgtNRefeicao.Index).Value),
                       UtilService.CDoublePontosParaVirgula(Row.Cells(dgtVUni.Index).Value),
                       Row.Cells(dgtEscalao.Index).Value)
