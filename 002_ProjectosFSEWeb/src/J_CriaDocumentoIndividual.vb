@@ -85,17 +85,17 @@ Public Class J_CriaDocumentoIndividual
 
         Me.cmbSubRubrica.SelectedValue = D.Fk_SubRubrica
         Select Case TipoDoc
-            Case 5
+            Case TipoDocumento.OutrosEncargos
                 cOutros.PreencheDadosOutros(Pk_DocumentoFormando)
-            Case 3
+            Case TipoDocumento.Material
                 cMaterial.PreencheDadosMaterialEstudo(Pk_DocumentoFormando)
-            Case 0
+            Case TipoDocumento.Bolsa
                 cBolsa.PreencheDadosBolsaParaEditar(Pk_DocumentoFormando)
-            Case 1
+            Case TipoDocumento.Alimentacao
                 cAlimentacao.PreencheDadosAlimentacaoParaEditar(Pk_DocumentoFormando)
-            Case 2
+            Case TipoDocumento.Transportes
                 cTransportes.PreencheDadosTransportesParaEditar(Pk_DocumentoFormando)
-            Case 4
+            Case TipoDocumento.Alojamento
                 cAlojamento.PreencheDadosAlojamentoParaEditar(Pk_DocumentoFormando)
         End Select
         Dim f As Domain.DAL.Formando = New DocumentosFormandoServices().GetFormandoDoDocumento(FK_Documento)
@@ -244,17 +244,17 @@ Public Class J_CriaDocumentoIndividual
             If tipoDoc = 18 Then
                 Me.ckbRubrica5.Enabled = False
                 Select Case _tipoDocumento
-                    Case 3
+                    Case TipoDocumento.Material
                         tipoDoc = 1
-                    Case 0
+                    Case TipoDocumento.Bolsa
                         tipoDoc = 2
-                    Case 1
+                    Case TipoDocumento.Alimentacao
                         tipoDoc = 5
-                    Case 2
+                    Case TipoDocumento.Transportes
                         tipoDoc = 6
-                    Case 4
+                    Case TipoDocumento.Alojamento
                         tipoDoc = 7
-                    Case 5
+                    Case TipoDocumento.OutrosEncargos
                         tipoDoc = 8
                     Case Else
                 End Select
@@ -266,7 +266,7 @@ Public Class J_CriaDocumentoIndividual
             Select Case tipoDoc
                 Case 1, 24
                     cMaterial = New J_CriaDocumentoIndividualMaterial() With {.Dock = DockStyle.Fill}
-                    _tipoDocumento = 3
+                    _tipoDocumento = TipoDocumento.Material
                     cMaterial.PopulateForm(AddressOf MyPopUpSavedAction, tipoDoc)
                     If _Aluno IsNot Nothing Then
                         cMaterial.AlunoEscolhido(_Aluno)
@@ -275,7 +275,7 @@ Public Class J_CriaDocumentoIndividual
                     AddControl(cMaterial)
                 Case 2, 25
                     cBolsa = New J_CriaDocumentoIndividualBolsa() With {.Dock = DockStyle.Fill}
-                    _tipoDocumento = 0
+                    _tipoDocumento = TipoDocumento.Bolsa
                     cBolsa.PopulateForm(AddressOf MyPopUpSavedAction, tipoDoc)
                     If _Aluno IsNot Nothing Then
                         cBolsa.AlunoEscolhido(_Aluno)
@@ -286,7 +286,7 @@ Public Class J_CriaDocumentoIndividual
 
                 Case 5, 26
                     cAlimentacao = New J_CriaDocumentoIndividualAlimentacao() With {.Dock = DockStyle.Fill}
-                    _tipoDocumento = 1
+                    _tipoDocumento = TipoDocumento.Alimentacao
                     cAlimentacao.PopulateForm(AddressOf MyPopUpSavedAction, tipoDoc)
                     If _Aluno IsNot Nothing Then
                         cAlimentacao.AlunoEscolhido(_Aluno)
@@ -298,7 +298,7 @@ Public Class J_CriaDocumentoIndividual
 
                 Case 6, 27
                     cTransportes = New J_CriaDocumentoIndividualTransportes() With {.Dock = DockStyle.Fill}
-                    _tipoDocumento = 2
+                    _tipoDocumento = TipoDocumento.Transportes
                     cTransportes.PopulateForm(AddressOf MyPopUpSavedAction, tipoDoc)
                     If _Aluno IsNot Nothing Then
                         cTransportes.AlunoEscolhido(_Aluno)
@@ -308,7 +308,7 @@ Public Class J_CriaDocumentoIndividual
 
                 Case 7, 28
                     cAlojamento = New J_CriaDocumentoIndividualAlojamento() With {.Dock = DockStyle.Fill}
-                    _tipoDocumento = 4
+                    _tipoDocumento = TipoDocumento.Alojamento
                     cAlojamento.PopulateForm(AddressOf MyPopUpSavedAction, tipoDoc)
                     If _Aluno IsNot Nothing Then
                         cAlojamento.AlunoEscolhido(_Aluno)
@@ -318,7 +318,7 @@ Public Class J_CriaDocumentoIndividual
 
                 Case 8
                     cOutros = New J_CriaDocumentoIndividualOutros() With {.Dock = DockStyle.Fill}
-                    _tipoDocumento = 5
+                    _tipoDocumento = TipoDocumento.OutrosEncargos
                     cOutros.PopulateForm(AddressOf MyPopUpSavedAction, tipoDoc)
                     If _Aluno IsNot Nothing Then
                         cOutros.AlunoEscolhido(_Aluno)
@@ -386,17 +386,17 @@ Public Class J_CriaDocumentoIndividual
             Exit Sub
         End If
         Select Case _tipoDocumento
-            Case 1
+            Case TipoDocumento.Alimentacao
                 cAlimentacao.AlunoEscolhido(f.Formando)
-            Case 4
+            Case TipoDocumento.Alojamento
                 cAlojamento.AlunoEscolhido(f.Formando)
-            Case 0
+            Case TipoDocumento.Bolsa
                 cBolsa.AlunoEscolhido(f.Formando)
-            Case 3
+            Case TipoDocumento.Material
                 cMaterial.AlunoEscolhido(f.Formando)
-            Case 5
+            Case TipoDocumento.OutrosEncargos
                 cOutros.AlunoEscolhido(f.Formando)
-            Case 2
+            Case TipoDocumento.Transportes
                 cTransportes.AlunoEscolhido(f.Formando)
         End Select
 
@@ -416,21 +416,21 @@ Public Class J_CriaDocumentoIndividual
                 Me.txtNIF.Text = f.NIF
                 Me.txtTurma.Text = oAcc.DesignacaoTurma
                 Select Case _tipoDocumento
-                    Case 1
+                    Case TipoDocumento.Alimentacao
                         cAlimentacao.AlunoEscolhido(f)
-                    Case 4
+                    Case TipoDocumento.Alojamento
                         cAlojamento.AlunoEscolhido(f)
-                    Case 0
+                    Case TipoDocumento.Bolsa
                         ' _tipoDocumento is 0 until a sub-heading is chosen, so the grant panel
                         ' may not exist yet.
                         If cBolsa IsNot Nothing Then
                             cBolsa.AlunoEscolhido(f)
                         End If
-                    Case 3
+                    Case TipoDocumento.Material
                         cMaterial.AlunoEscolhido(f)
-                    Case 5
+                    Case TipoDocumento.OutrosEncargos
                         cOutros.AlunoEscolhido(f)
-                    Case 2
+                    Case TipoDocumento.Transportes
                         cTransportes.AlunoEscolhido(f)
                 End Select
 
@@ -440,17 +440,17 @@ Public Class J_CriaDocumentoIndividual
 
     Private Sub ckbRubrica5_CheckedChanged(sender As Object, e As EventArgs) Handles ckbRubrica5.CheckedChanged
         Select Case _tipoDocumento
-            Case 1
+            Case TipoDocumento.Alimentacao
                 cAlimentacao.SetRubrica(ckbRubrica5.Checked)
-            Case 4
+            Case TipoDocumento.Alojamento
                 cAlojamento.SetRubrica(ckbRubrica5.Checked)
-            Case 0
+            Case TipoDocumento.Bolsa
                 cBolsa.SetRubrica(ckbRubrica5.Checked)
-            Case 3
+            Case TipoDocumento.Material
                 cMaterial.SetRubrica(ckbRubrica5.Checked)
-            Case 2
+            Case TipoDocumento.Transportes
                 cTransportes.SetRubrica(ckbRubrica5.Checked)
-            Case 5
+            Case TipoDocumento.OutrosEncargos
                 cOutros.SetRubrica(ckbRubrica5.Checked)
         End Select
 
@@ -484,19 +484,19 @@ Public Class J_CriaDocumentoIndividual
             ' year and 28 otherwise.
             Dim ultimoDiaMes As Integer = System.DateTime.DaysInMonth(AnoCalc, cmbMeses.SelectedValue)
             Select Case _tipoDocumento
-                Case 1
+                Case TipoDocumento.Alimentacao
                     cAlimentacao.SetDatas(MesCombo, New DateTime(AnoCalc, MesCombo, 1), New DateTime(AnoCalc, MesCombo, ultimoDiaMes))
-                Case 4
+                Case TipoDocumento.Alojamento
                     cAlojamento.SetDatas(MesCombo, New DateTime(AnoCalc, MesCombo, 1), New DateTime(AnoCalc, MesCombo, ultimoDiaMes))
-                Case 0
+                Case TipoDocumento.Bolsa
                     cBolsa.SetDatas(MesCombo, New DateTime(AnoCalc, MesCombo, 1), New DateTime(AnoCalc, MesCombo, ultimoDiaMes))
                     ' Only the grant panel also receives the computed year through SetIAS.
                     cBolsa.SetIAS(AnoCalc)
-                Case 3
+                Case TipoDocumento.Material
                     cMaterial.SetDatas(MesCombo, New DateTime(AnoCalc, MesCombo, 1), New DateTime(AnoCalc, MesCombo, ultimoDiaMes))
-                Case 2
+                Case TipoDocumento.Transportes
                     cTransportes.SetDatas(MesCombo, New DateTime(AnoCalc, MesCombo, 1), New DateTime(AnoCalc, MesCombo, ultimoDiaMes))
-                Case 5
+                Case TipoDocumento.OutrosEncargos
                     cOutros.SetDatas(MesCombo, New DateTime(AnoCalc, MesCombo, 1), New DateTime(AnoCalc, MesCombo, ultimoDiaMes))
 
             End Select
