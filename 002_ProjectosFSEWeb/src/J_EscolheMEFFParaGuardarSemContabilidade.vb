@@ -16,7 +16,7 @@ Public Class J_EscolheMEFFParaGuardarSemContabilidade
     Sub PopulateForm()
         PreencheComboComMEFFs()
         cmbTipoDocumentoPagamento.FillWithTipoDocumentoPagamento()
-        cmbTipoDocumentoPagamento.SelectedValue = 3
+        cmbTipoDocumentoPagamento.SelectedValue = TipoDocPagamento.TransferênciaBancária
     End Sub
 
     Private Sub PreencheComboComMEFFs()

@@ -409,7 +409,7 @@ Public Class J_InserirDocumento
 
         If Doc.TipoPagamento = 2 Then
             'a pedido do cliente, nunca colocar no nº de documento de pagamento o nome do fornecedor:
-            Me.cmbTipoDocumentoPagamento.SelectedValue = 3
+            Me.cmbTipoDocumentoPagamento.SelectedValue = TipoDocPagamento.TransferênciaBancária
             Me.txtNumeroDocumentoPagamento.Text = Doc.NFactura
         End If
 
@@ -421,8 +421,8 @@ Public Class J_InserirDocumento
         Me.txtNIPCFornecedor.Text = Doc.NC
         Me.txtNumeroContaContabGeral.Text = Doc.ClassfEconomicaRDF
 
-        Me.cmbTipoDocumentoDespesa.SelectedValue = 3
-        Me.cmbTipoDocumentoPagamento.SelectedValue = 3
+        Me.cmbTipoDocumentoDespesa.SelectedValue = TipoDocDespesa.Factura
+        Me.cmbTipoDocumentoPagamento.SelectedValue = TipoDocPagamento.TransferênciaBancária
 
         ' GetPkFornecedor maps the accounting NIF and supplier id to a local Pk_Fornecedor.
         ' Setting SelectedValue fires cmbFornecedor_SelectedValueChanged, which can replace the
