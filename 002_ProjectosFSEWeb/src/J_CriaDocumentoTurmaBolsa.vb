@@ -255,7 +255,7 @@ Public Class J_CriaDocumentoTurmaBolsa
         For Each r As DataGridViewRow In DGBolsa.Rows
 
             ' This adds up the totals already rounded to 2 decimals in each row.
-            total = total + CType(DAL.UtilService.CDoublePontosParaVirgula(r.Cells(dgtTotal.Index).Value), Double)
+            total = total + DAL.UtilService.CDoublePontosParaVirgula(r.Cells(dgtTotal.Index).Value)
         Next
 
         lbltotal.Text = "Total: " & Math.Round(total, 2).ToString
