@@ -206,7 +206,7 @@ Public Class J_CriaDocumentoTurmaTransportes
                         ' Any validation message stops the whole method before
                         ' SaveDocumentosTransportes, so no trainee documents are saved on this
                         ' click.
-                        If sContab.VerificaDadosInvalidos(FSEService.TipoDocumentoFSE.D_Transportes, 0, DataRegisto.Year, CType(totalRow, Double), myClassificacaoEconomica, DataRegisto, idFolio) <> "" Then
+                        If sContab.VerificaDadosInvalidos(FSEService.TipoDocumentoFSE.D_Transportes, 0, DataRegisto.Year, totalRow, myClassificacaoEconomica, DataRegisto, idFolio) <> "" Then
                             MyMsg.W("Contas POC inválidas para o ano " & DataRegisto.Year)
                             Exit Sub
                         End If
@@ -214,7 +214,7 @@ Public Class J_CriaDocumentoTurmaTransportes
 
                         Dim myEncargo As ContabilidadeDAL.DALDTOs.DTOEncargo
                         Try
-                            myEncargo = sContab.GravaDocumento(FSEService.TipoDocumentoFSE.D_Transportes, dadosFormando.Fk_Aluno.Value, DataRegisto.Year, CType(totalRow, Double), myClassificacaoEconomica, 0, idCentroCustos, DataRegisto, dAnalitica, idFolio)
+                            myEncargo = sContab.GravaDocumento(FSEService.TipoDocumentoFSE.D_Transportes, dadosFormando.Fk_Aluno.Value, DataRegisto.Year, totalRow, myClassificacaoEconomica, 0, idCentroCustos, DataRegisto, dAnalitica, idFolio)
 
                         Catch ex As Exception
                             ' A failed posting also leaves before anything is saved locally.
