@@ -91,7 +91,7 @@ Public Class J_CriaDocumentoTurmaAlojamento
 
             Dim totalRefeicoes As Double = 0
             For Each dgtRow As DataGridViewRow In DGTurmaAlojamento.Rows
-                totalRefeicoes += Convert.ToDouble(UtilService.CDoublePontosParaVirgula(dgtRow.Cells(dgtAlojamentoTotal.Index).Value))
+                totalRefeicoes += UtilService.CDoublePontosParaVirgula(dgtRow.Cells(dgtAlojamentoTotal.Index).Value)
             Next
             ' The total is the sum of all rows rounded to 2 places, e.g. 10.333 + 5.1 gives 15.43.
             lbltotal.Text = "Total: " & Math.Round(totalRefeicoes, 2).ToString
