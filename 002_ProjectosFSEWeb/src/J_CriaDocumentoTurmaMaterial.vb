@@ -255,7 +255,7 @@ Public Class J_CriaDocumentoTurmaMaterial
     Private Sub FillTotal()
         Dim totalF As Double = 0.0
         For Each drM As Gizmox.WebGUI.Forms.DataGridViewRow In DGMaterialEstudo.Rows()
-            totalF += Convert.ToDouble(UtilService.CDoublePontosParaVirgula(CStr(drM.Cells(dgtTotal.Index).Value)))
+            totalF += UtilService.CDoublePontosParaVirgula(CStr(drM.Cells(dgtTotal.Index).Value))
         Next
 
         ' Rounds to two places but drops trailing zeros. For example, 12.5 + 7.5 shows "Total:
