@@ -40,8 +40,7 @@ ByVal e As System.EventArgs) Handles CmdGravar.Click
             ' MesesImputacao.
             Dim mes As MesesImputacao = DirectCast(linhaGrid.Tag, MesesImputacao)
             ' Column 1 is dgtBloqueado; an empty cell gives False through CBool.
-            Dim vlr As Object = linhaGrid.Cells(1).Value
-            mes.Bloqueado = CBool(vlr)
+            mes.Bloqueado = CBool(linhaGrid.Cells(1).Value)
             mesesImputacao.Add(mes)
         Next
 
