@@ -27,7 +27,7 @@ Public Class DGFilterHandlerVM
         If myDG.ExtendedColumnHeaders.HeaderControls.Count > 0 Then Exit Sub
         dFilters = New Dictionary(Of Integer, WatermarkTextBox)
         myDG.ExtendedColumnHeaders.ShowExtendedColumnHeader = True
-        myDG.ExtendedColumnHeaders.Rows.Add(New ExtendedHeaderRowData(CType(1, HeightMode), 25))
+        myDG.ExtendedColumnHeaders.Rows.Add(New ExtendedHeaderRowData(HeightMode.Auto, 25))
         myDG.ExtendedColumnHeaders.Rows(0).Height = 25
 
         For Each c As DataGridViewColumn In myDG.Columns

@@ -23,7 +23,7 @@ Public Class DataGridViewExtenderizer
         ' DGFilterHandlerVM, so only the first helper applied to a grid takes effect.
         If dg.ExtendedColumnHeaders.HeaderControls.Count > 0 Then Exit Sub
         dg.ExtendedColumnHeaders.ShowExtendedColumnHeader = True
-        dg.ExtendedColumnHeaders.Rows.Add(New ExtendedHeaderRowData(CType(1, HeightMode), 100))
+        dg.ExtendedColumnHeaders.Rows.Add(New ExtendedHeaderRowData(HeightMode.Auto, 100))
         dg.ExtendedColumnHeaders.Rows(0).Height = 25
 
         For Each title In headers
