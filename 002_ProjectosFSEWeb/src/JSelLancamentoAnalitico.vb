@@ -32,7 +32,7 @@ Public Class JSelLancamentoAnalitico
 
     Public Event SelecionouDados(ByVal DadosAnalitica As DTOAnalitica, ByVal HouveAlteracoes As Boolean)
 
-    Public Sub PopulateForm(ByVal DadosAnalitica As DTOAnalitica, Optional ByVal Tipo As ContabilidadeAnaliticaService.TipoCusto = 0)
+    Public Sub PopulateForm(ByVal DadosAnalitica As DTOAnalitica, Optional ByVal Tipo As ContabilidadeAnaliticaService.TipoCusto = ContabilidadeAnaliticaService.TipoCusto.Custos)
 
         dirtyWarning.SetWarningsToEnableTo(False)
         dirtyWarning.SetOriginalWarningControlTemplate()

@@ -611,7 +611,7 @@ Public Class JSelecaoPlanoAnalitico
         If TipoCustoPorDefeito <> ContabilidadeAnaliticaService.TipoCusto.TodosCustos Then
             cmbTipoCusto.SelectedValue = CInt(TipoCustoPorDefeito)
         Else
-            cmbTipoCusto.SelectedValue = 3
+            cmbTipoCusto.SelectedValue = CInt(ContabilidadeAnaliticaService.TipoCusto.POC)
         End If
     End Sub
 
