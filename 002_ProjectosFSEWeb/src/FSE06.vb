@@ -103,7 +103,7 @@ Public Class FSE06
         ' exists for Doc.FK_RDF. In that case DataRDF keeps the default Date value, and that is
         ' what the "Data" formula prints.
         If ApplicationHelper.GetFromApplication.TemInovarContabilidade Then
-            Dim DTO = CType(sContab.GetEncargo(Doc.FK_RDF), ContabilidadeDAL.DALDTOs.DTOEncargo)
+            Dim DTO = sContab.GetEncargo(Doc.FK_RDF)
             If DTO IsNot Nothing Then
                 NumRDF = DTO.Numero_RDF
                 DataRDF = DTO.Data_RDF
