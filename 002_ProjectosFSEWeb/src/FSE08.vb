@@ -132,7 +132,7 @@ Public Class FSE08
         ' hours the total is 329.67, while the form shows 3.30 per hour.
         TotalAReceber = Math.Round(totalBolsa, 2)
         Dim Doc = DB.Select().From(Documento.Schema).Where(Documento.Columns.Pk_Documento).IsEqualTo(Bolsa.Fk_Documento).And(Documento.Columns.Fk_Projecto).IsEqualTo(SessionData.ProjectoActivo.Pk_Projecto).ExecuteSingle(Of Documento)
-        Dim ScRubrica = New RubricaEstruturaCustos(DirectCast(Doc.Fk_SubRubrica, Object))
+        Dim ScRubrica = New RubricaEstruturaCustos(Doc.Fk_SubRubrica)
 
         Dim NumDoc As String = ""
         Dim NumReq As String = ""
