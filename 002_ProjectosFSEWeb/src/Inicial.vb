@@ -163,7 +163,6 @@ Public Class Inicial
     If (message.AlreadyCalledBy(SessionId)) Then
       Return
     End If
-    Dim id As String = Me.SessionId
     GetControlFromPanel(message.Item)
   End Sub
 
