@@ -176,7 +176,6 @@ Public Class FSE10
 
         Using Report As New FSE10_Transportes
 
-            'FSE-100
             Report.Subreports.Item(0).DataDefinition.FormulaFields("NomeEscola").Text = ApplicationHelper.GetFromApplication().NomeEscola.ToCrystal
             '##############################
             '#### campos que se repetem de documento para documento (cabeçalhos , notas de rodape e campos iniciais dos formunarios
@@ -228,7 +227,6 @@ Public Class FSE10
             ' 10 + 30 + 5 prints '45'.
             Report.DataDefinition.FormulaFields("TotalReceber").Text = "'" & Transportes.Bilhetes + Transportes.Passe + Transportes.Subsidio & "'"
 
-            'FSE-143
             Report.Subreports.Item(1).DataDefinition.FormulaFields("NomeMod").Text = "'FSE10'"
             Report.Subreports.Item(1).DataDefinition.FormulaFields("Empresa").Text = "'Galmelio+AZ'"
             Report.Subreports.Item(1).DataDefinition.FormulaFields("EscolaLicenciada").Text = False
@@ -321,7 +319,6 @@ Public Class FSE10
 
         Using Report As New FSE13_Transportes_Total
 
-            'FSE-100
             Report.Subreports.Item(0).DataDefinition.FormulaFields("NomeEscola").Text = ApplicationHelper.GetFromApplication().NomeEscola.ToCrystal
             '##############################
             '#### campos que se repetem de documento para documento (cabeçalhos , notas de rodape e campos iniciais dos formunarios
@@ -356,7 +353,6 @@ Public Class FSE10
             Report.DataDefinition.FormulaFields("ValorImputado").Text = "'" & documento.ValorImputado & "'"
             Report.DataDefinition.FormulaFields("Valor").Text = "'" & Transportes.ValorEspecie & "'"
 
-            'FSE-143
             Report.Subreports.Item(1).DataDefinition.FormulaFields("NomeMod").Text = "'FSE10B'"
             Report.Subreports.Item(1).DataDefinition.FormulaFields("Empresa").Text = "'Galmelio+AZ'"
             Report.Subreports.Item(1).DataDefinition.FormulaFields("EscolaLicenciada").Text = False
