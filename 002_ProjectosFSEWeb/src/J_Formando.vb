@@ -378,7 +378,7 @@ Partial Public Class J_Formando
     ''' </summary>
     Private Sub RecebeAluno(f As PesquisaAluno.AlunoWrapper)
         txtProcesso.Text = f.Processo
-        txtNomeFormando.Text = f.NomeFormador
+        txtNomeFormando.Text = f.NomeFormando
         txtDataNascimento.Text = f.DataNascimento
         cmbSexo.SelectedValue = f.Sexo
         cmbNacionalidade.SelectedValue = f.Nacionalidade

@@ -180,7 +180,7 @@ Public Class PesquisaAluno
                        tipodoc As Integer, numDoc As String, telf As String,
                        Optional ByVal f As Domain.DAL.Formando = Nothing)
             Me.Processo = proc
-            Me.NomeFormador = nome
+            Me.NomeFormando = nome
             Me.DataNascimento = nascimento
             Me.Sexo = sex
             Me.Nacionalidade = naci
@@ -204,7 +204,7 @@ Public Class PesquisaAluno
 
         Public Property Processo As String
 
-        Public Property NomeFormador As String
+        Public Property NomeFormando As String
 
         Public Property DataNascimento As String
 
