@@ -69,7 +69,7 @@ Public Class AlunoEscolhidoParaDocumento
     ''' This property reads and writes the trainee name passed to the constructor as NomeFormando.
     ''' The message has no separate trainer name field.
     ''' </summary>
-    Public Property NomeFormador As String
+    Public Property NomeFormando As String
         Get
             Return _NomeFormando
         End Get
