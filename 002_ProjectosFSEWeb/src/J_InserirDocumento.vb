@@ -542,7 +542,7 @@ Public Class J_InserirDocumento
     ''' </summary>
     Public Sub React(message As Message.CursosAdicionadosAoDocumento) Implements MilaLia.Core.Bus.IHandle(Of Message.CursosAdicionadosAoDocumento).React
 
-        ListaPk_CursosParaGuardar = message.Curso
+        ListaPk_CursosParaGuardar = message.Cursos
 
     End Sub
 

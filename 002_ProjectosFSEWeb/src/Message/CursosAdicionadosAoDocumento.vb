@@ -7,7 +7,7 @@ Namespace Message
         Private _Lista As List(Of Integer)
 
         ''' <summary>
-        ''' Keeps the sender's own list, so later changes to it show through Curso.
+        ''' Keeps the sender's own list, so later changes to it show through Cursos.
         ''' </summary>
         Public Sub New(source As String, ListaCursos As List(Of Integer))
             MyBase.New(source)
@@ -17,7 +17,7 @@ Namespace Message
         ''' <summary>
         ''' Returns the whole list of ids, not a single course.
         ''' </summary>
-        Public ReadOnly Property Curso() As List(Of Integer)
+        Public ReadOnly Property Cursos() As List(Of Integer)
             Get
                 Return _Lista
             End Get
