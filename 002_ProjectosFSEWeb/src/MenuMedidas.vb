@@ -67,11 +67,7 @@ Public Class MenuMedidas
         WeakReferenceBus.Instance().Publish(Of ProjectosFSE.Web.Message.MedidaChanged)(New Message.MedidaChanged(SessionId, Medida))
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this handles btnVoc and looks up "VOC". The btRVC button is handled by
-    ''' btRVC_Click further down.
-    ''' </summary>
-    Private Sub btnRVC_Click(sender As Object, e As EventArgs) Handles btnVoc.Click
+    Private Sub btnVoc_Click(sender As Object, e As EventArgs) Handles btnVoc.Click
         Dim Medida As DAL.Medida = _medidas.Find(Function(x) x.Abreviatura = "VOC")
         LabelClickHandler(sender, e)
         ProjectosFSE.Web.SessionData.ActulizaMedida(Medida)
