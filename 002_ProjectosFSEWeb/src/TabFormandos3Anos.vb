@@ -74,7 +74,7 @@ Public Class TabFormandos3Anos
             DGListaFormandos.Rows.Add(
                         nome,
                         reg.Situacao,
-                        CType(horasSalaAno1, Double),
+                        horasSalaAno1,
                         HorasFCTAno1,
                         DiasSalaAno1,
                         DiasFCTAno1,
