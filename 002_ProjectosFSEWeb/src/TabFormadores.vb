@@ -95,8 +95,7 @@ Public Class TabFormadores
             totalFct += f.horasFctTotal
             ' Tag holds the row's DTO so the double-click handler and ActualizaGrid can read it
             ' back. It is set on LastRow right after Add, before the sort reorders the rows.
-            Dim g As DataGridViewBand = DGListaFormadores.LastRow
-            g.Tag = f
+            DGListaFormadores.LastRow.Tag = f
         Next
         DGListaFormadores.Sort(dgtFormador, ListSortDirection.Ascending)
 
