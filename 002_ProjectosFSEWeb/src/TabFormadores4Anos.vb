@@ -231,8 +231,8 @@ Public Class TabFormadores4Anos : Inherits UserControlBase
                 Dim _horasFctTotal As Double = UtilService.ArredondaParaExcelPOPH(reg.horasFctTotal)
 
                 ' These cell indices follow the Designer column order: dgtFormador is 0, col2 to
-                ' col11 are 1 to 10, and dgtScroll comes last with no value. The array at 818
-                ' relies on the same order.
+                ' col11 are 1 to 10, and dgtScroll comes last with no value. The Rows.Add array in
+                ' FillDGListaFormadores relies on the same order.
                 row.Cells(1).Value = _horasSalaAno1
                 row.Cells(2).Value = _horasFctAno1
                 row.Cells(3).Value = _horasSalaAno2
