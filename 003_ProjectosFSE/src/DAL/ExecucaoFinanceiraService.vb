@@ -133,19 +133,19 @@ Public Class ExecucaoFinanceiraService
                 ' The sum filters on the heading's cost-structure key, so headings that share that
                 ' key get the same totals.
                 Dim sqlSomaAno1 As String = "SELECT SUM (" & Documento.Columns.ValorImputado & ") FROM " & Tables.Documento & " WHERE " & Documento.Columns.Fk_MEFF & " IN " & UtilService.BuildIN(ListapkAno1, "") & " AND " & Documento.Columns.Fk_SubRubrica & " = " & CStr(regRubrica.Fk_RubricaEstruturaCustos)
-                ValorAno1 = MilaLia.Core.SQL.Q(7, sqlSomaAno1).FirstCell(Of Double)(0).ToString
+                ValorAno1 = MilaLia.Core.SQL.Q(MilaLia.Core.Shared.BdItem.ProjectosFSE, sqlSomaAno1).FirstCell(Of Double)(0).ToString
             End If
             If ListapkAno2.Count Then
                 Dim sqlSomaAno2 As String = "SELECT SUM (" & Documento.Columns.ValorImputado & ") FROM " & Tables.Documento & " WHERE " & Documento.Columns.Fk_MEFF & " IN " & UtilService.BuildIN(ListapkAno2, "") & " AND " & Documento.Columns.Fk_SubRubrica & " = " & CStr(regRubrica.Fk_RubricaEstruturaCustos)
-                ValorAno2 = MilaLia.Core.SQL.Q(7, sqlSomaAno2).FirstCell(Of Double)(0).ToString
+                ValorAno2 = MilaLia.Core.SQL.Q(MilaLia.Core.Shared.BdItem.ProjectosFSE, sqlSomaAno2).FirstCell(Of Double)(0).ToString
             End If
             If ListapkAno3.Count Then
                 Dim sqlSomaAno3 As String = "SELECT SUM (" & Documento.Columns.ValorImputado & ") FROM " & Tables.Documento & " WHERE " & Documento.Columns.Fk_MEFF & " IN " & UtilService.BuildIN(ListapkAno3, "") & " AND " & Documento.Columns.Fk_SubRubrica & " = " & CStr(regRubrica.Fk_RubricaEstruturaCustos)
-                ValorAno3 = MilaLia.Core.SQL.Q(7, sqlSomaAno3).FirstCell(Of Double)(0).ToString
+                ValorAno3 = MilaLia.Core.SQL.Q(MilaLia.Core.Shared.BdItem.ProjectosFSE, sqlSomaAno3).FirstCell(Of Double)(0).ToString
             End If
             If ListapkAno4.Count Then
                 Dim sqlSomaAno4 As String = "SELECT SUM (" & Documento.Columns.ValorImputado & ") FROM " & Tables.Documento & " WHERE " & Documento.Columns.Fk_MEFF & " IN " & UtilService.BuildIN(ListapkAno4, "") & " AND " & Documento.Columns.Fk_SubRubrica & " = " & CStr(regRubrica.Fk_RubricaEstruturaCustos)
-                ValorAno4 = MilaLia.Core.SQL.Q(7, sqlSomaAno4).FirstCell(Of Double)(0).ToString
+                ValorAno4 = MilaLia.Core.SQL.Q(MilaLia.Core.Shared.BdItem.ProjectosFSE, sqlSomaAno4).FirstCell(Of Double)(0).ToString
             End If
 
             If (nAnos = 3) Then
