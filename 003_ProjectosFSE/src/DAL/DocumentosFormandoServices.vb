@@ -1601,22 +1601,21 @@ Public Class DocumentosFormandoServices
 
 
     ''' <summary>
-    ''' TipoDoc uses its own integer codes, not TipoDocumento: 0 bolsa, 1 alimentação, 2
-    ''' transportes, 3 material de estudo, 4 alojamento, 5 outros. Any other value deletes nothing
+    ''' TipoDoc is a TipoDocumento value, passed as an Integer. Any other value deletes nothing
     ''' and raises no error.
     ''' </summary>
     Public Sub DeleteDocumento(Pk_DocumentoFormando As Integer, TipoDoc As Integer)
         Select Case TipoDoc
 
-            Case 3
+            Case TipoDocumento.Material
                 Dim DocFormando As New DocumentoFormandoMaterialEstudo(Pk_DocumentoFormando)
                 DocumentoFormandoMaterialEstudo.Delete(DocFormando.Pk_DocumentoFormandoMaterialEstudo)
                 Documento.Delete(DocFormando.Fk_Documento)
-            Case 0
+            Case TipoDocumento.Bolsa
                 Dim DocFormando As New DocumentoFormandoBolsa(Pk_DocumentoFormando)
                 DocumentoFormandoBolsa.Delete(DocFormando.Pk_DocumentoFormandoBolsa)
                 Documento.Delete(DocFormando.Fk_Documento)
-            Case 1
+            Case TipoDocumento.Alimentacao
                 Dim DocFormando As New DocumentoFormandoAlimentacao(Pk_DocumentoFormando)
 
                 ' Dependent rows go first: in-kind rows and meal dates, then the trainee record,
@@ -1626,21 +1625,21 @@ Public Class DocumentosFormandoServices
 
                 DocumentoFormandoAlimentacao.Delete(DocFormando.Pk_DocumentoFormandoAlimentacao)
                 Documento.Delete(DocFormando.Fk_Documento)
-            Case 2
+            Case TipoDocumento.Transportes
                 Dim DocFormando As New DocumentoFormandoTransportes(Pk_DocumentoFormando)
                 ' In-kind transport rows are found by Fk_DocumentoFormandoTransporte. They must go
                 ' before the transport record that they reference.
                 DocumentoFormandoTransporteEspecie.Delete(DocumentoFormandoTransporteEspecie.Columns.Fk_DocumentoFormandoTransporte, DocFormando.Pk_DocumentoFormandoTransportes)
                 DocumentoFormandoTransportes.Delete(DocFormando.Pk_DocumentoFormandoTransportes)
                 Documento.Delete(DocFormando.Fk_Documento)
-            Case 4
+            Case TipoDocumento.Alojamento
                 Dim DocFormando As New DocumentoFormandoAlojamento(Pk_DocumentoFormando)
                 ' In-kind lodging rows are removed by Fk_DocumentoFormandoAlojamento before the
                 ' lodging record itself.
                 DocumentoFormandoAlojamentoEspecie.Delete(DocumentoFormandoAlojamentoEspecie.Columns.Fk_DocumentoFormandoAlojamento, DocFormando.Pk_DocumentoFormandoAlojamento)
                 DocumentoFormandoAlojamento.Delete(DocFormando.Pk_DocumentoFormandoAlojamento)
                 Documento.Delete(DocFormando.Fk_Documento)
-            Case 5
+            Case TipoDocumento.OutrosEncargos
                 Dim DocFormando As New DocumentoFormandoOutro(Pk_DocumentoFormando)
                 DocumentoFormandoOutro.Delete(DocFormando.Pk_DocumentoFormandoOutro)
                 Documento.Delete(DocFormando.Fk_Documento)
