@@ -87,20 +87,17 @@ Public Class DocumentosFormandoServices
     ''' whose Fk_Documento matches.
     ''' </summary>
     Public Function GetFormandoDoDocumento(Pk_Documento As Integer) As Domain.DAL.Formando
-        ' DocAlojamento is loaded from DocumentoFormandoTransportes and DocTransportes from
-        ' DocumentoFormandoAlojamento. The checks below use each variable with the key of the
-        ' table it was loaded from.
-        Dim DocAlojamento As New DocumentoFormandoTransportes(DocumentoFormandoTransportes.Columns.Fk_Documento, Pk_Documento)
+        Dim DocTransportes As New DocumentoFormandoTransportes(DocumentoFormandoTransportes.Columns.Fk_Documento, Pk_Documento)
         Dim DocAlimentacao As New DocumentoFormandoAlimentacao(DocumentoFormandoAlimentacao.Columns.Fk_Documento, Pk_Documento)
         Dim DocBolsa As New DocumentoFormandoBolsa(DocumentoFormandoBolsa.Columns.Fk_Documento, Pk_Documento)
         Dim DocMaterialEstudo As New DocumentoFormandoMaterialEstudo(DocumentoFormandoMaterialEstudo.Columns.Fk_Documento, Pk_Documento)
-        Dim DocTransportes As New DocumentoFormandoAlojamento(DocumentoFormandoAlojamento.Columns.Fk_Documento, Pk_Documento)
+        Dim DocAlojamento As New DocumentoFormandoAlojamento(DocumentoFormandoAlojamento.Columns.Fk_Documento, Pk_Documento)
         Dim DocOutros As New DocumentoFormandoOutro(DocumentoFormandoOutro.Columns.Fk_Documento, Pk_Documento)
         Dim temEspecies As Boolean = False
         Dim Formandos As Integer = 0
         Dim dto As New Formando
 
-        If DocAlojamento.Especie Then
+        If DocTransportes.Especie Then
             temEspecies = True
         End If
         If DocAlimentacao.Especie Then
@@ -108,10 +105,10 @@ Public Class DocumentosFormandoServices
         End If
 
         ' Each later match overwrites Formandos. When several tables point at the same Documento,
-        ' the last check wins, in this order of priority: DocOutros, DocTransportes,
-        ' DocMaterialEstudo, DocBolsa, DocAlimentacao, DocAlojamento. Reordering these blocks
+        ' the last check wins, in this order of priority: DocOutros, DocAlojamento,
+        ' DocMaterialEstudo, DocBolsa, DocAlimentacao, DocTransportes. Reordering these blocks
         ' changes which trainee is returned.
-        If DocAlojamento.Pk_DocumentoFormandoTransportes <> 0 Then
+        If DocTransportes.Pk_DocumentoFormandoTransportes <> 0 Then
             Formandos = 6
         End If
         If DocAlimentacao.Pk_DocumentoFormandoAlimentacao <> 0 Then
@@ -123,7 +120,7 @@ Public Class DocumentosFormandoServices
         If DocMaterialEstudo.Pk_DocumentoFormandoMaterialEstudo <> 0 Then
             Formandos = 1
         End If
-        If DocTransportes.Pk_DocumentoFormandoAlojamento <> 0 Then
+        If DocAlojamento.Pk_DocumentoFormandoAlojamento <> 0 Then
             Formandos = 2
         End If
 
@@ -137,7 +134,7 @@ Public Class DocumentosFormandoServices
                 dto = New Formando(Formando.Columns.Pk_FormandoFSE, DocMaterialEstudo.Fk_Formando)
                 Exit Select
             Case 2
-                dto = New Formando(Formando.Columns.Pk_FormandoFSE, DocTransportes.Fk_Formando)
+                dto = New Formando(Formando.Columns.Pk_FormandoFSE, DocAlojamento.Fk_Formando)
                 Exit Select
             Case 3
                 dto = New Formando(Formando.Columns.Pk_FormandoFSE, DocBolsa.Fk_Formando)
@@ -146,7 +143,7 @@ Public Class DocumentosFormandoServices
                 dto = New Formando(Formando.Columns.Pk_FormandoFSE, DocAlimentacao.Fk_Formando)
                 Exit Select
             Case 6
-                dto = New Formando(Formando.Columns.Pk_FormandoFSE, DocAlojamento.Fk_Formando)
+                dto = New Formando(Formando.Columns.Pk_FormandoFSE, DocTransportes.Fk_Formando)
                 Exit Select
             Case 7
                 dto = New Formando(Formando.Columns.Pk_FormandoFSE, DocOutros.Fk_Formando)
