@@ -1001,8 +1001,8 @@ Public Class DocumentosFormandoServices
 
             Catch ex As Exception
                 Dim id = docEncargo.PK_Encargo
-                Dim theEs As New ContabilidadeDAL.DAL.FSEService
-                theEs.MeteValoresA0(id, docEncargo.Data_RDF)
+                Dim es As New ContabilidadeDAL.DAL.FSEService
+                es.MeteValoresA0(id, docEncargo.Data_RDF)
             End Try
         Next
         Return Ldocs
