@@ -521,11 +521,11 @@ Public Class SincProfissionalService
         Dim lFormandosFSE As List(Of Formando) = DAL.DB.Select().From(Formando.Schema).Where(Formando.Columns.Fk_Aluno).In(lIdsalunos).ExecuteAsCollection(Of FormandoCollection).ToList()
 
         Dim lAccoesIds = Lista.Distinct(Of Integer)(Accao.Columns.Pk_Accao)
-        Dim lFormadoresEmAccao As List(Of FormandoEmAccao) = DAL.DB.Select().From(FormandoEmAccao.Schema).Where(FormandoEmAccao.Columns.Fk_Accao).In(lAccoesIds).ExecuteAsCollection(Of FormandoEmAccaoCollection).ToList()
-        Dim lFormadoresEmAccaoTodos As New FormandoEmAccaoCollection
+        Dim lFormandosEmAccao As List(Of FormandoEmAccao) = DAL.DB.Select().From(FormandoEmAccao.Schema).Where(FormandoEmAccao.Columns.Fk_Accao).In(lAccoesIds).ExecuteAsCollection(Of FormandoEmAccaoCollection).ToList()
+        Dim lFormandosEmAccaoTodos As New FormandoEmAccaoCollection
         For Each sAccao As Accao In Lista
             Dim sAccaoId As Integer = sAccao.Pk_Accao
-            Dim schedules As List(Of FormandoEmAccao) = lFormadoresEmAccao.FindAll(Function(c) c.Fk_Accao = sAccaoId)
+            Dim schedules As List(Of FormandoEmAccao) = lFormandosEmAccao.FindAll(Function(c) c.Fk_Accao = sAccaoId)
             Dim DicdisciplinasTP As Dictionary(Of Integer, Integer) = DaListaDisciplinasAccaoTP(sAccaoId)
 
 
@@ -557,7 +557,7 @@ Public Class SincProfissionalService
                 fa.DiasSala2Semestre = itens.DiasSala_JanJul
                 fa.TotalDias = itens.Total_Dias
                 fa.TotalHoras = itens.Total_Horas
-                lFormadoresEmAccaoTodos.Add(fa)
+                lFormandosEmAccaoTodos.Add(fa)
                 ' Example: totals of 120.5, 100 and 80 give 300.5, which rounds away from zero to
                 ' 301.
                 Volume += fa.TotalHoras
@@ -566,7 +566,7 @@ Public Class SincProfissionalService
             sAccao.VolumeRealizado = CInt(Math.Round(Volume, 0, MidpointRounding.AwayFromZero))
             sAccao.Save()
         Next
-        lFormadoresEmAccaoTodos.BatchSave()
+        lFormandosEmAccaoTodos.BatchSave()
     End Sub
 
     Private Function DaListaDisciplinasAccaoTP(idAccao As Integer) As Dictionary(Of Integer, Integer)
