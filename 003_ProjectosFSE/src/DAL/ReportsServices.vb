@@ -469,12 +469,12 @@ Public Class ReportsServices
         '' Encontra as listas do Documento Para Espécie
 
         'LIGAÇÕES
-        Dim ListaFormadorEmAccao As FormandoEmAccaoCollection = (New FormandoEmAccaoCollection).
+        Dim ListaFormandoEmAccao As FormandoEmAccaoCollection = (New FormandoEmAccaoCollection).
                                                                      Where(FormandoEmAccao.Columns.Fk_Accao, Fk_Accao).
                                                                      Load
 
         'FORMANDOS
-        Dim ListaIDsFormandos As IEnumerable(Of Integer) = Distinct(ListaFormadorEmAccao, FormandoEmAccao.Columns.Fk_Formando)
+        Dim ListaIDsFormandos As IEnumerable(Of Integer) = Distinct(ListaFormandoEmAccao, FormandoEmAccao.Columns.Fk_Formando)
         Dim ListaFormandos As List(Of Formando) = DB.Select() _
                                                  .From(Formando.Schema) _
                                                  .Where(Formando.Columns.Pk_FormandoFSE).In(ListaIDsFormandos) _
