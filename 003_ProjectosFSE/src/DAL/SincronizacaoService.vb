@@ -49,9 +49,9 @@ Public Class SincronizacaoService
     ''' Returns the Pessoal address for the NIF, or "" when there is no such person.
     ''' </summary>
     Private Function DaMoradaFormador(NIF As String) As String
-        Dim cp As New InovarDal.DALPESSOAL.Pessoal(InovarDal.DALPESSOAL.Pessoal.Columns.Cf, NIF)
-        If Not cp Is Nothing AndAlso Not cp.IsNew AndAlso cp.Pk_Pessoal
-            Return cp.Morada
+        Dim p As New InovarDal.DALPESSOAL.Pessoal(InovarDal.DALPESSOAL.Pessoal.Columns.Cf, NIF)
+        If Not p Is Nothing AndAlso Not p.IsNew AndAlso p.Pk_Pessoal
+            Return p.Morada
         End If
         Return ""
     End Function
