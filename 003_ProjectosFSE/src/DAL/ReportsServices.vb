@@ -374,9 +374,9 @@ Public Class ReportsServices
                 NomeDeducidodoFornecedor = FormandoAssociado.Nome
                 ' An Id of 0 is taken to mean no trainee is linked to this document.
                 If FormandoAssociado.Id = 0 Then
-                    Dim ListaFormadores As Formador = (New DocumentoImputacoesService).GetFormadorDocImputacoes(ID)
-                    NomeDeducidodoFornecedor = ListaFormadores.Nome
-                    If ListaFormadores.Pk_Formador <> 0 Then
+                    Dim FormadorDaImputacao As Formador = (New DocumentoImputacoesService).GetFormadorDocImputacoes(ID)
+                    NomeDeducidodoFornecedor = FormadorDaImputacao.Nome
+                    If FormadorDaImputacao.Pk_Formador <> 0 Then
                         ipIsFor = True
                     End If
                 End If
