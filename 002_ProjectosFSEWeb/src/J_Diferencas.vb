@@ -10,7 +10,7 @@ Public Class J_Diferencas
 
     Public Sub PopulateForm()
         Styler.ForceApply(Me)
-        sD.DoLeStuff(SessionData.ProjectoActivo.Pk_Projecto)
+        sD.CarregaDocumentosDoProjecto(SessionData.ProjectoActivo.Pk_Projecto)
         PreencheAnos()
         PreencheMeses()
         PreencheMEFFs()

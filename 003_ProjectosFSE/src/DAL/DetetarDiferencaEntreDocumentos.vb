@@ -11,7 +11,7 @@ Public Class DetetarDiferencaEntreDocumentos
     ''' <summary>
     ''' Must run before DaDocumentosJaGuardados, which filters the documents loaded here.
     ''' </summary>
-    Public Sub DoLeStuff(ByVal idProj As Integer)
+    Public Sub CarregaDocumentosDoProjecto(ByVal idProj As Integer)
         _idProj = idProj
         allDocs = sDoc.CarregarDocumentosDoProjecto(idProj)
     End Sub
