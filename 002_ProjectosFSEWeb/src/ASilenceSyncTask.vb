@@ -45,9 +45,12 @@ Public Class ASilenceSyncTask
         AddHandler pollTimer.Tick, AddressOf RunAfter
     End Sub
     Private Sub RunLongTask(ByVal taskArgs As TaskArgs)
-        ' If the task throws, taskFinished stays False, the timer keeps ticking and the follow-up
-        ' never runs.
-        result = taskArgs.LongRunnigTask(taskArgs.Params)
+        ' If the task throws, the result is Nothing and the follow-up still runs.
+        Try
+            result = taskArgs.LongRunnigTask(taskArgs.Params)
+        Catch ex As Exception
+            result = Nothing
+        End Try
         taskFinished = True
     End Sub
     Sub Run(ByVal longRunningTask As FunctNoParams, ByVal followUpAction As Action(Of Object))
@@ -63,7 +66,11 @@ Public Class ASilenceSyncTask
         AddHandler pollTimer.Tick, AddressOf RunAfter
     End Sub
     Private Sub RunLongTaskWithouParams(ByVal task As FunctNoParams)
-        result = task()
+        Try
+            result = task()
+        Catch ex As Exception
+            result = Nothing
+        End Try
         taskFinished = True
     End Sub
     Private Sub RunAfter(ByVal sender As Object, ByVal e As EventArgs)
