@@ -21,6 +21,7 @@ Public Class AddExtendedHeaders
                 'definir os ExtendedHeaders
                 Dim dtLegenda = dLegendas.FirstOrDefault(Function(x) x.Item1 = col.Index)
                 If dtLegenda Is Nothing Then
+                    If dLegendas.Any(Function(x) col.Index > x.Item1 AndAlso col.Index < x.Item1 + x.Item2) Then Continue For
                     Dim exhead As New ExtendedHeaderUserControl
                     exhead.BorderStyle = BorderStyle.FixedSingle
                     exhead.BorderColor = Color.FromArgb(227, 227, 227)
