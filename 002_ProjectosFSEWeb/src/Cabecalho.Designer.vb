@@ -128,7 +128,7 @@ Partial Class Cabecalho
         '
         Me.BarraMenu1.AutoValidate = Gizmox.WebGUI.Forms.AutoValidate.EnablePreventFocusChange
         Me.BarraMenu1.BackColor = System.Drawing.Color.White
-        Me.BarraMenu1.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.BarraMenu1.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
         Me.BarraMenu1.Location = New System.Drawing.Point(0, 100)
         Me.BarraMenu1.Name = "MenuFse"
         Me.BarraMenu1.Size = New System.Drawing.Size(1000, 30)
