@@ -225,6 +225,7 @@ Public Class Configuracoes
         Dim File = dialog.Files(0)
         If File IsNot Nothing Then
             ' The image is kept on config and is persisted only when CmdGravar saves.
+            If config Is Nothing Then config = New Domain.DAL.Configuracao
             config.ImgCabecalho = File.InputStream.ToByteArray(8192)
 
             Me.picPortrait.BackgroundImage = New ImageResourceHandle(config.ImgCabecalho, "")
@@ -238,6 +239,7 @@ Public Class Configuracoes
 
         Dim File = dialog.Files(0)
         If File IsNot Nothing Then
+            If config Is Nothing Then config = New Domain.DAL.Configuracao
             config.ImgCabecalhoLandscape = File.InputStream.ToByteArray(8192)
 
             Me.picLandscape.BackgroundImage = New ImageResourceHandle(config.ImgCabecalhoLandscape, "")
