@@ -152,7 +152,7 @@ Public Class DataGridViewStyler
     ''' <param name="c"></param>
     ''' <remarks></remarks>
     Private Sub FullRowSelect(ByVal c As DataGridView)
-        c.SelectionMode = DataGridViewSelectionMode.FullColumnSelect
+        c.SelectionMode = DataGridViewSelectionMode.FullRowSelect
     End Sub
 
     ''' <summary>
