@@ -88,6 +88,10 @@ Public Class ExecucaoFisica
             lAcoes = New AccaoCollection().Where(Accao.Columns.Fk_Projecto, idProj).Load.GetList()
         End If
 
+        If lAcoes.Count = 0 Then
+            Return New DataTable()
+        End If
+
         Dim sqlBase As String = "Select DISTINCT 
 AbrangidoASE,
 CodigoPostal,
@@ -183,9 +187,9 @@ And Financiado <> 0"
 
                 If Not String.IsNullOrWhiteSpace(numProcesso) Then
                     Dim alu As New IdentAluno(IdentAluno.Columns.NumeroProcesso, numProcesso)
-                    ' The match uses only the student, not the action. If the student appears
-                    ' under several selected actions, the first row found is used.
-                    Dim formandos As DataRow() = dt.Select("Fk_Aluno = " & CStr(alu.Pk_IdentAluno))
+                    ' The match uses both the student and the action, so each action reads
+                    ' the student's own row for that action.
+                    Dim formandos As DataRow() = dt.Select("Fk_Aluno = " & CStr(alu.Pk_IdentAluno) & " And Fk_Accao = " & CStr(acao.Pk_Accao))
                     If formandos.Length > 0 Then
                         Dim formando As DataRow = formandos.First()
                         ' An idAno of 1 or 3 reads the first-semester columns, and 2 or 4 reads
@@ -220,7 +224,7 @@ And Financiado <> 0"
                 End If
             Next
             ' The first action's table becomes the accumulator, and later tables are merged into
-            ' it. With no actions, Nothing is returned.
+            ' it. With no actions, an empty table is returned earlier.
             If dtExecucaoFisica Is Nothing Then
                 dtExecucaoFisica = dtExecucaoFisicaNova
             Else
