@@ -63,6 +63,7 @@ Public Class FSE01
         ' empty table.
         If (dt Is Nothing) OrElse (dt.Rows.Count = 0) Then
             MyMsg.W("Não existem dados para imprimir.")
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -72,7 +73,7 @@ Public Class FSE01
             ' quotes to become string literals.
             rd.DataDefinition.FormulaFields("Ano1").Text = "'" & ReportingHelper.Reporting_Ano_Execucao_1 & "'"
             rd.DataDefinition.FormulaFields("Ano2").Text = "'" & ReportingHelper.Reporting_Ano_Execucao_2 & "'"
-            rd.DataDefinition.FormulaFields("Medida").Text = "'" & (SessionData.MedidaCorrente.Designacao) & "'"
+            rd.DataDefinition.FormulaFields("Medida").Text = SessionData.MedidaCorrente.Designacao.ToCrystal
             rd.DataDefinition.FormulaFields("Projecto").Text = "'" & (SessionData.ProjectoActivo.Numero) & "'"
             rd.DataDefinition.FormulaFields("TotalAprovado").Text = "'" & Arredonda(ReportingHelper.Reporting_Total_Aprovado) & "'"
             ' Splits the approved total into 30% and 70% shares, so 1000 gives "300.00" and
