@@ -146,7 +146,7 @@ Public Class FSE016
 
                 Dim Designacao As String = If(i > loListaMeff.Count, "--", loListaMeff(i - 1).Designacao)
                 ' The single quotes make the header a Crystal string literal.
-                Report.DataDefinition.FormulaFields("Ano" & i).Text = "'" & Designacao & "'"
+                Report.DataDefinition.FormulaFields("Ano" & i).Text = Designacao.ToCrystal
 
             Next
 
