@@ -54,6 +54,7 @@ Public Class FSE02
         ' created.
         If (dt.Rows.Count = 0) Then
             MyMsg.W("Não existem dados para imprimir.")
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -62,9 +63,9 @@ Public Class FSE02
 
         Using rd As New FSE02_MapaGolbalDeMEFF
             rd.Subreports(0).DataDefinition.FormulaFields("NomeEscola").Text = ApplicationHelper.GetFromApplication.NomeEscola.ToCrystal
-            ' Values are quoted so the formula fields receive string literals.
-            rd.DataDefinition.FormulaFields("Medida").Text = "'" & (SessionData.MedidaCorrente.Designacao) & "'"
-            rd.DataDefinition.FormulaFields("Projecto").Text = "'" & (SessionData.ProjectoActivo.Numero) & "'"
+            ' Values are converted so the formula fields receive string literals.
+            rd.DataDefinition.FormulaFields("Medida").Text = SessionData.MedidaCorrente.Designacao.ToCrystal
+            rd.DataDefinition.FormulaFields("Projecto").Text = SessionData.ProjectoActivo.Numero.ToCrystal
             ' Ind is the 1-based position of each MEFF in collection order. Positions 1 to 6 fill
             ' Ano1 to Ano6, later MEFFs get no heading, and with fewer than six MEFFs the
             ' remaining fields are not set here.
@@ -73,17 +74,17 @@ Public Class FSE02
                 Ind += 1
                 Select Case Ind
                     Case 1
-                        rd.DataDefinition.FormulaFields("Ano1").Text = "'" & k.Designacao & "'"
+                        rd.DataDefinition.FormulaFields("Ano1").Text = k.Designacao.ToCrystal
                     Case 2
-                        rd.DataDefinition.FormulaFields("Ano2").Text = "'" & k.Designacao & "'"
+                        rd.DataDefinition.FormulaFields("Ano2").Text = k.Designacao.ToCrystal
                     Case 3
-                        rd.DataDefinition.FormulaFields("Ano3").Text = "'" & k.Designacao & "'"
+                        rd.DataDefinition.FormulaFields("Ano3").Text = k.Designacao.ToCrystal
                     Case 4
-                        rd.DataDefinition.FormulaFields("Ano4").Text = "'" & k.Designacao & "'"
+                        rd.DataDefinition.FormulaFields("Ano4").Text = k.Designacao.ToCrystal
                     Case 5
-                        rd.DataDefinition.FormulaFields("Ano5").Text = "'" & k.Designacao & "'"
+                        rd.DataDefinition.FormulaFields("Ano5").Text = k.Designacao.ToCrystal
                     Case 6
-                        rd.DataDefinition.FormulaFields("Ano6").Text = "'" & k.Designacao & "'"
+                        rd.DataDefinition.FormulaFields("Ano6").Text = k.Designacao.ToCrystal
                 End Select
             Next
             ' Main report data is set after the headings.
