@@ -51,6 +51,7 @@ Public Class FSE03
         ' that menu has been filled in.
         If Not ReportingHelper.Reporting_Ja_Preencheu_Imputacoes Then
             MyMsg.W("Tem que ir ao menu de documentos de imputações e escolher um ano e mês antes de tentar imprimir este documento!")
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -65,6 +66,7 @@ Public Class FSE03
         If (msg <> "") Then
 
             MyMsg.W(msg)
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -74,6 +76,7 @@ Public Class FSE03
         ' Stops with a warning when the query returns nothing or no rows for that month and year.
         If (dt Is Nothing) OrElse (dt.Rows.Count = 0) Then
             MyMsg.W("Não existem dados para imprimir.")
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -82,7 +85,7 @@ Public Class FSE03
             ' The heading joins the year, " - " and the month name from UtilService.NomeDoMes, and
             ' is quoted as a string literal.
             rd.DataDefinition.FormulaFields("AnoMes").Text = "'" & Ano & " - " & UtilService.NomeDoMes(Mes) & "'"
-            rd.DataDefinition.FormulaFields("Medida").Text = "'" & (SessionData.MedidaCorrente.Designacao) & "'"
+            rd.DataDefinition.FormulaFields("Medida").Text = SessionData.MedidaCorrente.Designacao.ToCrystal
             rd.DataDefinition.FormulaFields("Projecto").Text = "'" & (SessionData.ProjectoActivo.Numero) & "'"
 
             rd.Database.Tables(0).SetDataSource(dt)
