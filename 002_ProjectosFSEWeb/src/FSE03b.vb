@@ -62,6 +62,7 @@ Public Class FSE03b
 
         If str <> "" Then
             MyMsg.W(str)
+            Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -71,6 +72,7 @@ Public Class FSE03b
         ' A null or empty table shows a warning and opens no report.
         If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             MyMsg.W("Não existem dados para imprimir.")
+            Cursor = Cursors.Default
             Exit Sub
         End If
 
@@ -80,7 +82,7 @@ Public Class FSE03b
             ' Crystal formula text must be a quoted literal, so each value is wrapped in single
             ' quotes.
             rForm.DataDefinition.FormulaFields("AnoMes").Text = "''"
-            rForm.DataDefinition.FormulaFields("Medida").Text = "'" & SessionData.MedidaCorrente.Designacao & "'"
+            rForm.DataDefinition.FormulaFields("Medida").Text = SessionData.MedidaCorrente.Designacao.ToCrystal
             rForm.DataDefinition.FormulaFields("Projecto").Text = "'" & SessionData.ProjectoActivo.Numero & "'"
             rForm.Database.Tables(0).SetDataSource(dt)
 
