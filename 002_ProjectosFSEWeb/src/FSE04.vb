@@ -56,6 +56,7 @@ Public Class FSE04
         ' A null or empty table shows a warning and opens no report.
         If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             MyMsg.W("Não existem dados para imprimir.")
+            Cursor = Cursors.Default
             Exit Sub
         End If
 
