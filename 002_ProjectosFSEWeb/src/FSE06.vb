@@ -76,6 +76,7 @@ Public Class FSE06
     Private Function ImprimeMapa(ByVal Aluno As Domain.DAL.Formando, ByVal data As Date, ByVal Fk_Accao As Integer _
         , ByVal Alimentacao As DocumentoFormandoAlimentacao) As System.IO.Stream
         Cursor = Gizmox.WebGUI.Forms.Cursors.WaitCursor
+        Try
         Dim Accao = New AccoesServices().GetTurma(Fk_Accao)
         'Buscar o NIB
         Dim Numero = New FormandosServices().GetNIBAlunoIdent(Aluno.Fk_Aluno)
@@ -130,46 +131,46 @@ Public Class FSE06
             rd.Subreports(0).DataDefinition.FormulaFields("NomeEscola").Text = ApplicationHelper.GetFromApplication.NomeEscola.ToCrystal
 
             'Fazer o cast de tudo para Crystal Decimal e Sting
-            rd.DataDefinition.FormulaFields("NIF").Text = "'" & Aluno.NIF & "'"
-            rd.DataDefinition.FormulaFields("NIB").Text = "'" & Numero & "'"
+            rd.DataDefinition.FormulaFields("NIF").Text = Aluno.NIF.ToCrystal
+            rd.DataDefinition.FormulaFields("NIB").Text = Numero.ToCrystal
             ' Years after 2024 print '510' and earlier years '192', so a document starting on 1
             ' January 2025 already gets '510'.
             rd.DataDefinition.FormulaFields("Actividade").Text = If(data.Year > 2024, "'510'", "'192'")
             rd.DataDefinition.FormulaFields("AutorizacaoPagamento").Text = "'__/__/____'"
-            rd.DataDefinition.FormulaFields("ClassificacaoEconomica").Text = "'" & ClassificacaoEconomica & "'"
+            rd.DataDefinition.FormulaFields("ClassificacaoEconomica").Text = ClassificacaoEconomica.ToCrystal
             rd.DataDefinition.FormulaFields("Data").Text = "'" & DataRDF.Date & "'"
             ' Only the part before the first dot is used, e.g. measure code "4.1.2" gives Eixo
             ' "4".
             rd.DataDefinition.FormulaFields("Eixo").Text = "'" & Split(SessionData.MedidaCorrente.Codigo, ".")(0) & "'"
-            rd.DataDefinition.FormulaFields("FF").Text = "'" & FF & "'"
-            rd.DataDefinition.FormulaFields("Folio").Text = "'" & Folio & "'"
+            rd.DataDefinition.FormulaFields("FF").Text = FF.ToCrystal
+            rd.DataDefinition.FormulaFields("Folio").Text = Folio.ToCrystal
             rd.DataDefinition.FormulaFields("Mes").Text = "'" & UtilService.NomeDoMes(data.Month) & "'"
             ' A payment date of 1 January 1900 counts as "no date", so only the payment form
             ' prints and " em <date>" is left off.
-            rd.DataDefinition.FormulaFields("NumCheque").Text = "'" & FormaPagamento & If(IsDate(Doc.DataDocPagamento) AndAlso (Doc.DataDocPagamento <> New Date(1900, 1, 1)), " em " & Doc.DataDocPagamento.ToShortDateString, "") & "'"
-            rd.DataDefinition.FormulaFields("NumContabilidadeGeral").Text = "'" & NumRDF & "'"
-            rd.DataDefinition.FormulaFields("NumDoc").Text = "'" & NumRDF & "'"
-            rd.DataDefinition.FormulaFields("NumLivroCaixa").Text = "'" & NumLivroCaixa & "'"
+            rd.DataDefinition.FormulaFields("NumCheque").Text = (FormaPagamento & If(IsDate(Doc.DataDocPagamento) AndAlso (Doc.DataDocPagamento <> New Date(1900, 1, 1)), " em " & Doc.DataDocPagamento.ToShortDateString, "")).ToCrystal
+            rd.DataDefinition.FormulaFields("NumContabilidadeGeral").Text = NumRDF.ToCrystal
+            rd.DataDefinition.FormulaFields("NumDoc").Text = NumRDF.ToCrystal
+            rd.DataDefinition.FormulaFields("NumLivroCaixa").Text = NumLivroCaixa.ToCrystal
             ' Only the part before the first slash is used, e.g. project number "0123/XY" gives
             ' "0123".
             rd.DataDefinition.FormulaFields("NumProjecto").Text = "'" & Split(SessionData.ProjectoActivo.Numero, "/")(0) & "'"
-            rd.DataDefinition.FormulaFields("NumReq").Text = "'" & NumReq & "'"
-            rd.DataDefinition.FormulaFields("PresidenteConselhoAdministracao").Text = "'" & ApplicationHelper.GetFromApplication.NomePresidente & "'"
-            rd.DataDefinition.FormulaFields("SubRubrica").Text = "'" & Subrubrica.Rubrica & "'"
+            rd.DataDefinition.FormulaFields("NumReq").Text = NumReq.ToCrystal
+            rd.DataDefinition.FormulaFields("PresidenteConselhoAdministracao").Text = ApplicationHelper.GetFromApplication.NomePresidente.ToCrystal
+            rd.DataDefinition.FormulaFields("SubRubrica").Text = Subrubrica.Rubrica.ToCrystal
             rd.DataDefinition.FormulaFields("TaxaImputacao").Text = "'" & Doc.TaxaImputacao & "%'"
-            rd.DataDefinition.FormulaFields("TipoEnsino").Text = "'" & SessionData.MedidaCorrente.Designacao & "'"
-            rd.DataDefinition.FormulaFields("TipoIntervencao").Text = "'" & SessionData.MedidaCorrente.Codigo & "'"
-            rd.DataDefinition.FormulaFields("Turma").Text = "'" & Accao.DesignacaoTurma & "'"
+            rd.DataDefinition.FormulaFields("TipoEnsino").Text = SessionData.MedidaCorrente.Designacao.ToCrystal
+            rd.DataDefinition.FormulaFields("TipoIntervencao").Text = SessionData.MedidaCorrente.Codigo.ToCrystal
+            rd.DataDefinition.FormulaFields("Turma").Text = Accao.DesignacaoTurma.ToCrystal
             rd.DataDefinition.FormulaFields("ValorImputado").Text = "'" & Doc.ValorImputado & "'"
 
-            rd.DataDefinition.FormulaFields("Turma").Text = "'" & Accao.DesignacaoTurma & "'"
+            rd.DataDefinition.FormulaFields("Turma").Text = Accao.DesignacaoTurma.ToCrystal
             'CRIAR A FORMULA DO MES CORRECTAMENTE
             rd.DataDefinition.FormulaFields("Mes").Text = "'" & UtilService.NomeDoMes(data.Month) & "'"
-            rd.DataDefinition.FormulaFields("TipoEnsino").Text = "'" & SessionData.MedidaCorrente.Designacao & "'"
+            rd.DataDefinition.FormulaFields("TipoEnsino").Text = SessionData.MedidaCorrente.Designacao.ToCrystal
 
-            rd.DataDefinition.FormulaFields("NomeAluno").Text = "'" & Aluno.Nome & " (" & Aluno.Processo & ")'"
+            rd.DataDefinition.FormulaFields("NomeAluno").Text = (Aluno.Nome & " (" & Aluno.Processo & ")").ToCrystal
 
-            rd.DataDefinition.FormulaFields("Escalao").Text = "'" & LigacaoDoFormando.EscalaoASE & "'"
+            rd.DataDefinition.FormulaFields("Escalao").Text = LigacaoDoFormando.EscalaoASE.ToCrystal
             rd.DataDefinition.FormulaFields("NDias").Text = "'" & NumDias & "'"
 
             rd.DataDefinition.FormulaFields("ValorDia").Text = "'" & ValorDiaAjuda & "'"
@@ -184,6 +185,9 @@ Public Class FSE06
 
             Return rd.ExportToStream(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat)
         End Using
+        Finally
+            Cursor = Gizmox.WebGUI.Forms.Cursors.Default
+        End Try
     End Function
 
     Public Sub New()
