@@ -186,7 +186,7 @@ Public Class FSE08
             ' The activity code depends on the year of the accounting document date: '510' after
             ' 2024, otherwise '192'.
             rptDoc.DataDefinition.FormulaFields("Actividade").Text = If(dataErrada.Year > 2024, "'510'", "'192'")
-            rptDoc.DataDefinition.FormulaFields("Aluno").Text = "'" & Aluno.Nome & "'"
+            rptDoc.DataDefinition.FormulaFields("Aluno").Text = Aluno.Nome.ToCrystal
             rptDoc.DataDefinition.FormulaFields("Ano").Text = "'" & data.Year & "'"
             rptDoc.DataDefinition.FormulaFields("AutorizacaoPagamento").Text = "'__/__/____'"
             rptDoc.DataDefinition.FormulaFields("ClassificacaoEconomica").Text = "'" & ClassEconom & "'"
