@@ -145,11 +145,11 @@ Partial Public Class FSE09
                 oReport.DataDefinition.FormulaFields("Actividade").Text = "'192'"
             End If
 
-            oReport.DataDefinition.FormulaFields("Aluno").Text = "'" + Aluno.Nome + "'"
+            oReport.DataDefinition.FormulaFields("Aluno").Text = Aluno.Nome.ToCrystal
             oReport.DataDefinition.FormulaFields("Ano").Text = "'" + data.Year.ToString + "'"
             oReport.DataDefinition.FormulaFields("AutorizacaoPagamento").Text = "'__/__/____'"
             oReport.DataDefinition.FormulaFields("ClassificacaoEconomica").Text = "'" + ClacEconomica + "'"
-            oReport.DataDefinition.FormulaFields("Curso").Text = "'" + _MyAcc.Designacao + "'"
+            oReport.DataDefinition.FormulaFields("Curso").Text = _MyAcc.Designacao.ToCrystal
             oReport.DataDefinition.FormulaFields("Data").Text = "'" & CStr(DataRdf.Date) & "'"
             ' The axis is the measure code before its first dot, so "3.1" gives "3".
             oReport.DataDefinition.FormulaFields("Eixo").Text = "'" + Split(SessionData.MedidaCorrente.Codigo, ".")(0) + "'"
@@ -168,11 +168,11 @@ Partial Public Class FSE09
             ' gives "123".
             oReport.DataDefinition.FormulaFields("NumProjecto").Text = "'" + Split(SessionData.ProjectoActivo.Numero, "/")(0) + "'"
             oReport.DataDefinition.FormulaFields("NumReq").Text = "'" + NumReq + "'"
-            oReport.DataDefinition.FormulaFields("PresidenteConselhoAdministracao").Text = "'" + ApplicationHelper.GetFromApplication.NomePresidente + "'"
+            oReport.DataDefinition.FormulaFields("PresidenteConselhoAdministracao").Text = ApplicationHelper.GetFromApplication.NomePresidente.ToCrystal
             oReport.DataDefinition.FormulaFields("SubRubrica").Text = "'" + MySubRubrica.Rubrica + "'"
             oReport.DataDefinition.FormulaFields("TaxaImputacao").Text = "'" + _Documento.TaxaImputacao.ToString + "%'"
             oReport.DataDefinition.FormulaFields("TipoIntervencao").Text = "'" + SessionData.MedidaCorrente.Codigo() + "'"
-            oReport.DataDefinition.FormulaFields("Turma").Text = "'" + _MyAcc.DesignacaoTurma + "'"
+            oReport.DataDefinition.FormulaFields("Turma").Text = _MyAcc.DesignacaoTurma.ToCrystal
             oReport.DataDefinition.FormulaFields("ValorBolsaMaterial").Text = "'" + CStr(Material.Total) + "'"
             oReport.DataDefinition.FormulaFields("ValorImputado").Text = "'" + CStr(_Documento.ValorImputado) + "'"
 
