@@ -74,6 +74,7 @@ Public Class FSE10
                     ' .Date drops the time part; this date sets the year, the month name and the
                     ' activity code.
                     Dim pdfStream As IO.Stream = ImprimirMapaFSE10(Aluno, CDate(documentoFormandoTransportes.DataInicio).Date(), Accao.Pk_Accao, documentoFormandoTransportes)
+                    If pdfStream Is Nothing Then Exit Sub
 
                     ' A new GUID gives every download a distinct file name.
                     jPrint.Print(pdfStream, Guid.NewGuid().ToString() & ".pdf", MilaLia.Core.Shared.DownloadContentType.PDF)
@@ -136,6 +137,10 @@ Public Class FSE10
 
         ' The document is read only if it belongs to the active project.
         Dim documentoBD As DAL.Documento = ProjectosFSE.DAL.DB.Select().From(ProjectosFSE.DAL.Documento.Schema).Where(ProjectosFSE.DAL.Documento.Columns.Pk_Documento).IsEqualTo(Transportes.Fk_Documento).And(ProjectosFSE.DAL.Documento.Columns.Fk_Projecto).IsEqualTo(SessionData.ProjectoActivo.Pk_Projecto).ExecuteSingle(Of DAL.Documento)()
+        If documentoBD Is Nothing Then
+            MyMsg.W("Não existe nenhum documento de Transportes deste aluno no projeto ativo!")
+            Return Nothing
+        End If
 
         Dim SubRub As New DAL.RubricaEstruturaCustos(documentoBD.Fk_SubRubrica)
         '###########################
@@ -179,9 +184,9 @@ Public Class FSE10
             Report.Subreports.Item(0).DataDefinition.FormulaFields("NomeEscola").Text = ApplicationHelper.GetFromApplication().NomeEscola.ToCrystal
             '##############################
             '#### campos que se repetem de documento para documento (cabeçalhos , notas de rodape e campos iniciais dos formunarios
-            Report.DataDefinition.FormulaFields("NIF").Text = ("'" & Aluno.NIF & "'")
+            Report.DataDefinition.FormulaFields("NIF").Text = Aluno.NIF.ToCrystal
             ' Formula text must be a Crystal literal, so each value is wrapped in single quotes.
-            Report.DataDefinition.FormulaFields("NIB").Text = ("'" & NIB & "'")
+            Report.DataDefinition.FormulaFields("NIB").Text = NIB.ToCrystal
             ' '' leaves the treasurer field blank on the form.
             Report.DataDefinition.FormulaFields("Tesoureiro").Text = "''"
 
@@ -189,7 +194,7 @@ Public Class FSE10
             ' '510', a start in 2024 or earlier prints '192'.
             Report.DataDefinition.FormulaFields("Actividade").Text = If(data.Year > 2024, "'510'", "'192'")
 
-            Report.DataDefinition.FormulaFields("Aluno").Text = ("'" & Aluno.Nome & "'")
+            Report.DataDefinition.FormulaFields("Aluno").Text = Aluno.Nome.ToCrystal
             Report.DataDefinition.FormulaFields("Ano").Text = ("'" & data.Year & "'")
             ' This placeholder is printed so the authorization date can be filled in by hand.
             Report.DataDefinition.FormulaFields("AutorizacaoPagamento").Text = "'__/__/____'"
@@ -255,6 +260,7 @@ Public Class FSE10
 
         If Transportes Is Nothing Then
             MyMsg.W("Não existe nenhum documento de Transportes para este aluno!")
+            Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Default
             Return Nothing
         End If
 
@@ -276,7 +282,7 @@ Public Class FSE10
         Dim Folio As String = ""
         Dim FF As String = ""
         Dim DS As DataSet = (New DAL.ReportsServices()).DaDocumentoRDF(documento.FK_RDF)
-        If DS IsNot Nothing AndAlso DS.Tables(0) IsNot Nothing Then
+        If DS IsNot Nothing AndAlso DS.Tables(0) IsNot Nothing AndAlso DS.Tables(0).Rows.Count > 0 Then
             PkRDF = DS.Tables(0).Rows(0).Item("ID")
             NumContabGeral = DS.Tables(0).Rows(0).Item("NumeroDocumento")
             NumDocumento = DS.Tables(0).Rows(0).Item("DataRegisto")
@@ -326,7 +332,7 @@ Public Class FSE10
             Report.DataDefinition.FormulaFields("NIB").Text = ("'" & NIB & "'")
             Report.DataDefinition.FormulaFields("Tesoureiro").Text = "''"
             Report.DataDefinition.FormulaFields("Actividade").Text = If(data.Year > 2024, "'510'", "'192'")
-            Report.DataDefinition.FormulaFields("Aluno").Text = ("'" & Aluno.Nome & "'")
+            Report.DataDefinition.FormulaFields("Aluno").Text = Aluno.Nome.ToCrystal
             Report.DataDefinition.FormulaFields("Ano").Text = ("'" & data.Year & "'")
             Report.DataDefinition.FormulaFields("AutorizacaoPagamento").Text = "'__/__/____'"
             Report.DataDefinition.FormulaFields("ClassificacaoEconomica").Text = "'" & ClassificacaoEconomica & "'"
@@ -360,6 +366,7 @@ Public Class FSE10
             Dim Tabela_Imagem = New DAL.ReportsServices().DaTabelaComImagemFSEReport(1)
             Report.Subreports.Item(1).Database.Tables(0).SetDataSource(Tabela_Imagem)
 
+            Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Default
             Return Report.ExportToStream(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat)
         End Using
     End Function
