@@ -51,6 +51,7 @@ Public Class FSE11
         Me.lDocs = lDocs
         Me.ff = ff
         Me.ePro = ePro
+        lReports.Clear()
         Dim i As New MilaLia.Core.Web.ASyncTask(300, "", Nothing)
         i.Run(AddressOf StartTask, AddressOf EndTask)
     End Sub
@@ -137,7 +138,7 @@ Public Class FSE11
             Dim f = New Formador(di.Fk_Formador)
             Dim sti = ImprimirMapa(Pk_Documento, f.NIF, iv.Ano, m.NumeracaoMes)
             If multi = True Then
-                lReports.Add(sti)
+                If sti IsNot Nothing Then lReports.Add(sti)
             Else
                 Dim p As New JPrint With {.Visible = False}
                 Me.Controls.Add(p)
@@ -154,7 +155,7 @@ Public Class FSE11
             Dim f = New Formador(de.Fk_Formador)
             Dim sti = ImprimirMapa(Pk_Documento, f.NIF, fe.Ano, m.NumeracaoMes)
             If multi = True Then
-                lReports.Add(sti)
+                If sti IsNot Nothing Then lReports.Add(sti)
             Else
                 Dim p As New JPrint With {.Visible = False}
                 Me.Controls.Add(p)
@@ -170,7 +171,7 @@ Public Class FSE11
         Dim m2 As New MesesImputacao(v.Fk_Mes)
         Dim st = ImprimirMapa(Pk_Documento, f2.NIF, v.Ano, m2.NumeracaoMes)
         If multi = True Then
-            lReports.Add(st)
+            If st IsNot Nothing Then lReports.Add(st)
             Exit Sub
         End If
         Dim p2 As New JPrint With {.Visible = False}
@@ -270,7 +271,7 @@ Public Class FSE11
             r.Subreports(0).DataDefinition.FormulaFields("NomeEscola").Text = nomeEscola.ToCrystal
             r.DataDefinition.FormulaFields("Actividade").Text = "'" & horasMes & "'"
             r.DataDefinition.FormulaFields("AutorizacaoPagamento").Text = "'" & doc.DataDocPagamento & "'"
-            r.DataDefinition.FormulaFields("Categoria").Text = "'" & Categoria & "'"
+            r.DataDefinition.FormulaFields("Categoria").Text = Categoria.ToCrystal
             r.DataDefinition.FormulaFields("ClassificacaoEconomica").Text = "'" & numConG & "'"
             r.DataDefinition.FormulaFields("Data").Text = "'" & dataDocGeral & "'"
             ' Takes the part of the measure code before the first dot; for example, "3.1" gives
@@ -282,7 +283,7 @@ Public Class FSE11
             ' For example, Mes 3 and Ano 2 give the name of month 3, followed by "/2".
             r.DataDefinition.FormulaFields("Mes_Ano").Text = "'" & UtilService.NomeDoMes(Mes) & "/" & Ano & "'"
             r.DataDefinition.FormulaFields("NIF").Text = "'" & NIF & "'"
-            r.DataDefinition.FormulaFields("Nome").Text = "'" & Nome & "'"
+            r.DataDefinition.FormulaFields("Nome").Text = Nome.ToCrystal
             ' The payment date is appended after " em " only when it is a date other than the
             ' 1/1/1900 placeholder.
             r.DataDefinition.FormulaFields("NumCheque").Text = "'" & TipoREcibo & If(IsDate(doc.DataDocPagamento) AndAlso doc.DataDocPagamento <> #1/1/1900#, " em " & doc.DataDocPagamento.ToShortDateString, "") & "'"
