@@ -143,16 +143,16 @@ Public Class FSE17
         Using cr As New FSE17_Alojamento
             cr.Subreports(0).DataDefinition.FormulaFields("NomeEscola").Text = ApplicationHelper.GetFromApplication.NomeEscola.ToCrystal()
 
-            cr.DataDefinition.FormulaFields("NIF").Text = "'" & Aluno.NIF & "'"
+            cr.DataDefinition.FormulaFields("NIF").Text = Aluno.NIF.ToCrystal
             cr.DataDefinition.FormulaFields("NIB").Text = "'" & NibAluno & "'"
             ' The code depends on the start date's year: 2024-12-01 gives '192', 2025-01-01 gives
             ' '510'.
             cr.DataDefinition.FormulaFields("Actividade").Text = If(data.Year > 2024, "'510'", "'192'")
-            cr.DataDefinition.FormulaFields("Aluno").Text = "'" & Aluno.Nome & "'"
+            cr.DataDefinition.FormulaFields("Aluno").Text = Aluno.Nome.ToCrystal
             cr.DataDefinition.FormulaFields("Ano").Text = "'" & data.Year & "'"
             cr.DataDefinition.FormulaFields("AutorizacaoPagamento").Text = "'__/__/____'"
             cr.DataDefinition.FormulaFields("ClassificacaoEconomica").Text = "'" & ClassificaoEconomica & "'"
-            cr.DataDefinition.FormulaFields("Curso").Text = "'" & Accao.Designacao & "'"
+            cr.DataDefinition.FormulaFields("Curso").Text = Accao.Designacao.ToCrystal
             cr.DataDefinition.FormulaFields("Data").Text = "'" & DataRDF.Date & "'"
             ' Eixo is the measure code before its first dot, e.g. "4.5" gives "4".
             cr.DataDefinition.FormulaFields("Eixo").Text = "'" & Split(SessionData.MedidaCorrente.Codigo, ".")(0) & "'"
