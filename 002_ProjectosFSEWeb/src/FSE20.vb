@@ -71,7 +71,7 @@ Public Class FSE20
         Dim ObjImprimir = New JPrint
         ObjImprimir.Visible = False
         Me.Controls.Add(ObjImprimir)
-        ObjImprimir.Print(ReportBytes, "Documento_Geral_Mes.pdf", DownloadContentType.PDF)
+        ObjImprimir.Print(ReportBytes, "Documento_Geral.pdf", DownloadContentType.PDF)
     End Sub
 
     Private Sub PrintDocumentoDoAlunoSelecionadoNoMes()
@@ -99,6 +99,6 @@ Public Class FSE20
         Dim ObjImprimir = New JPrint
         ObjImprimir.Visible = False
         Me.Controls.Add(ObjImprimir)
-        ObjImprimir.Print(ReportBytes, "Documento_Geral_Mes.pdf", DownloadContentType.PDF)
+        ObjImprimir.Print(ReportBytes, "Documento_Geral_Global.pdf", DownloadContentType.PDF)
     End Sub
 End Class
