@@ -84,6 +84,7 @@ Public Class FSE21
         Dim dia As String = $"{mes.ToString.PadLeft(2, "0"c)}-{Ano.ToString}"
         Dim diaSimples As String = $"{mes.ToString.PadLeft(2, "0"c)}/{Ano.ToString}"
         Dim idsFormandos = formandos.Select(Function(x) x.Fk_Formando).ToList
+        If Not idsFormandos.Any Then Return New List(Of Relatorios.FSE.SubDespesaPorTurma.Tabela)
         Dim formandosC = FormandoFactory.GetByIds(idsFormandos)
 
 
