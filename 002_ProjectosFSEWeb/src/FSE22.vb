@@ -77,6 +77,9 @@ Public Class FSE22
     Private Function GetData(turma As Accao, idRubrica As Integer) As List(Of SubDespesaPorTurma.Tabela)
         Dim fa = (New FormandoEmAccaoCollection).Where(FormandoEmAccao.Columns.Fk_Accao, turma.Pk_Accao).Load.GetList
         Dim frm As List(Of Integer) = (From k In fa Select k.Fk_Formando).ToList
+        If Not frm.Any Then
+            Return New List(Of SubDespesaPorTurma.Tabela)
+        End If
         Dim formandos As List(Of Domain.DAL.Formando) = Domain.Factorys.FormandoFactory.GetByIds(frm)
 
         ' The same filter is appended to every document query below. It limits rows to the active
