@@ -34,6 +34,9 @@ Public Class InitRepo
         Relatorios.FSE.DadosComuns.Escola.LogotipoEsquerda = Nothing
         Relatorios.FSE.DadosComuns.Escola.LogotipoDireita = Nothing
         Relatorios.FSE.DadosComuns.Escola.LogotipoCentro = Nothing
+        Relatorios.FSE.DadosComuns.Escola.LogotipoEscola = Nothing
+        Relatorios.FSE.DadosComuns.Escola.LogotipoSecretariaRegional = Nothing
+        Relatorios.FSE.DadosComuns.Escola.LogotipoFundoSocialEuropeu = Nothing
 
         ' Any school position other than "E" or "D" puts the logo in the centre.
         If imgData.LogotipoEscolaNaImpressao Then
