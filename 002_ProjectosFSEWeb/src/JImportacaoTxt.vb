@@ -18,10 +18,12 @@ Public Class JImportacaoTxt
             openFileDialog = CType(sender, Gizmox.WebGUI.Forms.OpenFileDialog)
 
             txtCaminho.Text = System.IO.Path.GetFileName(CType(openFileDialog.Files.Item(0), Gizmox.WebGUI.Common.Resources.HttpPostedFileHandle).PostedFileName)
-            ' If reading fails, arrFicheiro keeps its previous contents.
+            ' If reading fails, arrFicheiro is cleared.
             arrFicheiro = IO.File.ReadAllLines(openFileDialog.FileName)
         Catch ex As Exception
-
+            arrFicheiro = Nothing
+            txtCaminho.Text = ""
+            MyMsg.W("Não foi possível ler o ficheiro!")
         End Try
     End Sub
 
