@@ -104,7 +104,7 @@ Public Class JNewEscolheCentroDeCustos
             dtDados.Columns.Add("CentroCustos", GetType(String))
             dtDados.AcceptChanges()
 
-            ' The row with ID 0 lets the cost centre be left empty; save then passes 0.
+            ' The row with ID 0 lets the cost centre be left empty from 2016 on; save then passes 0.
             dtDados.Rows.Add(0, "")
 
             For Each cc In lstCC
@@ -136,7 +136,7 @@ Public Class JNewEscolheCentroDeCustos
         ' A cost centre is required only before 2016. The analytic allocation checked below is
         ' required for every date.
         If data.Year < 2016 Then
-            If cmbCC.SelectedValue Is Nothing Then
+            If cmbCC.SelectedValue Is Nothing OrElse CInt(cmbCC.SelectedValue) = 0 Then
                 MyMsg.W("Tem que selecionar um centro de custos!")
                 Exit Sub
             End If
