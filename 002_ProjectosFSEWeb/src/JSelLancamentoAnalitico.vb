@@ -70,7 +70,7 @@ Public Class JSelLancamentoAnalitico
         End Select
 
 
-        DadosTurmasDisciplinas = ServTurmasDisc.GetDisciplinasTurmasAlunos(DadosAnalitica.Data.Year, Utils.TemRegular, Utils.TemProfissional, Utils.TemRecorrente, Utils.TemEfa, True)
+        DadosTurmasDisciplinas = ServTurmasDisc.GetDisciplinasTurmasAlunos(AnoEconomico, Utils.TemRegular, Utils.TemProfissional, Utils.TemRecorrente, Utils.TemEfa, True)
 
         ' ListaDados must be loaded before the cascade, because PreencheTabela at its end prunes
         ' and extends it.
