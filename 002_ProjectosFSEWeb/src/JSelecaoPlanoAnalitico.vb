@@ -244,8 +244,7 @@ Public Class JSelecaoPlanoAnalitico
     End Sub
 
     Private Sub AlterouHoras(Info As DTOCargaHoraria.Linha, AlterouDados As Boolean)
-        ' The change flag is replaced by the caller's value, not combined with the earlier one.
-        HouveAlteracoes = AlterouDados
+        HouveAlteracoes = HouveAlteracoes OrElse AlterouDados
         Dim Dr As DataGridViewRow = DGAnalitica.CurrentRow
         If Dr Is Nothing OrElse Info Is Nothing Then Exit Sub
         Dim LinhaAnalitica As DTOAnalitica.Linha = TryCast(Dr.Tag, DTOAnalitica.Linha)
@@ -255,8 +254,8 @@ Public Class JSelecaoPlanoAnalitico
     End Sub
 
     Private Sub EscolheuTurmas(ListaIdsTurmasSel As List(Of Integer), ListaTurmas As List(Of DTOTurmas), HaAlteracoes As Boolean)
-        HouveAlteracoes = HaAlteracoes
-        If HouveAlteracoes Then
+        HouveAlteracoes = HouveAlteracoes OrElse HaAlteracoes
+        If HaAlteracoes Then
             Dim Dr As DataGridViewRow = DGAnalitica.CurrentRow
             Dim LinhaAnalitica As DTOAnalitica.Linha = TryCast(Dr.Tag, DTOAnalitica.Linha)
             If LinhaAnalitica IsNot Nothing Then
@@ -296,8 +295,8 @@ Public Class JSelecaoPlanoAnalitico
     End Sub
 
     Private Sub EscolheuDisciplinas(ListaIdsDisciplinasSel As List(Of Integer), ListaDisciplinas As List(Of DTODisciplina), HaAlteracoes As Boolean)
-        HouveAlteracoes = HaAlteracoes
-        If HouveAlteracoes Then
+        HouveAlteracoes = HouveAlteracoes OrElse HaAlteracoes
+        If HaAlteracoes Then
             Dim Dr As DataGridViewRow = DGAnalitica.CurrentRow
             Dim LinhaAnalitica As DTOAnalitica.Linha = TryCast(Dr.Tag, DTOAnalitica.Linha)
             If LinhaAnalitica IsNot Nothing Then
@@ -352,10 +351,10 @@ Public Class JSelecaoPlanoAnalitico
         ElseIf CDbl(TxtValor.Text) <= 0 Then
             MyMsg.W("O Valor deve ser superior ou igual a zero")
             Return False
-        ElseIf DadosAnalitica.GetLinhasInfoAnalitica.Count = 0 Then
+        ElseIf LinhasAnalitica.Count = 0 Then
             MyMsg.W("Deve indicar um centro de custos")
             Return False
-        ElseIf DadosAnalitica.GetLinhasInfoAnalitica.Count > 1 Then
+        ElseIf LinhasAnalitica.Count > 1 Then
             MyMsg.W("Só pode introduzir um centro de custos de cada vez")
             Return False
         End If
@@ -506,7 +505,7 @@ Public Class JSelecaoPlanoAnalitico
                 LinhasAdic.IdNivel = conta.Tipo.IdNivelEnsino
                 LinhasAdic.IdEscola = conta.Tipo.IdEscola
                 LinhasAdic.TipoEnsino = conta.Tipo.TipoEnsino
-                LinhasAdic.TodasDisciplinas = Disciplinas
+                LinhasAdic.TodasDisciplinas = New List(Of DTODisciplina)(Disciplinas)
                 ' A new line starts with all subjects selected.
                 LinhasAdic.ListaDisciplinasSel = Disciplinas
                 LinhasAdic.ListaTurmasSel = Dados.Select(Function(x) x.Turma).ToList
