@@ -157,11 +157,11 @@ Public Class J_AdicionaCursosDocumentos
 
 
                 For i As Integer = 0 To ListaTurmas.Items.Count - 1
-                    If ListaTurmas.GetItemChecked(i) Then
+                    If Not ListaTurmas.GetItemChecked(i) Then
                         dv = ListaTurmas.Items(i)
 
-                        If val.Find(Function(x As DAL.DocumentoDaAccao) x.Fk_Accao = dv("Key")) Is Nothing Then
-                            ListaTurmas.SetItemChecked(i, False)
+                        If val.Find(Function(x As DAL.DocumentoDaAccao) x.Fk_Accao = dv("Key")) IsNot Nothing Then
+                            ListaTurmas.SetItemChecked(i, True)
 
                         End If
                     End If
