@@ -77,11 +77,6 @@ Public Class J_CriaDocumentoIndividual
             Me.txtProcesso.Enabled = False
         End If
 
-        ' Documents linked to accounting that already have a payment date are opened read-only.
-        If D.FK_RDF <> Nothing AndAlso ApplicationHelper.GetFromApplication.TemInovarContabilidade AndAlso sContab.VerificaSeDocumentoTemDataPagamento(D.FK_RDF) Then
-            DisableTudo(Me)
-        End If
-
 
         Me.cmbSubRubrica.SelectedValue = D.Fk_SubRubrica
         Select Case TipoDoc
@@ -101,6 +96,11 @@ Public Class J_CriaDocumentoIndividual
         Dim f As Domain.DAL.Formando = New DocumentosFormandoServices().GetFormandoDoDocumento(FK_Documento)
         Dim MesDoDocumento As Integer = New DocumentosFormandoServices().GetMesDocumento(Pk_DocumentoFormando, TipoDoc)
         RecebeDadosCabecalho(f, MesDoDocumento)
+
+        ' Documents linked to accounting that already have a payment date are opened read-only.
+        If D.FK_RDF <> Nothing AndAlso ApplicationHelper.GetFromApplication.TemInovarContabilidade AndAlso sContab.VerificaSeDocumentoTemDataPagamento(D.FK_RDF) Then
+            DisableTudo(Me)
+        End If
 
     End Sub
 
@@ -332,7 +332,7 @@ Public Class J_CriaDocumentoIndividual
                 Case 3
                 Case 4
             End Select
-            If tipoDoc = 18 Then
+            If _Fk_Rubrica = 18 Then
                 Me.ckbRubrica5.Checked = True
             End If
 
@@ -376,8 +376,11 @@ Public Class J_CriaDocumentoIndividual
         txtNomeAluno.Text = f.Formando.Nome
         txtProcesso.Text = f.Formando.Processo.ToString
         txtNIF.Text = f.Formando.NIF
+        txtTurma.Text = ""
         Dim oAcc As Accao = New AccoesServices().GetAccaoDoAlunoProj(_Aluno.Id, SessionData.ProjectoActivo.Pk_Projecto)
-        txtTurma.Text = oAcc.DesignacaoTurma
+        If oAcc IsNot Nothing Then
+            txtTurma.Text = oAcc.DesignacaoTurma
+        End If
 
         ' The header already shows the student and _Aluno is kept. If no sub-heading is chosen
         ' yet, the student reaches the panel later, when one is chosen.
@@ -414,7 +417,11 @@ Public Class J_CriaDocumentoIndividual
                 Dim oAcc As Accao = New AccoesServices().GetAccaoDoAlunoProj(_Aluno.Id, _Projecto.Pk_Projecto)
                 Me.txtNomeAluno.Text = f.Nome
                 Me.txtNIF.Text = f.NIF
-                Me.txtTurma.Text = oAcc.DesignacaoTurma
+                If oAcc IsNot Nothing Then
+                    Me.txtTurma.Text = oAcc.DesignacaoTurma
+                Else
+                    Me.txtTurma.Text = ""
+                End If
                 Select Case _tipoDocumento
                     Case TipoDocumento.Alimentacao
                         cAlimentacao.AlunoEscolhido(f)
@@ -489,9 +496,11 @@ Public Class J_CriaDocumentoIndividual
                 Case TipoDocumento.Alojamento
                     cAlojamento.SetDatas(MesCombo, New DateTime(AnoCalc, MesCombo, 1), New DateTime(AnoCalc, MesCombo, ultimoDiaMes))
                 Case TipoDocumento.Bolsa
-                    cBolsa.SetDatas(MesCombo, New DateTime(AnoCalc, MesCombo, 1), New DateTime(AnoCalc, MesCombo, ultimoDiaMes))
-                    ' Only the grant panel also receives the computed year through SetIAS.
-                    cBolsa.SetIAS(AnoCalc)
+                    If cBolsa IsNot Nothing Then
+                        cBolsa.SetDatas(MesCombo, New DateTime(AnoCalc, MesCombo, 1), New DateTime(AnoCalc, MesCombo, ultimoDiaMes))
+                        ' Only the grant panel also receives the computed year through SetIAS.
+                        cBolsa.SetIAS(AnoCalc)
+                    End If
                 Case TipoDocumento.Material
                     cMaterial.SetDatas(MesCombo, New DateTime(AnoCalc, MesCombo, 1), New DateTime(AnoCalc, MesCombo, ultimoDiaMes))
                 Case TipoDocumento.Transportes
