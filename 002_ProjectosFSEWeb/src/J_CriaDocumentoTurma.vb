@@ -349,6 +349,11 @@ Public Class J_CriaDocumentoTurma
 
         End Select
 
+        If ckbRubrica5.Checked AndAlso ckbRubrica5.Enabled AndAlso ckbRubrica5.Visible Then
+            myFkRubrica = 18
+        End If
+        Call PreencheComboTurmas()
+
     End Sub
 
     Private Sub cmbTurma_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTurma.SelectedValueChanged
@@ -369,7 +374,7 @@ Public Class J_CriaDocumentoTurma
 
     Private Sub ckbEspecie_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbEspecie.CheckedChanged
 
-        Select Case myFkRubrica
+        Select Case cmbRubrica.SelectedValue
             Case 5, 26
                 cAlimentacao.EspecieChanged(ckbEspecie.Checked)
             Case 7, 28
