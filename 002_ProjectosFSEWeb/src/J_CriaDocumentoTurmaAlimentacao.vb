@@ -339,7 +339,8 @@ Public Class J_CriaDocumentoTurmaAlimentacao
                         Dim ErroNoDocumento As String = sContab.VerificaDadosInvalidos(ContabilidadeDAL.DAL.FSEService.TipoDocumentoFSE.Alimentacao, 0, DataRegisto.Year, row.Cells(dgtVTotal.Name).Value, classEconomica, DataRegisto, idFolio)
                         If Not ErroNoDocumento = "" Then
                             MyMsg.W(ErroNoDocumento)
-                            Exit Sub
+                            If dt.Rows.Count = 0 Then Exit Sub
+                            Exit For
                         End If
 
                         Dim myEncargo As DTOEncargo
@@ -349,7 +350,8 @@ Public Class J_CriaDocumentoTurmaAlimentacao
                                                                 0, idCentroCustos, DataRegisto, dAnalitica, idFolio)
                         Catch ex As Exception
                             MyMsg.W(ex.Message)
-                            Exit Sub
+                            If dt.Rows.Count = 0 Then Exit Sub
+                            Exit For
                         End Try
 
                         numDoc = myEncargo.Numero_RDF
