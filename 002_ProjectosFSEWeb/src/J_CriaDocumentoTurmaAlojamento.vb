@@ -53,10 +53,11 @@ Public Class J_CriaDocumentoTurmaAlojamento
     End Sub
 
     ''' <summary>
-    ''' Only the flag changes; the panel keeps the visibility set in PopulateForm.
+    ''' The flag changes and the panel visibility follows the same rule as in PopulateForm.
     ''' </summary>
     Public Sub EspecieChanged(state As Boolean)
         alojamentoEspecie = state
+        PASemGestRec.Visible = alojamentoEspecie And Not ApplicationHelper.GetFromApplication.TemInovarContabilidade
     End Sub
 
     Public Sub PreencheAlunosTurma(incluirNaoFinanciados As Boolean)
@@ -81,12 +82,10 @@ Public Class J_CriaDocumentoTurmaAlojamento
     Private Sub DGTurmaAlojamento_CellEndEdit(sender As Object, e As Gizmox.WebGUI.Forms.DataGridViewCellEventArgs) Handles DGTurmaAlojamento.CellEndEdit
         If DGTurmaAlojamento.CurrentRow IsNot Nothing Then
             Dim row As DataGridViewRow = DGTurmaAlojamento.Rows(e.RowIndex)
-            ' A non-numeric entry is reset to 0 and the method returns before the total is
-            ' recomputed.
+            ' A non-numeric entry is reset to 0 and the total is then recomputed.
             If Not IsNumeric(row.Cells(dgtAlojamentoTotal.Index).Value) Then
                 row.Cells(dgtAlojamentoTotal.Index).Value = 0
                 MyMsg.W("Só pode introduzir valores numéricos!")
-                Exit Sub
             End If
 
             Dim totalRefeicoes As Double = 0
