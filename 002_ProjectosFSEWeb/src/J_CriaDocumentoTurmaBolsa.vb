@@ -155,8 +155,8 @@ Public Class J_CriaDocumentoTurmaBolsa
             Dim DataFactura As Date
             Dim PK_Encargo As Integer
 
-            ' Each student is posted to accounting inside the loop. An Exit Sub below leaves
-            ' earlier students already posted while SaveDocumentosBolsa never runs.
+            ' Each student is posted to accounting inside the loop. If a later student fails, the
+            ' students already posted are still saved locally by SaveDocumentosBolsa.
             If GuardaNoGestContEsc AndAlso ApplicationHelper.GetFromApplication.TemInovarContabilidade Then
                 Dim formando As Domain.DAL.Formando = Domain.Factorys.FormandoFactory.GetById(dr.idFormando)
                 ' This is looked up for the registration year, while the check in btnGuardar_Click
@@ -167,7 +167,8 @@ Public Class J_CriaDocumentoTurmaBolsa
                 Dim dadosInvalidos = sContab.VerificaDadosInvalidos(ContabilidadeDAL.DAL.FSEService.TipoDocumentoFSE.Bolsa, 0, DataRegisto.Year, CType(valorTotal, Double), ClassificacaoEconomica, DataRegisto, idFolio)
                 If dadosInvalidos <> "" Then
                     MyMsg.W(dadosInvalidos)
-                    Exit Sub
+                    If dt.Rows.Count = 0 Then Exit Sub
+                    Exit For
                 End If
 
                 Dim dtoencargo As ContabilidadeDAL.DALDTOs.DTOEncargo
@@ -175,7 +176,8 @@ Public Class J_CriaDocumentoTurmaBolsa
                     dtoencargo = sContab.GravaDocumento(ContabilidadeDAL.DAL.FSEService.TipoDocumentoFSE.Bolsa, formando.Fk_Aluno.Value, DataRegisto.Year, CType(valorTotal, Double), ClassificacaoEconomica, 0, idCentroCustos, DataRegisto, dAnalitica, idFolio)
                 Catch ex As Exception
                     MyMsg.W(ex.Message)
-                    Exit Sub
+                    If dt.Rows.Count = 0 Then Exit Sub
+                    Exit For
                 End Try
 
                 nDoc = dtoencargo.Numero_RDF
@@ -274,6 +276,7 @@ Public Class J_CriaDocumentoTurmaBolsa
                 valores = New InovarProfissionalDAL.DAL.FCTService().DaTotalHorasDiasFrequentadasFCTAluno(myFormando.Fk_Aluno.Value, New List(Of Integer) From {myAcc.Fk_Turma}, myDataInicio, myDataFim, 0)
                 Dim totalDias As Integer = valores.Sum(Function(x) x.Item3)
                 Dim totalHoras As Double = valores.Sum(Function(x) x.Item2)
+                If totalDias = 0 Then Continue For
                 ' The average is rounded up to whole hours. For example, 38 hours over 6 days
                 ' gives 7.
                 r.Cells(dgtMedia.Index).Value = Math.Ceiling(totalHoras / totalDias)
