@@ -172,6 +172,7 @@ Public Class J_CriaDocumentoTurmaMaterial
         dt.AcceptChanges()
 
         Dim ln As List(Of Integer)
+        Dim falhou As Boolean = False
 
         For Each DRAsiduidade As Gizmox.WebGUI.Forms.DataGridViewRow In DGMaterialEstudo.Rows()
             Dim f = CType(DRAsiduidade.Tag, ProjectosFSE.Dto.DadosFormandoAccao)
@@ -201,11 +202,12 @@ Public Class J_CriaDocumentoTurmaMaterial
                                                                cEconomica,
                                                                DataRegisto, idFolio)
 
-                    ' Any validation or posting error leaves the sub before the local save, so
-                    ' none of this batch is saved locally.
+                    ' Any validation or posting error stops the loop. The rows already posted
+                    ' are still saved locally.
                     If erros <> "" Then
                         MyMsg.W(erros)
-                        Exit Sub
+                        falhou = True
+                        Exit For
                     End If
                     Dim DTOEncargo As ContabilidadeDAL.DALDTOs.DTOEncargo
                     Try
@@ -216,7 +218,8 @@ Public Class J_CriaDocumentoTurmaMaterial
                                                             cEconomica, 0, idCentroCustos, DataRegisto, dAnalitica, idFolio)
                     Catch ex As Exception
                         MyMsg.W(ex.Message)
-                        Exit Sub
+                        falhou = True
+                        Exit For
                     End Try
 
                     NDoc = DTOEncargo.Numero_RDF
@@ -232,6 +235,8 @@ Public Class J_CriaDocumentoTurmaMaterial
             End If
 
         Next
+
+        If falhou AndAlso dt.Rows.Count = 0 Then Exit Sub
 
         ' Both period dates are sent as text in the current culture's format.
         ln = Me.sDocFormando.SaveDocumentosMaterialDeEstudo(myFkRubrica, myProjecto.Pk_Projecto, idMEFF, CStr(myDataInicio), CStr(myDataFim), dt, GuardaGestContEsc, myInfo)
