@@ -71,7 +71,7 @@ Partial Public Class J_CriaDocumentoTurmaOutros
 
                 ' The amount column starts at 0. The row's Tag keeps the trainee DTO, which saving
                 ' reads back.
-                DGMaterialEstudo.Rows.Add(nProcesso, AlunoProjecto.NomeFormando, lig.EscalaoASE, 0)
+                DGMaterialEstudo.Rows.Add(nProcesso, AlunoProjecto.NomeFormando, If(lig IsNot Nothing, lig.EscalaoASE, Nothing), 0)
                 DGMaterialEstudo.LastRow.Tag = AlunoProjecto
             End If
         Next
