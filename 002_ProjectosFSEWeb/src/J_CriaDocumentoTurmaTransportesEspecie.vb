@@ -96,11 +96,12 @@ Public Class J_CriaDocumentoTurmaTransportesEspecie
         'Valor por formando
         '----------------------------
         For Each r As DataGridViewRow In DGTransportes.Rows
-            ' Each share is rounded to 2 decimals, so the shares may not add up to the document
-            ' total. For example, 100 over 3 rows gives 33.33 each, which totals 99.99. The save
-            ' check then rejects it until the user edits one share to 33.34.
-            r.Cells(dgtValor.Name).Value = (Math.Round(rVal, 2))
+            ' Each share is cut to 2 decimals. The last row then takes whatever is left, so the
+            ' shares add up to the document total. For example, 100 over 3 rows gives 33.33,
+            ' 33.33 and 33.34.
+            r.Cells(dgtValor.Name).Value = (Math.Truncate(rVal * 100) / 100)
         Next
+        DGTransportes.Rows(rowCount - 1).Cells(dgtValor.Name).Value = myVal - (Math.Truncate(rVal * 100) / 100) * (rowCount - 1)
         '----------------------------
 
     End Sub
