@@ -137,7 +137,7 @@ Public Class J_EscolheDocRDF
     Dim myClassificacaoEconomica As String = ""
     Dim myFormaPagamento As Integer = 0
 
-    If DGDocRegFacturas.Rows.Count = 0 Then Exit Sub
+    If DGDocRegFacturas.Rows.Count = 0 OrElse e.RowIndex < 0 Then Exit Sub
     Dim myIDValue As Object = DGDocRegFacturas.CurrentRow.Cells("dgtID").Value
 
     ' "  -  -" stands for both a null and a non-date value. Real dates become dd-mm-yyyy, zero
