@@ -64,6 +64,7 @@ Public Class J_EscolheMEFFParaGuardarSemContabilidade
         ' MEFF 
         If cmbMEFF.SelectedValue Is Nothing Then
             listaErros.Add("MEFF inválido.")
+            MyMsg.W(String.Join(Environment.NewLine, listaErros.ToArray()))
             Exit Sub
         End If
 
@@ -73,6 +74,7 @@ Public Class J_EscolheMEFFParaGuardarSemContabilidade
             ' the event.
             If IsDate(txtDataLancamento.Text) = False Then
                 listaErros.Add("Data de lançamento inválida.")
+                MyMsg.W(String.Join(Environment.NewLine, listaErros.ToArray()))
                 Exit Sub
             End If
         End If
@@ -81,6 +83,7 @@ Public Class J_EscolheMEFFParaGuardarSemContabilidade
         If txtDataDocumentoDespesa.Text.Trim() <> "-  -" Then
             If IsDate(txtDataDocumentoDespesa.Text) = False Then
                 listaErros.Add("Data de doc. despesa inválida.")
+                MyMsg.W(String.Join(Environment.NewLine, listaErros.ToArray()))
                 Exit Sub
             End If
         End If
@@ -89,6 +92,7 @@ Public Class J_EscolheMEFFParaGuardarSemContabilidade
         If txtDataDocumentoPagamento.Text.Trim() <> "-  -" Then
             If IsDate(txtDataDocumentoPagamento.Text) = False Then
                 listaErros.Add("Data de doc. pagamento inválida.")
+                MyMsg.W(String.Join(Environment.NewLine, listaErros.ToArray()))
                 Exit Sub
             End If
         End If
