@@ -113,7 +113,7 @@ Partial Public Class J_EstruturaCustos
         lstResumoMont.BatchSave()
 
         'Cria Mensagem e envia para Bus... Envia a Lista de ResumoMontantesForm.
-        If _ProjectoActivo Is Nothing Then
+        If _ENovo Then
             WeakReferenceBus.Instance.Publish(Of ProjectosFSE.Web.Message.RubricaSaved)(New ProjectosFSE.Web.Message.RubricaSaved(SessionId, lstResumoMont))
         End If
 
@@ -136,7 +136,7 @@ Partial Public Class J_EstruturaCustos
 
 
         ' Column 4 is read-only in the grid, so this chooser is the only way to change it.
-        If e.ColumnIndex = 4 Then ''se é a classif económica
+        If e.ColumnIndex = 4 AndAlso e.RowIndex >= 0 Then ''se é a classif económica
             Dim su As String = DGEstruturaCustos.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
 
             Dim escolheClassifEco = New J_EscolheClassifEconomica()
