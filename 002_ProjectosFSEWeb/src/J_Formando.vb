@@ -342,7 +342,9 @@ Partial Public Class J_Formando
             Dim temacessoProfissional As Boolean = ApplicationHelper.GetFromApplication().TemProfissional
             'false em modo SSO, porque ai nao ha inovarprofissional paralelo
             If Not (temGestaoMedida And temacessoProfissional) Then
-                ida = sFormando.GetIdentificacaoAlunoPorProcesso(CStr(CInt(Trim(txtProcesso.Text))))
+                Dim nProcesso As Integer
+                If Not Integer.TryParse(Trim(txtProcesso.Text), nProcesso) Then MyMsg.W("Numero de processo inválido!") : Exit Sub
+                ida = sFormando.GetIdentificacaoAlunoPorProcesso(CStr(nProcesso))
                 If ida Is Nothing Then MyMsg.W("Numero de processo inválido!") : Exit Sub
                 If ida.Pk_IdentAluno <> 0 Then
                     txtNomeFormando.Text = ida.Nome
@@ -405,6 +407,7 @@ Partial Public Class J_Formando
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        If _formando Is Nothing Then MyMsg.W("Grave primeiro o formando!") : Exit Sub
         Using f As New J4Semanas
             f.Populate(_formando.Value4Semanas, AddressOf Save4S)
             f.ShowDialog()
