@@ -51,7 +51,7 @@ Public Class J_InsereMEFF
         dt.AcceptChanges()
 
         cmbAno.DisplayMember = "Value"
-        cmbAno.ValueMember = "Key"
+        cmbAno.ValueMember = "Pk"
         cmbAno.DataSource = dt.DefaultView
         ' No year is preselected, so the user has to choose one.
         cmbAno.SelectedIndex = -1
@@ -61,6 +61,8 @@ Public Class J_InsereMEFF
 #End Region
 
     Private Sub CmdGravar_Click(sender As Object, e As EventArgs) Handles CmdGravar.Click
+
+        If cmbAno.SelectedItem Is Nothing Then MyMsg.W("Tem que escolher um ano!") : Exit Sub
 
         ' The year is read from the displayed text and passed to the service as a string.
         Dim ano As String = cmbAno.GetItemText(cmbAno.SelectedItem)
