@@ -62,6 +62,8 @@ Public Class J_InserirCurso
 
         If Not IsNumeric(txtNumeroCurso.Text) Then Invalidos &= "O numero de curso que introduziu é invalido." + vbNewLine
         If Not IsNumeric(txtNumeroAccao.Text) Then Invalidos &= "O numero de acção que introduziu é invalido." + vbNewLine
+        If txtHoras.Text <> "" AndAlso Not IsNumeric(txtHoras.Text) Then Invalidos &= "As horas que introduziu são invalidas." + vbNewLine
+        If txtVolume.Text <> "" AndAlso Not IsNumeric(txtVolume.Text) Then Invalidos &= "O volume que introduziu é invalido." + vbNewLine
         If Invalidos <> "" Then
             MyMsg.W("Dados Invalidos")
             Exit Sub
