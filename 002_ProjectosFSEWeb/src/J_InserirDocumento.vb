@@ -569,6 +569,7 @@ Public Class J_InserirDocumento
         If ValorImputado > ValorDocumento Then
             MyMsg.W("O valor imputado não pode ser superior ao valor do documento!")
             txtValorImputado.Text = 0
+            ValorImputado = 0
         End If
 
         ' Rate = imputed value / (document value / 100), rounded to 2 places. For example, 493,80
@@ -628,7 +629,7 @@ Public Class J_InserirDocumento
         If jaPreencheuFornecedores = False Then Exit Sub
 
         Dim fornecedor = New Fornecedor(cmbFornecedor.SelectedValue)
-        If fornecedor.NIF IsNot Nothing OrElse fornecedor.NIF <> "" Then txtNIPCFornecedor.Text = fornecedor.NIF
+        If fornecedor.NIF IsNot Nothing AndAlso fornecedor.NIF <> "" Then txtNIPCFornecedor.Text = fornecedor.NIF
 
     End Sub
 
@@ -641,7 +642,9 @@ Public Class J_InserirDocumento
         If ApplicationHelper.GetFromApplication().TemInovarContabilidade = False Then Exit Sub
 
         Dim svc As New ContabilidadeDAL.DAL.FSEService
-        Dim list = svc.GetDocumentosRDF(Now.Date.Year, CInt(txtNumeroDocumentoRDF.Text))
+        Dim numeroRDF As Integer
+        If Not Integer.TryParse(txtNumeroDocumentoRDF.Text, numeroRDF) Then Exit Sub
+        Dim list = svc.GetDocumentosRDF(Now.Date.Year, numeroRDF)
 
         If list.Count = 0 Then
 
