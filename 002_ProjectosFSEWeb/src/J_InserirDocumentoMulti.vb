@@ -118,8 +118,8 @@ Public Class J_InserirDocumentoMulti
         Dim Fornecedor = New DocumentosRDFService().GetPkFornecedor(Doc.NC, Doc.IDFornecedor)
 
         nDoc.FK_RDF = Doc.IDRDF
-        ' The same text box content, as it stands at save time, goes into every row's document.
-        nDoc.NumeroDocGeral = txtNumeroDocumentoRDF.Text
+        ' Each document takes the RDF number of its own row.
+        nDoc.NumeroDocGeral = Doc.NumDocRDF
         nDoc.Fk_Projecto = myProjecto.Pk_Projecto
         nDoc.Fk_SubRubrica = cmbSubRubrica.SelectedValue
         nDoc.Fk_Fornecedor = Fornecedor
@@ -231,9 +231,9 @@ Public Class J_InserirDocumentoMulti
 
         ' Zero or negative document values are charged 0.00 rather than a proportional amount.
         If vDoc > 0 Then
-            ' Utils.CInteger is applied to the percentage text. With a 25 rate, a 1234.56 document
+            ' The percentage text is read as a decimal. With a 25 rate, a 1234.56 document
             ' gives Math.Round(1234.56 / 100 * 25, 2) = 308.64.
-            Return Math.Round((vDoc / 100 * Utils.CInteger(txtPercentagemImputacao.Text)), 2)
+            Return Math.Round((vDoc / 100 * Utils.CDouble(txtPercentagemImputacao.Text)), 2)
         End If
 
         Return 0.00
