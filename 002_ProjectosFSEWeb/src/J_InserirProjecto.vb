@@ -113,10 +113,11 @@ Public Sub PopulateForm(ByVal proj As Projecto)
         ProjectoActivo = ProjectoServices.GetProjectoActivo(SessionData.MedidaCorrente)
 
 
-        ' The active-project rule applies only when the returned project has Pk_Projecto 0. Then
-        ' this project must be saved with Ativo checked.
+        ' The active-project rule applies when the returned project has Pk_Projecto 0 or when the
+        ' project being edited is the only active one of the measure. Then this project must be
+        ' saved with Ativo checked.
         If ProjectoActivo IsNot Nothing Then
-            If ProjectoActivo.Pk_Projecto = 0 Then
+            If ProjectoActivo.Pk_Projecto = 0 OrElse (_proj IsNot Nothing AndAlso Not ProjectosFSE.DAL.ProjectosServices.GetListaProjetosAtivosNaMedida(SessionData.MedidaCorrente.Pk_Medida).Exists(Function(x) x.Pk_Projecto <> _proj.Pk_Projecto)) Then
                 If Me.chkProjectoActivo.Checked = False Then
                     s = s & "Tem que existir um projecto activo."
                 End If
