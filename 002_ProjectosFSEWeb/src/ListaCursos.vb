@@ -46,6 +46,8 @@ Public Class ListaCursos
         CmdRemoverCurso.Left = DGListaCursos.Left + col1.Width + col3.Width
         CmdInserirCurso.Left = DGListaCursos.Left + col1.Width + col3.Width + CmdRemoverCurso.Width
 
+        If _projSelected Is Nothing Then Exit Sub
+
         For Each item As Accao In (New AccoesServices).GetTurmasDoProjecto(_projSelected.Pk_Projecto)
             DGListaCursos.Rows.Add(item.NumeroCurso, item.NumeroAccao, item.Designacao, _
                                    item.DesignacaoTurma + " (" + CStr(item.Ano) + "/" + CStr(item.Ano + 1) + ")", _
