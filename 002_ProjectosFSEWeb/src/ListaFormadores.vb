@@ -175,8 +175,8 @@ Public Class ListaFormadores
     Private Sub FazPesquisa(TextoProcura As String)
         Dim i As Integer = 0
         For Each row As DataGridViewRow In DGFormadores.Rows
-            Dim docident As String = row.Cells(1).Value.ToString.ToLower
-            Dim Nome As String = row.Cells(0).Value.ToString.ToLower
+            Dim docident As String = Convert.ToString(row.Cells(1).Value).ToLower
+            Dim Nome As String = Convert.ToString(row.Cells(0).Value).ToLower
 
             If IsNumeric(TextoProcura) Then
                 ' pesquisa por Nº Doc Ident
