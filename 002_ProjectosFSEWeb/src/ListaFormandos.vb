@@ -124,6 +124,7 @@ Public Class ListaFormandos
         Dim dgrLinha As DataGridViewRow = DGFormandos.CurrentRow
         Dim dFormando As DadosFormandoView = CType(dgrLinha.Tag, DadosFormandoView)
         sFormandos.DeleteFormando(dFormando.Pk_Formando)
+        lFormandos.Remove(dFormando)
         DGFormandos.Rows.Remove(dgrLinha)
     End Sub
 
