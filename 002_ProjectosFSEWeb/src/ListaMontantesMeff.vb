@@ -31,6 +31,9 @@ IHandle(Of Message.DocumentoImputacaoSaved)
             DGMontantesMeff.Clear()
             Exit Sub
         End If
+        CmdAdicionarDocumento.Enabled = True
+        CmdAdicionarMeff.Enabled = True
+        CmdRemoverDocumento.Enabled = True
 
         ' Para limpar o focus sobre a linha.
         DGMontantesMeff.CurrentCell = Nothing
@@ -89,8 +92,13 @@ IHandle(Of Message.DocumentoImputacaoSaved)
         ' Replaces the sorted list built in PopulateForm with a fresh fetch.
         _listaMEFFs = New DAL.DocumentosServices().GetMEFFsDoProjecto(SessionData.ProjectoActivo.Pk_Projecto)
 
-        ' With no MEFFs the combo and the totals boxes keep whatever they showed before.
+        ' With no MEFFs the combo and the totals boxes are emptied.
         If _listaMEFFs.Count = 0 Then
+            JaPreencheuCombo = False
+            cmbMEFF.DataSource = Nothing
+            txtTotalDesp.Text = ""
+            txtPercentagem.Text = ""
+            txtDifPercent.Text = ""
             MyMsg.W("Não existem MEFF's para este projecto!")
             Exit Sub
         End If
@@ -250,9 +258,12 @@ IHandle(Of Message.DocumentoImputacaoSaved)
 
 
     Public Sub React(msg As Message.DocumentoSaved) Implements MilaLia.Core.Bus.IHandle(Of Message.DocumentoSaved).React
-        ' Only the amounts grid is refilled. The columns, the document list and the totals box are
-        ' left as they are.
+        ' Only the amounts grid and the totals box are refilled. The columns and the document list
+        ' are left as they are.
         Me.FillDGMontantesMeff()
+        If JaPreencheuCombo Then
+            PreencheMenuTotaisMEFF()
+        End If
     End Sub
 
     Public Sub React(msg As Message.DocumentoFormandoApagado) Implements MilaLia.Core.Bus.IHandle(Of Message.DocumentoFormandoApagado).React
