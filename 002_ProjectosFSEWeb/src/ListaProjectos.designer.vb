@@ -93,7 +93,7 @@ Partial Class ListaProjectos
         Me.DGListaProjectos.RowsDefaultCellStyle = DataGridViewCellStyle3
         Me.DGListaProjectos.RowTemplate.DefaultCellStyle.FormatProvider = New System.Globalization.CultureInfo("pt-PT")
         Me.DGListaProjectos.ScrollBars = Gizmox.WebGUI.Forms.ScrollBars.Vertical
-        Me.DGListaProjectos.SelectionMode = Gizmox.WebGUI.Forms.DataGridViewSelectionMode.FullColumnSelect
+        Me.DGListaProjectos.SelectionMode = Gizmox.WebGUI.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGListaProjectos.Size = New System.Drawing.Size(650, 90)
         Me.DGListaProjectos.TabIndex = 0
         Me.DGListaProjectos.UseInternalPaging = false
