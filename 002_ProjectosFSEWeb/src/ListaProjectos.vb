@@ -47,6 +47,9 @@ Public Class ListaProjectos
 
         btnSincronisacao.Visible = False
         Dim m = SessionData.MedidaCorrente
+        If m Is Nothing Then
+            Exit Sub
+        End If
         ' The sync button is shown only when the current measure matches a type this installation
         ' has: 1 for Profissional, 2 or 11 for CEF, 4 or 9 for EFA.
         If (ApplicationHelper.GetFromApplication.TemProfissional And m.Pk_Medida = 1) OrElse (ApplicationHelper.GetFromApplication.TemCEF And m.Pk_Medida = 2) OrElse (ApplicationHelper.GetFromApplication.TemEFA And m.Pk_Medida.IsIn({4, 9})) OrElse (ApplicationHelper.GetFromApplication.TemCEF And m.Pk_Medida = 11) Then
