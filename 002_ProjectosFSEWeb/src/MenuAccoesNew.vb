@@ -86,9 +86,14 @@ Public Class MenuAccoesNew
         AddHandler cmbturmas.SelectedValueChanged, AddressOf cmbAccoesChanged
 
         ' Reattaching first means this selection fires cmbAccoesChanged and builds all three tabs
-        ' for the first class. With an empty list nothing is selected and no tabs are built.
+        ' for the first class. With an empty list nothing is selected and the tabs are cleared.
         If lTurmas.Count > 0 Then
             cmbturmas.SelectedIndex = 0
+        Else
+            ReportingHelper.Reporting_Turma_Selecionada_Para_Excel = Nothing
+            tabCaraterizacao.Controls.Clear()
+            tabFormadores.Controls.Clear()
+            tabFormandos.Controls.Clear()
         End If
 
     End Sub
