@@ -17,6 +17,10 @@ Public Class MenuControloAcessos : Inherits MilaLia.Core.Web.UserControlBase
     ''' trigger a query.
     ''' </summary>
     Dim Inicio As Boolean = True
+    ''' <summary>
+    ''' Print control used by the last export, removed when the next export starts.
+    ''' </summary>
+    Dim JPrintExportacao As JPrint
 
 #Region "Formulário"
 
@@ -106,7 +110,12 @@ Public Class MenuControloAcessos : Inherits MilaLia.Core.Web.UserControlBase
             dt.Rows.Add(Item.Nome_Utilizador, Item.Tipo_Utilizador, Item.Endereco_IP, Item.Data_Entrada, Item.Data_Saida)
         Next
 
+        If JPrintExportacao IsNot Nothing Then
+            Me.Controls.Remove(JPrintExportacao)
+            JPrintExportacao.Dispose()
+        End If
         Dim _JPrint As New JPrint With {.Visible = False}
+        JPrintExportacao = _JPrint
         Me.Controls.Add(_JPrint)
         _JPrint.Print(dt.ExportToExcel, "Acessos.xls", MilaLia.Core.Shared.DownloadContentType.Excel)
 
