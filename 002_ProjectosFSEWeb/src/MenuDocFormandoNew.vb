@@ -156,6 +156,7 @@ Public Class MenuDocFormandoNew
                         .Publish(Of Message.DocumentoFormandoApagado) _
                         (New Message.DocumentoFormandoApagado(SessionId))
         '3. Apaga documento da lista documentosFormandos
+        myListaDocumentos.Remove(myDoc)
         DG.Rows.Remove(DG.CurrentRow)
 
     End Sub
