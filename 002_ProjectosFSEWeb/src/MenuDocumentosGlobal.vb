@@ -51,6 +51,8 @@ Partial Public Class MenuDocumentosGlobal
         If SessionData.ProjectoActivo.Fk_Medida = 3 Then
             tabFormandos.Visible = False
             TabControl1.SelectedIndex = tabGerais.TabIndex
+        Else
+            tabFormandos.Visible = True
         End If
         ' Called directly because the selected index may not have changed, and then no event
         ' fires.
