@@ -45,7 +45,7 @@ Public Class MenuFormadores
 
     Private Sub LogRGPD()
         ' The operator's name comes from the membership user found by the session's program user
-        ' id.
+        ' id, and is left empty when no such user is found.
         Dim user As System.Web.Security.MembershipUser = System.Web.Security.Membership.GetUser(UserSession.GetFromSession.IDUtilizadorPrograma)
 
         '-------------------------------------------------
@@ -53,7 +53,7 @@ Public Class MenuFormadores
         '-------------------------------------------------
         Dim EntidadeOper As RGPD_LOG_Entidade = New RGPD_LOG_Entidade(
                     UserSession.GetFromSession.NomeUtilizador, "", "", "", "", "", 10,
-                    user.UserName, "", 10)
+                    If(user IsNot Nothing, user.UserName, ""), "", 10)
 
         Dim ListaEnt As List(Of RGPD_LOG_Entidade) = New List(Of RGPD_LOG_Entidade)
         ' There is one log entry per trainer from GetInfoParaLogRGPD, holding name, NIF, identity
