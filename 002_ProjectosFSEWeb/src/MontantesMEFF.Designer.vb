@@ -54,7 +54,7 @@ Partial Class MontantesMEFF
         'Label5
         '
         Me.Label5.BorderColor = New Gizmox.WebGUI.Forms.BorderColor(System.Drawing.Color.Gray)
-        Me.Label5.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
+        Me.Label5.Dock = Gizmox.WebGUI.Forms.DockStyle.Top
         Me.Label5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(58, Byte), Integer), CType(CType(44, Byte), Integer), CType(CType(77, Byte), Integer))
         Me.Label5.Location = New System.Drawing.Point(0, 0)
@@ -208,7 +208,7 @@ Partial Class MontantesMEFF
         '
         Me.Panel1.Controls.Add(Me.txttotal)
         Me.Panel1.Controls.Add(Me.lblPercent)
-        Me.Panel1.Dock = Gizmox.WebGUI.Forms.DockStyle.Right
+        Me.Panel1.Dock = Gizmox.WebGUI.Forms.DockStyle.Bottom
         Me.Panel1.Location = New System.Drawing.Point(0, 329)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(183, 28)
