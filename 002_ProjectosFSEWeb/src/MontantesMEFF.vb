@@ -31,6 +31,8 @@ Public Class MontantesMEFF
             CmdRemoverRegisto.Enabled = False
             Exit Sub
         Else
+            CmdAdicionarRegisto.Enabled = True
+            CmdRemoverRegisto.Enabled = True
             lblPercent.Text = CStr(SessionData.ProjectoActivo.PercentagemFSE) & "%"
             FillDGMontantesRecebidos()
         End If
