@@ -35,6 +35,9 @@ Public Class MontantesRecebidos
         End If
 
 
+        CmdAdicionarRegisto.Enabled = True
+        CmdRemoverRegisto.Enabled = True
+
         FillDGMontantesRecebidos()
 
     End Sub
