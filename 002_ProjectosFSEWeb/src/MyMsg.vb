@@ -93,47 +93,22 @@ Public Class MyMsg
         msgBox.ShowDialog()
     End Sub
 
-    ''' <summary>
-    ''' These shared fields keep only the most recent call's actions and parameters. The Invoke
-    ''' methods read them when an option is clicked, not when the handler is registered.
-    ''' </summary>
-    Private Shared _opOne As Action(Of Object)
-    Private Shared _opTwo As Action(Of Object)
-    Private Shared _opTres As Action(Of Object)
-    Private Shared _opOne_param As Object
-    Private Shared _opTwo_param As Object
-    Private Shared _opTres_param As Object
-
     Public Shared Sub Op(ByVal body As String, ByVal opOne As String, ByVal opTwo As String, ByVal one As Action(Of Object), ByVal one_param As Object, ByVal two As Action(Of Object), ByVal two_param As Object)
         Op(body, "AVISO", opOne, opTwo, one, one_param, two, two_param)
     End Sub
 
 
     Public Shared Sub Op(ByVal body As String, ByVal subject As String, ByVal opOne As String, ByVal opTwo As String, ByVal one As Action(Of Object), ByVal one_param As Object, ByVal two As Action(Of Object), ByVal two_param As Object)
-        _opOne = one
-        _opTwo = two
-
-        _opOne_param = one_param
-        _opTwo_param = two_param
-
         Dim msgBox As New JEscolheUmaDeDuasOpcoesExtended
 
-        ' A handler is added only for an action that is not Nothing, so InvokeOpOneMethod never
-        ' invokes a Nothing _opOne stored by this call.
-        If (one IsNot Nothing) Then AddHandler msgBox.OpcaoUm, AddressOf InvokeOpOneMethod
-        If (two IsNot Nothing) Then AddHandler msgBox.OpcaoDois, AddressOf InvokeOpTwoMethod
+        ' A handler is added only for an action that is not Nothing, so the handler never
+        ' invokes a Nothing action passed to this call.
+        If (one IsNot Nothing) Then AddHandler msgBox.OpcaoUm, Sub() one.Invoke(one_param)
+        If (two IsNot Nothing) Then AddHandler msgBox.OpcaoDois, Sub() two.Invoke(two_param)
 
         msgBox.PopulateForm(subject, body, opOne, opTwo)
 
         msgBox.ShowDialog()
-    End Sub
-
-    Private Shared Sub InvokeOpOneMethod()
-        _opOne.Invoke(_opOne_param)
-    End Sub
-
-    Private Shared Sub InvokeOpTwoMethod()
-        _opTwo.Invoke(_opTwo_param)
     End Sub
 
 #End Region
@@ -209,15 +184,6 @@ Public Class MyMsg
         msgBox.ShowDialog()
     End Sub
 
-    ''' <summary>
-    ''' Like the Op fields, these hold the latest call's values and are read when the button is
-    ''' clicked.
-    ''' </summary>
-    Private Shared _yes As Action(Of Object)
-    Private Shared _no As Action(Of Object)
-    Private Shared _yes_param As Object
-    Private Shared _no_param As Object
-
     Friend Shared Sub YN(ByVal body As String, ByVal yes As Action(Of Object), ByVal yes_param As Object, ByVal no As Action(Of Object), ByVal no_param As Object)
         YN(body, "AVISO", yes, yes_param, no, no_param)
     End Sub
@@ -231,30 +197,16 @@ Public Class MyMsg
     End Sub
 
     Friend Shared Sub YN(ByVal body As String, ByVal subject As String, ByVal yes As Action(Of Object), ByVal yes_param As Object, ByVal no As Action(Of Object), ByVal no_param As Object)
-        _yes = yes
-        _no = no
-
-        _yes_param = yes_param
-        _no_param = no_param
-
         Dim msgBox As New MyYesOrNoMessageBox
         ' register callbacks
         msgBox._ConteudoMensagem = body
         msgBox._TituloMensagem = subject
-        ' A handler is registered only for a non-Nothing action, which keeps InvokeYesMethod and
-        ' InvokeNoMethod from invoking Nothing set by this call.
-        If (yes IsNot Nothing) Then AddHandler msgBox.BotaoSimClicked, AddressOf InvokeYesMethod
-        If (no IsNot Nothing) Then AddHandler msgBox.BotaoNaoClicked, AddressOf InvokeNoMethod
+        ' A handler is registered only for a non-Nothing action, which keeps the handlers
+        ' from invoking Nothing passed to this call.
+        If (yes IsNot Nothing) Then AddHandler msgBox.BotaoSimClicked, Sub() yes.Invoke(yes_param)
+        If (no IsNot Nothing) Then AddHandler msgBox.BotaoNaoClicked, Sub() no.Invoke(no_param)
         ' show dialog
         msgBox.ShowDialog()
-    End Sub
-
-    Private Shared Sub InvokeYesMethod()
-        _yes.Invoke(_yes_param)
-    End Sub
-
-    Private Shared Sub InvokeNoMethod()
-        _no.Invoke(_no_param)
     End Sub
 
 #End Region
