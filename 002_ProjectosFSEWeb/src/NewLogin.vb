@@ -68,12 +68,12 @@ Public Class NewLogin
                 Dim userRolesForLoginNaEscola = System.Web.Security.Roles.GetRolesForUser(userName)
 
                 Vars.Variaveis.PreencheDadosUtilizador(userRolesForLoginNaEscola, userName, False)
-            End If
 
-            Dim us = UserSession.GetFromSession()
-            Dim idAcesso = New GestaoAcessosFSE().GravaRegistoEntradaUtilizador(us.IDUtilizadorPrograma, us.TipoTipoUtilizadorPrograma, General.GetCallerIP(Me))
-            us.IDControloDeAcesso = idAcesso
-            us.SetToSession()
+                Dim us = UserSession.GetFromSession()
+                Dim idAcesso = New GestaoAcessosFSE().GravaRegistoEntradaUtilizador(us.IDUtilizadorPrograma, us.TipoTipoUtilizadorPrograma, General.GetCallerIP(Me))
+                us.IDControloDeAcesso = idAcesso
+                us.SetToSession()
+            End If
         Else
             Dim status = InovarLoginManager.Validate(
                 user,
