@@ -101,7 +101,7 @@ Partial Class PesquisaAluno
         Me.DGAlunos.RowsDefaultCellStyle = DataGridViewCellStyle4
         Me.DGAlunos.RowTemplate.DefaultCellStyle.FormatProvider = New System.Globalization.CultureInfo("pt-PT")
         Me.DGAlunos.ScrollBars = Gizmox.WebGUI.Forms.ScrollBars.Vertical
-        Me.DGAlunos.SelectionMode = Gizmox.WebGUI.Forms.DataGridViewSelectionMode.FullColumnSelect
+        Me.DGAlunos.SelectionMode = Gizmox.WebGUI.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGAlunos.Size = New System.Drawing.Size(371, 289)
         Me.DGAlunos.TabIndex = 5
         '
