@@ -52,8 +52,8 @@ Partial Public Class TabCaracterizacao3Anos
                         })
         addedHeaders.Add(New DataGridViewExtenderizer.Header With {
                          .Title = "Aprovado",
-                         .ColSpan = 3,
-                         .StartIndex = col2.Index
+                         .ColSpan = 2,
+                         .StartIndex = col3.Index
                         })
         addedHeaders.Add(New DataGridViewExtenderizer.Header With {
                          .Title = inserido,
@@ -274,7 +274,7 @@ Partial Public Class TabCaracterizacao3Anos
 
     Private Sub dgaccao_celldoubleclick(sender As Object, e As DataGridViewCellEventArgs) Handles DGAccao.CellDoubleClick
         If DGAccao.CurrentRow Is Nothing Then Exit Sub
-        Dim currentColumnName As String = DGAccao.Columns(e.ColumnIndex).Name
+        Dim currentColumnName As String = If(e.ColumnIndex >= 0, DGAccao.Columns(e.ColumnIndex).Name, "")
         ' This relies on the Tag set during the fill, so the clicked row must come from
         ' PreencheDGAccao.
         Dim dadoAccao As DAL.DisciplinaDaAccao = DGAccao.CurrentRow.Tag
@@ -305,6 +305,7 @@ Partial Public Class TabCaracterizacao3Anos
         srv.DeleteDisciplina(itm.Pk_DisciplinaDaAccao)
         DGAccao.Rows.Remove(gr)
         DGAccao.Update()
+        PreencheDGAccao()
     End Sub
 
     Private Sub TabCaracterizacao3Anos_Resize(sender As Object, e As EventArgs) Handles Me.Resize
