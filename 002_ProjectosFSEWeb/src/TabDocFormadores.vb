@@ -188,8 +188,19 @@ Partial Public Class TabDocFormadores
         Dim f As New JDocFormador()
         f.PopulateForm(Nothing)
 
-        AddHandler f.PassaDocumento, AddressOf RecebeDocumento
+        AddHandler f.PassaDocumento, AddressOf RecebeNovoDocumento
         f.ShowDialog()
+    End Sub
+    Private Sub RecebeNovoDocumento(doc As Dto.DTODocumentosFormador)
+        sDocFormadores.RecebeDocumento(doc)
+        DGListaImputacoes.Rows.Add(doc.NomeFormador,
+                                   doc.Vencimento, doc.TaxaCGASSADSE, doc.ValorCGASSADSE,
+                                   doc.ValorDiaSubRefeicao, doc.NumeroDiasRefeicao, doc.TotalRefeicao,
+                                   doc.HorasSemanais, doc.CustoHoraPOPH,
+                                   doc.HorasLectivas, doc.HorasNaoLectivas, doc.TotalHoras, doc.TotalImputado, doc.Tipo
+                                   )
+        DGListaImputacoes.LastRow.Tag = doc
+        MyMsg.W("Documento guardado!")
     End Sub
     Private Sub RecebeDocumento(doc As Dto.DTODocumentosFormador)
 
