@@ -58,12 +58,12 @@ Public Class TabFormadores
         ' in ActualizaGrid would not exist.
         If DGListaFormadores.Columns.Count = 0 Then Exit Sub
 
-        Dim totalSalaAno1 As Integer = 0
-        Dim totalFctAno1 As Integer = 0
-        Dim totalSalaAno2 As Integer = 0
-        Dim totalFctAno2 As Integer = 0
-        Dim totalSala As Integer = 0
-        Dim totalFct As Integer = 0
+        Dim totalSalaAno1 As Double = 0
+        Dim totalFctAno1 As Double = 0
+        Dim totalSalaAno2 As Double = 0
+        Dim totalFctAno2 As Double = 0
+        Dim totalSala As Double = 0
+        Dim totalFct As Double = 0
 
         AddExtendedHeaders()
 
@@ -99,8 +99,8 @@ Public Class TabFormadores
         Next
         DGListaFormadores.Sort(dgtFormador, ListSortDirection.Ascending)
 
-        Dim totalFctAnosIaF As Integer = totalFctAno1 + totalFctAno2
-        Dim totalSalaAnosIaF As Integer = totalSalaAno1 + totalSalaAno2
+        Dim totalFctAnosIaF As Double = totalFctAno1 + totalFctAno2
+        Dim totalSalaAnosIaF As Double = totalSalaAno1 + totalSalaAno2
         txtTotalSalaAno1.Text = totalSalaAno1.ToString("N02")
         txtTotalFctAno1.Text = totalFctAno1.ToString("N02")
         txtTotalSalaAno2.Text = totalSalaAno2.ToString("N02")
@@ -151,6 +151,24 @@ Public Class TabFormadores
                 row.Cells.Item(6).Value = horasFCTTotal
             End If
         Next
+
+        Dim totalSalaAno1 As Double = 0
+        Dim totalFctAno1 As Double = 0
+        Dim totalSalaAno2 As Double = 0
+        Dim totalFctAno2 As Double = 0
+        For Each r As DataGridViewRow In DGListaFormadores.Rows
+            Dim d As DadosFormadorAccao = r.Tag
+            totalSalaAno1 += d.horasSalaAno1
+            totalFctAno1 += d.horasFctAno1
+            totalSalaAno2 += d.horasSalaAno2
+            totalFctAno2 += d.horasFctAno2
+        Next
+        txtTotalSalaAno1.Text = totalSalaAno1.ToString("N02")
+        txtTotalFctAno1.Text = totalFctAno1.ToString("N02")
+        txtTotalSalaAno2.Text = totalSalaAno2.ToString("N02")
+        txtTotalFctAno2.Text = totalFctAno2.ToString("N02")
+        txtTotalFct.Text = (totalFctAno1 + totalFctAno2).ToString("N02")
+        txtTotalSala.Text = (totalSalaAno1 + totalSalaAno2).ToString("N02")
         DGListaFormadores.Update()
     End Sub
 End Class
