@@ -191,6 +191,30 @@ Public Class TabFormadores3Anos
 
             End If
         Next
+        Dim totalSalaAno1 As Double = 0
+        Dim totalFctAno1 As Double = 0
+        Dim totalSalaAno2 As Double = 0
+        Dim totalFctAno2 As Double = 0
+        Dim totalSalaAno3 As Double = 0
+        Dim totalFctAno3 As Double = 0
+        For Each row As DataGridViewRow In DGListaFormadores.Rows
+            Dim dados As DadosFormadorAccao = CType(row.Tag, DadosFormadorAccao)
+            If dados Is Nothing Then Continue For
+            totalSalaAno1 += dados.horasSalaAno1
+            totalFctAno1 += dados.horasFctAno1
+            totalSalaAno2 += dados.horasSalaAno2
+            totalFctAno2 += dados.horasFctAno2
+            totalSalaAno3 += dados.horasSalaAno3
+            totalFctAno3 += dados.horasFctAno3
+        Next
+        txtTotalSalaAno1.Text = totalSalaAno1.ToString("N02")
+        txtTotalFctAno1.Text = totalFctAno1.ToString("N02")
+        txtTotalSalaAno2.Text = totalSalaAno2.ToString("N02")
+        txtTotalFctAno2.Text = totalFctAno2.ToString("N02")
+        lblTotalSalaAno3.Text = totalSalaAno3.ToString("N02")
+        lblHorasFCTAno3.Text = totalFctAno3.ToString("N02")
+        txtTotalFct.Text = (totalFctAno1 + totalFctAno2 + totalFctAno3).ToString("N02")
+        txtTotalSala.Text = (totalSalaAno1 + totalSalaAno2 + totalSalaAno3).ToString("N02")
         DGListaFormadores.Update()
     End Sub
 
