@@ -436,7 +436,7 @@ Partial Class TabFormadores4Anos
         Me.txtTotalSalaAno1.Cursor = Gizmox.WebGUI.Forms.Cursors.Arrow
         Me.txtTotalSalaAno1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtTotalSalaAno1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(58, Byte), Integer), CType(CType(44, Byte), Integer), CType(CType(77, Byte), Integer))
-        Me.txtTotalSalaAno1.Location = New System.Drawing.Point(328, 6)
+        Me.txtTotalSalaAno1.Location = New System.Drawing.Point(215, 6)
         Me.txtTotalSalaAno1.Name = "txtTotalSalaAno1"
         Me.txtTotalSalaAno1.Padding = New Gizmox.WebGUI.Forms.Padding(0, 0, 3, 0)
         Me.txtTotalSalaAno1.Size = New System.Drawing.Size(65, 23)
