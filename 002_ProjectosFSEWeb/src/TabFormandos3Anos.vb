@@ -111,23 +111,23 @@ Public Class TabFormandos3Anos
             ' above.
             If CType(row.Tag, DTO.DadosFormandoAccao).idFormando = reg.idFormando Then
                 row.Tag = reg
-                row.Cells(2).Value = reg.HorasSalaAno1
-                row.Cells(3).Value = reg.HorasFctAno1
-                row.Cells(4).Value = reg.DiasSalaAno1
-                row.Cells(5).Value = reg.DiasFctAno1
+                row.Cells(2).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasSalaAno1)
+                row.Cells(3).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasFctAno1)
+                row.Cells(4).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasSalaAno1)
+                row.Cells(5).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasFctAno1)
 
-                row.Cells(6).Value = reg.HorasSalaAno2
-                row.Cells(7).Value = reg.HorasFctAno2
-                row.Cells(8).Value = reg.DiasSalaAno2
-                row.Cells(9).Value = reg.DiasFctAno2
+                row.Cells(6).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasSalaAno2)
+                row.Cells(7).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasFctAno2)
+                row.Cells(8).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasSalaAno2)
+                row.Cells(9).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasFctAno2)
 
-                row.Cells(10).Value = reg.HorasSalaAno3
-                row.Cells(11).Value = reg.HorasFctAno3
-                row.Cells(12).Value = reg.DiasSalaAno3
-                row.Cells(13).Value = reg.DiasFctAno3
+                row.Cells(10).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasSalaAno3)
+                row.Cells(11).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasFctAno3)
+                row.Cells(12).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasSalaAno3)
+                row.Cells(13).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasFctAno3)
 
-                row.Cells(14).Value = reg.HorasTotal
-                row.Cells(15).Value = reg.DiasTotal
+                row.Cells(14).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasTotal)
+                row.Cells(15).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasTotal)
 
 
             End If
