@@ -123,24 +123,24 @@ Public Class TabFormandos4Anos
                 row.Tag = reg
                 ' These indices follow the value order passed to Rows.Add in filldglistaformandos.
                 ' Both must change together.
-                row.Cells(2).Value = reg.HorasSalaAno1
-                row.Cells(3).Value = reg.HorasFctAno1
-                row.Cells(4).Value = reg.DiasSalaAno1
-                row.Cells(5).Value = reg.DiasFctAno1
-                row.Cells(6).Value = reg.HorasSalaAno2
-                row.Cells(7).Value = reg.HorasFctAno2
-                row.Cells(8).Value = reg.DiasSalaAno2
-                row.Cells(9).Value = reg.DiasFctAno2
-                row.Cells(10).Value = reg.HorasSalaAno3
-                row.Cells(11).Value = reg.HorasFctAno3
-                row.Cells(12).Value = reg.DiasSalaAno3
-                row.Cells(13).Value = reg.DiasFctAno3
-                row.Cells(14).Value = reg.HorasSalaAno4
-                row.Cells(15).Value = reg.HorasFctAno4
-                row.Cells(16).Value = reg.DiasSalaAno4
-                row.Cells(17).Value = reg.DiasFctAno4
-                row.Cells(18).Value = reg.HorasTotal
-                row.Cells(19).Value = reg.DiasTotal
+                row.Cells(2).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.HorasSalaAno1)
+                row.Cells(3).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.HorasFctAno1)
+                row.Cells(4).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.DiasSalaAno1)
+                row.Cells(5).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.DiasFctAno1)
+                row.Cells(6).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.HorasSalaAno2)
+                row.Cells(7).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.HorasFctAno2)
+                row.Cells(8).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.DiasSalaAno2)
+                row.Cells(9).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.DiasFctAno2)
+                row.Cells(10).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.HorasSalaAno3)
+                row.Cells(11).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.HorasFctAno3)
+                row.Cells(12).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.DiasSalaAno3)
+                row.Cells(13).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.DiasFctAno3)
+                row.Cells(14).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.HorasSalaAno4)
+                row.Cells(15).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.HorasFctAno4)
+                row.Cells(16).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.DiasSalaAno4)
+                row.Cells(17).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.DiasFctAno4)
+                row.Cells(18).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.HorasTotal)
+                row.Cells(19).Value = ProjectosFSE.DAL.UtilService.ArredondaParaExcelPOPH(reg.DiasTotal)
             End If
         Next
         DGListaFormandos.Update()
