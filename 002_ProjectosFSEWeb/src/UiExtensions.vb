@@ -175,7 +175,7 @@ Public Module UiExtensions
     <Extension()>
     Public Sub MoveItemAndSelect(LV As ListView, Origem As Integer, Destino As Integer)
         MoveItem(LV, Origem, Destino)
-        LV.SelectedItem.Selected = True
+        LV.Items(Destino).Selected = True
     End Sub
 
     <Extension()>
@@ -454,10 +454,10 @@ Public Module UiExtensions
     <Extension()>
     Public Sub TrySetAutoDropDownWidthAccurate(Of T)(cmb As ComboBox, Optional extraWidth As Integer = 0)
         ' A source that is not an IEnumerable(Of T) falls back to the DataTable/DataView overload,
-        ' and extraWidth is dropped.
+        ' with the same extraWidth.
         Dim items As IEnumerable(Of T) = TryCast(cmb.DataSource, IEnumerable(Of T))
         If items Is Nothing Then
-            TrySetAutoDropDownWidthAccurate(cmb)
+            TrySetAutoDropDownWidthAccurate(cmb, extraWidth)
             Exit Sub
         End If
         'Check for an IEnumerable<T> to apply formatting
