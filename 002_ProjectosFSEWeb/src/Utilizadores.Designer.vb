@@ -121,7 +121,7 @@ Partial Class Utilizadores
         Me.DGUtilizadores.RowsDefaultCellStyle = DataGridViewCellStyle4
         Me.DGUtilizadores.RowTemplate.DefaultCellStyle.FormatProvider = New System.Globalization.CultureInfo("pt-PT")
         Me.DGUtilizadores.ScrollBars = Gizmox.WebGUI.Forms.ScrollBars.Vertical
-        Me.DGUtilizadores.SelectionMode = Gizmox.WebGUI.Forms.DataGridViewSelectionMode.FullColumnSelect
+        Me.DGUtilizadores.SelectionMode = Gizmox.WebGUI.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGUtilizadores.Size = New System.Drawing.Size(488, 152)
         Me.DGUtilizadores.TabIndex = 0
         '
