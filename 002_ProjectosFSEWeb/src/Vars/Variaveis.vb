@@ -17,6 +17,7 @@ Namespace Vars
             ' Both flags are reset before the loop so a role absent from this list does not stay
             ' set.
             UserSession.TipoUtilizadorProgramaPessoalAdministrativo = False
+            UserSession.TipoTipoUtilizadorPrograma = ""
 
             For Each NomeTipoUtilizador In ListaTipoUtilizador
                 ' Role names match regardless of case; unknown names are ignored.
