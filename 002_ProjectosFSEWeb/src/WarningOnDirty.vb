@@ -109,10 +109,13 @@ Public Class WarningOnDirty
         _IsInEditMode = True
         If Not gCtrl Is Nothing Then
             If gEnabled Then
-                ' Appends to the current template: with "Btn" and the default style it becomes
+                ' Appends to the original template: with "Btn" and the default style it becomes
                 ' "Btn AlertGravar".
-                gCtrl.CustomTemplate = String.Join(" ", gCtrl.CustomTemplate, gWStyle)
-                Styler.ForceApply(gCtrl)
+                Dim dirtyTemplate As String = String.Join(" ", gWOriginalStyle, gWStyle)
+                If gCtrl.CustomTemplate <> dirtyTemplate Then
+                    gCtrl.CustomTemplate = dirtyTemplate
+                    Styler.ForceApply(gCtrl)
+                End If
 
                 ' On the dirty side the action runs only when warnings are enabled; on restore
                 ' it runs whenever a warning control is set.
@@ -149,43 +152,52 @@ Public Class WarningOnDirty
     Private Sub SearchHandlersToSetIfDirty(ByVal ct As Control)
 
         If TypeOf ct Is TextBox Then
+            RemoveHandler DirectCast(ct, TextBox).KeyPress, AddressOf PaintWarningControl
             AddHandler DirectCast(ct, TextBox).KeyPress, AddressOf PaintWarningControl
-            ' This check only keeps the list free of duplicates; AddHandler runs again on
-            ' every walk.
+            ' This check only keeps the list free of duplicates; each handler is detached
+            ' before it is attached, so it is never attached twice.
             If Not gWatchedCtrls.Contains(ct) Then gWatchedCtrls.Add(ct)
         End If
         If TypeOf ct Is MaskedTextBox Then
+            RemoveHandler DirectCast(ct, MaskedTextBox).KeyPress, AddressOf PaintWarningControl
             AddHandler DirectCast(ct, MaskedTextBox).KeyPress, AddressOf PaintWarningControl
             If Not gWatchedCtrls.Contains(ct) Then gWatchedCtrls.Add(ct)
         End If
         If TypeOf ct Is ComboBox Then
             ' Hooked through the ListControl base type, which carries SelectedValueChanged.
+            RemoveHandler DirectCast(ct, ListControl).SelectedValueChanged, AddressOf PaintWarningControl
             AddHandler DirectCast(ct, ListControl).SelectedValueChanged, AddressOf PaintWarningControl
             If Not gWatchedCtrls.Contains(ct) Then gWatchedCtrls.Add(ct)
         End If
         If TypeOf ct Is DateTimePicker Then
+            RemoveHandler DirectCast(ct, DateTimePicker).ValueChanged, AddressOf PaintWarningControl
             AddHandler DirectCast(ct, DateTimePicker).ValueChanged, AddressOf PaintWarningControl
             If Not gWatchedCtrls.Contains(ct) Then gWatchedCtrls.Add(ct)
         End If
         If TypeOf ct Is CheckBox Then
+            RemoveHandler DirectCast(ct, CheckBox).CheckedChanged, AddressOf PaintWarningControl
             AddHandler DirectCast(ct, CheckBox).CheckedChanged, AddressOf PaintWarningControl
             If Not gWatchedCtrls.Contains(ct) Then gWatchedCtrls.Add(ct)
         End If
         If TypeOf ct Is RadioButton Then
+            RemoveHandler DirectCast(ct, RadioButton).CheckedChanged, AddressOf PaintWarningControl
             AddHandler DirectCast(ct, RadioButton).CheckedChanged, AddressOf PaintWarningControl
             If Not gWatchedCtrls.Contains(ct) Then gWatchedCtrls.Add(ct)
         End If
         If TypeOf ct Is DataGridView Then
             ' A grid becomes dirty only when a cell edit ends, not on each keystroke.
+            RemoveHandler DirectCast(ct, DataGridView).CellEndEdit, AddressOf PaintWarningControl
             AddHandler DirectCast(ct, DataGridView).CellEndEdit, AddressOf PaintWarningControl
             If Not gWatchedCtrls.Contains(ct) Then gWatchedCtrls.Add(ct)
         End If
         If TypeOf ct Is CheckedListBox Then
+            RemoveHandler DirectCast(ct, CheckedListBox).ItemCheck, AddressOf PaintWarningControl
             AddHandler DirectCast(ct, CheckedListBox).ItemCheck, AddressOf PaintWarningControl
             If Not gWatchedCtrls.Contains(ct) Then gWatchedCtrls.Add(ct)
         End If
         If TypeOf ct Is ListBox Then
             ' A list box becomes dirty on click rather than on selection change.
+            RemoveHandler DirectCast(ct, ListBox).Click, AddressOf PaintWarningControl
             AddHandler DirectCast(ct, ListBox).Click, AddressOf PaintWarningControl
             If Not gWatchedCtrls.Contains(ct) Then gWatchedCtrls.Add(ct)
         End If
