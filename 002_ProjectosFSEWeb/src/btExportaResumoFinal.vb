@@ -155,7 +155,7 @@ Public Class btExportaResumoFinal
 
         Dim ficheiro As String = (Utils.GetPhysicalWebPathPastaTemporaria(Me, UserSession.GetFromSession.IDUtilizadorPrograma) & NomeFicheiro)
 
-        Dim filenam As New System.IO.FileStream(ficheiro, IO.FileMode.OpenOrCreate)
+        Dim filenam As New System.IO.FileStream(ficheiro, IO.FileMode.Create)
 
         Dim excel = New ExcelWriter(filenam)
 
