@@ -260,7 +260,7 @@ Namespace DAL
             Dim bytFSE As Byte() = CarregaImagemPeloPath(pathFSE)
 
 
-            Dim connection As New SqlConnection(SubSonic.DataService.GetInstance("SubSonicProviderImagens").DefaultConnectionString)
+            Using connection As New SqlConnection(SubSonic.DataService.GetInstance("SubSonicProviderImagens").DefaultConnectionString)
             connection.Open()
             Dim command As New SqlCommand("INSERT INTO LogotiposRelatoriosProfissional " & _
                                           "(Fk_Escola, " & _
@@ -273,16 +273,19 @@ Namespace DAL
                                           "@ministerio, " & _
                                           "@ministeriotrabalho, " & _
                                           "@fse, " & _
-                                          "CONVERT(DATETIME,'" & Date.Now & "',105), " & _
+                                          "@createdon, " & _
                                           "'Inovar+AZ')", _
                                           connection)
 
             command.Parameters.AddWithValue("@ministerio", bytMinisEducacao)
             command.Parameters.AddWithValue("@ministeriotrabalho", bytMinisTrabalho)
             command.Parameters.AddWithValue("@fse", bytFSE)
+            command.Parameters.AddWithValue("@createdon", Date.Now)
             command.ExecuteNonQuery()
+            End Using
 
-          Catch
+          Catch exLogo As Exception
+            EscreveLogErro("Actualização 2010_06 - Insere logotipos para os reports", exLogo.Message)
             Exit Sub
           End Try
 
@@ -424,7 +427,7 @@ Namespace DAL
         Dim bytFSE As Byte() = CarregaImagemPeloCaminho(pathFSE)
 
         Dim comm As SqlCommand
-        Dim conn As New SqlConnection(SubsonicHelper.ConnStrings.SubsonicHelper.ProjectosFSE)
+        Using conn As New SqlConnection(SubsonicHelper.ConnStrings.SubsonicHelper.ProjectosFSE)
         conn.Open()
 
         comm = New SqlCommand("INSERT INTO LogotipoRelatorioFSE " & _
@@ -450,6 +453,7 @@ Namespace DAL
         comm.ExecuteNonQuery()
         comm.Connection = Nothing
         conn.Close()
+        End Using
 
       Catch ex As Exception
         EscreveLogErro("Cria tabela imagens FSE", ex.Message)
@@ -480,10 +484,9 @@ Namespace DAL
     Private Sub Actualizacao_2010_012()
       ' adicionamos novas colunas para suportar novos projectos com 3 semestre
       Try
-        ' Exit Sub here leaves the whole method, not just this Try block. If FormandoEmAccao
-        ' already has the column, the FormadorEmAccao and DisciplinaDaAccao blocks below are
-        ' skipped as well.
-        If VerificaExisteCampoTabela("FormandoEmAccao", "HorasFCT3Semestre") Then Exit Sub
+        ' Exit Try here leaves only this Try block. If FormandoEmAccao already has the column,
+        ' the FormadorEmAccao and DisciplinaDaAccao blocks below still run their own checks.
+        If VerificaExisteCampoTabela("FormandoEmAccao", "HorasFCT3Semestre") Then Exit Try
         ' The statements are separated only by spaces. SQL Server runs them as one batch, so all
         ' four columns are added in one call.
         Dim stSql As String = "ALTER TABLE FormandoEmAccao ADD HorasSala3Semestre Float NULL "
@@ -499,9 +502,8 @@ Namespace DAL
       End Try
 
       Try
-        ' This Exit Sub also skips the DisciplinaDaAccao block, so that block runs only when both
-        ' earlier columns were missing.
-        If VerificaExisteCampoTabela("FormadorEmAccao", "HorasSala3Semestre") Then Exit Sub
+        ' This Exit Try leaves only this block, so the DisciplinaDaAccao block runs its own check.
+        If VerificaExisteCampoTabela("FormadorEmAccao", "HorasSala3Semestre") Then Exit Try
         Dim stSql As String = "ALTER TABLE FormadorEmAccao ADD HorasSala3Semestre Float NULL "
         stSql &= "ALTER TABLE FormadorEmAccao ADD HorasFCT3Semestre Float NULL "
 
