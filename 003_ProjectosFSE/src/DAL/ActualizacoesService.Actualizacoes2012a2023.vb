@@ -129,8 +129,8 @@ Namespace DAL
         ''' left untouched.
         ''' </summary>
         Private Sub Actualiza_2014_09_23()
-            ' Any exception from the lookup or the update batch is discarded, so a failure ends
-            ' this step without an error reaching the caller.
+            ' Any exception from the lookup or the update batch is rethrown, so a failure ends
+            ' this step with the error reaching the caller.
             Try
                 ' The teacher tables are read through the SubSonicProvider default connection, not
                 ' ProjectosFSE. Only replaced teachers (FK_Professor_Deleted not null) are loaded,
@@ -158,6 +158,7 @@ Namespace DAL
                 Dim cs = String.Join(";", commands)
                 SQL.X(ConnStrings.ProjectosFSE, cs, SQL.EmptyParam)
             Catch ex As Exception
+                Throw
 
             End Try
         End Sub
