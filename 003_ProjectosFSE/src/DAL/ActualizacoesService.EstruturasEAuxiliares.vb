@@ -217,7 +217,7 @@ Partial Public Class ActualizacoesService
 
         If dt.Tables(0).Rows.Count = 0 Then
             'Cria Utilizador Admin
-            sql = "INSERT INTO Utilizador (Login, SaltedHash, Email, EscolaSede, PodeApagar) VALUES ('admin', '1', 'sha1:64000:18:/imdcxUzOPxxr4L5zuu2w+5vXSzLNxUb:XdTqPEPbkQRG6mmxOBKZjOZk', 1, 0) "
+            sql = "INSERT INTO Utilizador (Login, Email, SaltedHash, EscolaSede, PodeApagar) VALUES ('admin', '1', 'sha1:64000:18:/imdcxUzOPxxr4L5zuu2w+5vXSzLNxUb:XdTqPEPbkQRG6mmxOBKZjOZk', 1, 0) "
             ' As in CriaPerfilNaAplicacao, the appended SELECT makes the new row the first result
             ' table, and column 0 is taken as its key.
             sql &= str
@@ -440,13 +440,15 @@ Partial Public Class ActualizacoesService
 
 
     Public Sub ExecuteSQL(connectionString As String, query As String)
-        Dim SQLconnection As New SqlConnection(connectionString)
+        Using SQLconnection As New SqlConnection(connectionString)
         ' The query may hold several statements separated by spaces, and they run as one batch.
-        Dim command As New SqlCommand(query, SQLconnection)
+        Using command As New SqlCommand(query, SQLconnection)
 
         SQLconnection.Open()
         command.ExecuteNonQuery()
         SQLconnection.Close()
+        End Using
+        End Using
     End Sub
 
 End Class
