@@ -132,9 +132,9 @@ Public Class BDConnFunctionsDocFormador
                     ImputaFomadorNaoInterno.Save()
                 Else
                     ' An existing hour-bank entry has its hours replaced, not added to, and is
-                    ' marked processed. A new entry starts unprocessed.
+                    ' left unprocessed, like a new entry.
                     ImputaFomadorNaoInterno.NumHoras = Doc.TotalHoras
-                    ImputaFomadorNaoInterno.Processado = True
+                    ImputaFomadorNaoInterno.Processado = False
                     ImputaFomadorNaoInterno.Save()
                 End If
             ElseIf Doc.TotalImputado = Nothing Then
@@ -743,7 +743,7 @@ Public Class BDConnFunctionsDocFormador
                 Dim lProf As List(Of InovarServices.EnsinoBasico.ProfessorService.ContagemSumariosNaoLectivos) = svc.DaContagemSumariosNaoLectivosDoCEFDoDocente(nifs, inicio, fim)
                 For Each i In lProf
                     Dim tempos As Double = Math.Round(i.Quantidade * dur / 60, 2)
-                    d(CStr(i.NIF)) = i.Quantidade
+                    d(CStr(i.NIF)) = tempos
                 Next
             Case 4, 9
                 d = DaCargasHorariasEFACargos(nifs.ToList, inicio.Year, inicio.Month, lIdTurmas)
@@ -1027,9 +1027,9 @@ Public Class BDConnFunctionsDocFormador
                                                                 InnerJoin(Accao.Pk_AccaoColumn,
                            FormadorEmAccao.Fk_AccaoColumn).Where(Accao.Columns.Fk_Projecto).IsEqualTo(idProjeto).And(Formador.Columns.Pk_Formador).In(lIdFormadores).ExecuteAsCollection(Of FormadorCollection)
 
-        Dim consulta = DB.Select.From(Tables.BancoDeHoras).Where(BancoDeHoras.Columns.Fk_Projecto).IsEqualTo(idProjeto).And(BancoDeHoras.Columns.Meses).IsLessThan(mes).And(BancoDeHoras.Columns.Ano).IsLessThanOrEqualTo(ano).And(BancoDeHoras.Columns.NIF)
+        Dim consulta = DB.Select.From(Tables.BancoDeHoras).Where(BancoDeHoras.Columns.Fk_Projecto).IsEqualTo(idProjeto).And(BancoDeHoras.Columns.Ano).IsLessThanOrEqualTo(ano).And(BancoDeHoras.Columns.NIF)
         ' Only entries still unprocessed (Processado = 0) for trainers of the project are taken.
-        Dim lBHAnteriores = consulta.In(lFormadoresProjeto.Select(Function(x) x.NIF).Distinct).And(BancoDeHoras.Columns.Processado).IsEqualTo(0).ExecuteAsCollection(Of BancoDeHorasCollection).ToList
+        Dim lBHAnteriores = consulta.In(lFormadoresProjeto.Select(Function(x) x.NIF).Distinct).And(BancoDeHoras.Columns.Processado).IsEqualTo(0).ExecuteAsCollection(Of BancoDeHorasCollection).Where(Function(x) x.Ano < ano OrElse x.Meses < mes).ToList
 
         Dim dRetorno As New Dictionary(Of String, List(Of BancoDeHoras))
         ' Keys are trainer names. The join can return a trainer once per action, and a later
