@@ -33,6 +33,7 @@ Public Class DetetarDiferencaEntreDocumentos
         ' Merged so the NIF lookup below searches rows from both headings.
         naoLectivas.Merge(outras)
         Dim fMesAno = DB.Select.From(MesesImputacao.Schema).Where(MesesImputacao.Columns.NumeracaoMes).IsEqualTo(mes).And(MesesImputacao.Columns.Fk_Projecto).IsEqualTo(_idProj).ExecuteAsCollection(Of MesesImputacaoCollection).FirstOrDefault
+        If fMesAno Is Nothing Then Return New List(Of Documento)
         Dim refMes As VencimentosFormador = DB.Select.From(VencimentosFormador.Schema).Where(VencimentosFormador.Columns.Ano).IsEqualTo(ano).And(VencimentosFormador.Columns.Fk_Mes).IsEqualTo(fMesAno.Pk_Mes).ExecuteAsCollection(Of VencimentosFormadorCollection).FirstOrDefault
         Dim difs As New DocumentoCollection
         ' Without a payment reference for the month, nothing is created or saved.
