@@ -199,8 +199,9 @@ Public Class DocumentoImputacoesService
             _DocG.NumeroDocPagamento = NFVencimento
             _DocG.Fk_SubRubrica = Fk_SubRubrica
             _DocG.DescricaoDespesa = "Imputação Vencimentos"
-            Dim _TxImputacao = (TotalImp / TotalAbonoImp)
-            _DocG.TaxaImputacao = Math.Round(_TxImputacao)
+            Dim _TxImputacao = (TotalImp * 100 / TotalAbonoImp)
+            If TotalImp = 0 Or TotalAbonoImp = 0 Then _TxImputacao = 0
+            _DocG.TaxaImputacao = Math.Round(_TxImputacao, 2)
             _DocG.TipoDocDespesa = 6
             _DocG.TipoDocPagamento = 3
             _DocG.NIPCFornecedor = NIF
@@ -306,9 +307,15 @@ Public Class DocumentoImputacoesService
                 _DocG.Fk_MEFF = _Dto.FK_MEFF
                 _DocG.Fk_Projecto = Fk_Projecto
                 _DocG.ValorImputado = _Dto.TotalValorImputado
-                _DocG.DataDocGeral = DataPagamento
-                _DocG.DataDocDespesa = DataPagamento
-                _DocG.DataDocPagamento = DataPagamento
+                If DataPagamento = "" Then
+                    _DocG.DataDocGeralHasValue = False
+                    _DocG.DataDocDespesaHasValue = False
+                    _DocG.DataDocPagamentoHasValue = False
+                Else
+                    _DocG.DataDocGeral = DataPagamento
+                    _DocG.DataDocDespesa = DataPagamento
+                    _DocG.DataDocPagamento = DataPagamento
+                End If
                 _DocG.Save()
                 fkDocGeral = _DocG.Pk_Documento
                 Dim _DocI = New DocumentoImputacao()
