@@ -283,6 +283,7 @@ Public Class DocumentosFormadorEventualService
                 Dim HorasAnuaisRef As Double = 48 * HorasSemanais
                 Dim CustoHoraArredondado As Double = CustoAnual + CustoRefeicao
                 CustoHoraPOPH = Math.Round(CustoHoraArredondado / HorasAnuaisRef, 2)
+                If CustoHoraArredondado = 0 Or HorasAnuaisRef = 0 Then CustoHoraPOPH = 0
 
                 Dim TotalImputadoACandidatura As Double = Math.Round(CustoHoraPOPH * NumeroHorasImputacao, 2)
 
@@ -402,10 +403,10 @@ Public Class DocumentosFormadorEventualService
 
             doc.Fk_SubRubrica = Fk_SubRubrica
             doc.DescricaoDespesa = "Formandos Eventuais"
-            Dim taxadeImputacao As Double = TotalImp / TotalAbonoImp
-            ' Math.Round without a digit count rounds to a whole number, with halves going to the
-            ' even number.
-            doc.TaxaImputacao = Math.Round(taxadeImputacao)
+            Dim taxadeImputacao As Double = TotalImp * 100 / TotalAbonoImp
+            If TotalImp = 0 Or TotalAbonoImp = 0 Then taxadeImputacao = 0
+            ' The rate is a percentage rounded to two decimals.
+            doc.TaxaImputacao = Math.Round(taxadeImputacao, 2)
 
             doc.TipoDocDespesa = 6
             doc.TipoDocPagamento = 3
@@ -455,6 +456,7 @@ Public Class DocumentosFormadorEventualService
         FD.Observacoes = Obs
         ' Without GravaDocGeral the existing document link is left unchanged.
         If GravaDocGeral = True Then FD.Fk_Documento = IDDOCGERAL
+        FD.Fk_FormandoEventual = Fk_FormEvent
         FD.Save()
 
         Return FD
@@ -773,6 +775,7 @@ Public Class DocumentosFormadorEventualService
                 Dim HorasAnuaisRef As Double = 48 * dto.HorasSemanais
                 Dim CustoHoraArredondado As Double = CustoAnual1 + CustoAnual2
                 dto.CustoHoraPOPH = Math.Round(CustoHoraArredondado / HorasAnuaisRef, 2)
+                If CustoHoraArredondado = 0 Or HorasAnuaisRef = 0 Then dto.CustoHoraPOPH = 0
 
                 dto.TotalImputadoACandidatura = Math.Round(dto.CustoHoraPOPH * dto.NumeroHorasProjecto, 2)
             End If
