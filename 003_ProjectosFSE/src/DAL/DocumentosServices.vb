@@ -293,6 +293,7 @@ Public Class DocumentosServices
         ' Documents are reached through the project's MEFFs, so a document without a MEFF is not
         ' listed.
         Dim lIdMEFFs = lMEFFs.Distinct(MEFF.Columns.Pk_MEFF).ToList()
+        If lIdMEFFs.Count = 0 Then Return New List(Of DocumentosFormandosView)
         Dim lDocsFormandos = GetDTODadosDocumentoFormandos(lIdMEFFs)
         Dim lDocs = DB.Select.From(Documento.Schema).Where(Documento.Columns.Fk_MEFF).In(lIdMEFFs).ExecuteAsCollection(Of DocumentoCollection).ToList()
         Dim lAccoes = New AccaoCollection().Where(Accao.Columns.Fk_Projecto, Pk_projecto).Load().ToList
@@ -435,6 +436,8 @@ Public Class DocumentosServices
         ActiveRecord(Of DocumentoFormandoAlimentacao).Delete(DocumentoFormandoAlimentacao.Columns.Fk_Documento, Pk_Documento)
         ActiveRecord(Of DocumentoFormandoBolsa).Delete(DocumentoFormandoBolsa.Columns.Fk_Documento, Pk_Documento)
         ActiveRecord(Of DocumentoFormandoMaterialEstudo).Delete(DocumentoFormandoMaterialEstudo.Columns.Fk_Documento, Pk_Documento)
+        ActiveRecord(Of DocumentoFormandoAlojamento).Delete(DocumentoFormandoAlojamento.Columns.Fk_Documento, Pk_Documento)
+        ActiveRecord(Of DocumentoFormandoOutro).Delete(DocumentoFormandoOutro.Columns.Fk_Documento, Pk_Documento)
         ActiveRecord(Of DocumentoImputacao).Delete(DocumentoImputacao.Columns.Fk_Documento, Pk_Documento)
         ActiveRecord(Of DocumentoFormadorEventual).Delete(DocumentoFormadorEventual.Columns.Fk_Documento, Pk_Documento)
         ActiveRecord(Of Documento).Delete(Pk_Documento)
