@@ -90,6 +90,8 @@ Public Class FormadoresServices
         For Each reg In ListaFormadores
             If reg.NumeroProcesso = "" Then
                 Proc = 0
+            ElseIf Not Integer.TryParse(reg.NumeroProcesso, Proc) Then
+                Proc = 0
             End If
             ListaFormadoresMarcacao.Add(New FormadorView(reg.Pk_Formador, Proc, reg.Nome, reg.NumeroDocumentoIdentificacao, reg.NIF, reg.Tipo, reg.Independente, reg.Fk_Vinculo, reg.NumeroCAP, reg.ValidadeCAP, reg.Morada, reg.CodigoPostal, reg.Telefone, reg.Pais, reg.Email))
 
