@@ -6,8 +6,8 @@ Partial Public Class Formando
         ' Throws when the trainee has no course in this project; with several matches, the first
         ' row returned is used.
         Return DB.Select() _
-                .From(Accao.Schema) _
-                .InnerJoin(FormandoEmAccao.Fk_AccaoColumn, Accao.Pk_AccaoColumn) _
+                .From(FormandoEmAccao.Schema) _
+                .InnerJoin(Accao.Pk_AccaoColumn, FormandoEmAccao.Fk_AccaoColumn) _
                 .Where(Accao.Columns.Fk_Projecto).IsEqualTo(proj.Pk_Projecto) _
                 .And(FormandoEmAccao.Columns.Fk_Formando).IsEqualTo(Pk_FormandoFSE) _
                 .ExecuteAsCollection(Of FormandoEmAccaoCollection)()(0)
