@@ -208,9 +208,11 @@ Public Class FormandosServices
             Dim fa As FormandoEmAccao = lst.Find(Function(x) x.Fk_Formando = formandoAtual.Pk_FormandoFSE)
 
             Dim SitFormando As SituacaoFormando = lstSituacoes.Find(Function(x) x.Pk_SituacaoFormando = formandoAtual.Fk_SituacaoFormando)
-            ' Assumes every trainee's Fk_SituacaoFormando exists in SituacaoFormando, because
-            ' Designacao is read without a check.
-            Dim SituacaoAluno As String = SitFormando.Designacao
+            ' A Fk_SituacaoFormando with no matching SituacaoFormando row leaves the status empty.
+            Dim SituacaoAluno As String = ""
+            If Not SitFormando Is Nothing Then
+                SituacaoAluno = SitFormando.Designacao
+            End If
             lstDTO.Add(New DadosFormandoAccao(formandoAtual.Pk_FormandoFSE, SituacaoAluno, formandoAtual.Nome, _
                                               fa.HorasSala1Semestre, fa.HorasFCT1Semestre, fa.DiasSala1Semestre, fa.DiasFCT1Semestre,
                                               fa.HorasSala2Semestre, fa.HorasFCT2Semestre, fa.DiasSala2Semestre, fa.DiasFCT2Semestre,
