@@ -507,7 +507,7 @@ Public Class ReportsServices
         ' part. The alimentação query uses only the date part.
         For Each docAtual As DocumentoFormandoAlimentacaoEspecie In LVEspecie
             'FK_RDF
-            If Count = 0 Then Count = DaFk_RDF(docAtual.Fk_DocumentoFormandoAlimentacao)
+            Count = DaFk_RDF(docAtual.Fk_DocumentoFormandoAlimentacao)
 
             Dim FormandoAtual As Formando = ListaFormandos.Find(Function(x) x.Pk_FormandoFSE = docAtual.Fk_Formando)
             Dim FormandoCampos As FormandoEmAccao = ListaInscricoesProjectoTurma.Find(Function(x) x.Fk_Formando = docAtual.Fk_Formando)
@@ -628,8 +628,8 @@ Public Class ReportsServices
     ''' <param name="Fk_DocumentoAlimentacao"></param>
     ''' <returns></returns>
     Private Function DaFk_RDF(ByVal Fk_DocumentoAlimentacao As Integer) As Integer
-        ' Returns 0 when the linked document has no RDF. Imprimir_FSE05 uses that 0 as its "not
-        ' yet found" marker.
+        ' Returns 0 when the linked document has no RDF. Imprimir_FSE05 then writes that 0 as the
+        ' row's RDF id.
         Dim DocAlimentacao As New DocumentoFormandoAlimentacao(Fk_DocumentoAlimentacao)
         Dim DocumentoNecessariodeAli As New Documento(DocAlimentacao.Fk_Documento)
         If (DocumentoNecessariodeAli Is Nothing) Then Return 0
