@@ -27,6 +27,13 @@ Public Class Sige3Connection
         ' URL is applied only when a client is built; within 10 minutes a different URL reuses the
         ' existing endpoint.
         If wsS3 Is Nothing OrElse Not minutesDifference < 10 Then
+            If wsS3 IsNot Nothing Then
+                Try
+                    wsS3.Close()
+                Catch
+                    wsS3.Abort()
+                End Try
+            End If
             wsS3 = New Sige3ws36.SIGE3WebServiceSoapClient
             wsS3.Endpoint.Address = New ServiceModel.EndpointAddress(URL)
         End If
@@ -50,6 +57,7 @@ Public Class Sige3Connection
             ServiceModel.OperationContext.Current.OutgoingMessageProperties.Add(ServiceModel.Channels.HttpRequestMessageProperty.Name, httpProp)
 
         Catch ex As Exception
+            wsS3.Abort()
             wsS3 = New Sige3ws36.SIGE3WebServiceSoapClient
             wsS3.Endpoint.Address = New ServiceModel.EndpointAddress(URL)
         End Try
