@@ -98,7 +98,10 @@ Namespace DAL
         ' Technical-training hours are grouped under the fixed subject key 3000 and read from the
         ' "-1#year" keys. Those keys come from summaries whose Fk_Disciplina is -1. This row is
         ' only added for profissional classes.
-        Dim Formacao As New DisciplinaDaAccao(DisciplinaDaAccao.Columns.Fk_Disciplina, 3000)
+        Dim Formacao As DisciplinaDaAccao = DisciplinasDVAccaoColl.Find(Function(x) x.Fk_Disciplina = 3000)
+        If Formacao Is Nothing Then
+          Formacao = New DisciplinaDaAccao
+        End If
 
         Formacao.Fk_Accao = Pk_Curso
         Formacao.Fk_Disciplina = 3000
@@ -386,14 +389,13 @@ Namespace DAL
           Dim IdForm As Integer = CInt(rowDadosTurma.Item("Fk_Professor"))
 
           ' IdForm is 0 when the row has no teacher.
+          Dim objProfessor As Professor = Nothing
           If IdForm <> 0 Then
-            Dim objProfessor As Professor = ColProfessores.Find(Function(d) d.Pk_Professor = IdForm)
-            ' Continue For skips the whole row, so the student on this row is not processed from
-            ' it either. The student is still handled through any other row of the class that
-            ' carries them.
-            If objProfessor Is Nothing OrElse String.IsNullOrEmpty(objProfessor.NumeroContribuinte) Then
-              Continue For
-            End If
+            objProfessor = ColProfessores.Find(Function(d) d.Pk_Professor = IdForm)
+          End If
+          ' A missing teacher, or one with no NIF, only skips the teacher part. The student on
+          ' this row is still processed below.
+          If objProfessor IsNot Nothing AndAlso Not String.IsNullOrEmpty(objProfessor.NumeroContribuinte) Then
             ' The match needs both the professor and the NIF. A professor whose NIF has changed
             ' gets a new Formador.
             Dim Formador As Formador = ColFormadores.Find(Function(f) f.Fk_Professor = IdForm And f.NIF = objProfessor.NumeroContribuinte)
@@ -704,6 +706,7 @@ Namespace DAL
       Dim ListaFormadorEmAccaoInk As New FormadorEmAccaoCollection
 
       For Each objAccao In lista
+        Dim ListaHorasDaTurma As List(Of DTOProfessoresParaFSE) = DaHorasFormacaoProfessores(objAccao.Fk_Turma, projecto.DataInicio, projecto.DataFim, True)
 
         Dim ListaFormadorEmAccaoNaAccao As List(Of FormadorEmAccao) = ListaFormadorEmAccao.FindAll(Function(c) c.Fk_Accao = objAccao.Pk_Accao)
 
@@ -714,10 +717,11 @@ Namespace DAL
           ' Find cannot miss here. The links were loaded only for Pk_Formador values taken from
           ' ListaFormadoresNoSistema.
           Fk_Professor = iFormador.Fk_Professor
-          ' ListaHoras holds one entry per professor per class, in listaTurmas order. Find returns
-          ' the first one, so a professor in several classes gets the hours of the earliest class
-          ' for every action.
-          Dim HorasProf As DTOProfessoresParaFSE = ListaHoras.Find(Function(x) x.Pk_Professor = Fk_Professor)
+          ' ListaHorasDaTurma holds the entries of this action's class only.
+          Dim HorasProf As DTOProfessoresParaFSE = ListaHorasDaTurma.Find(Function(x) x.Pk_Professor = Fk_Professor)
+          If HorasProf Is Nothing Then
+            Continue For
+          End If
 
           objFormadorEmAccao.HorasFCT1Semestre = HorasProf.HorasFCT1Ano
           objFormadorEmAccao.HorasFCT2Semestre = HorasProf.HorasFCT2Ano
@@ -767,9 +771,10 @@ Namespace DAL
 
         Dim TotalHorasAccao As Double = 0
 
+        Dim listaHorasDaTurma As List(Of DTOFSEAccoesCaracterizacao) = DaDadosCaracterizacaoParaSinc(objAccao.Fk_Turma, Projecto.DataInicio, Projecto.DataFim, True)
         For Each caracDisciplina In CaracDisciplinas
-          ' listaHoras spans every class, and Find returns the first entry for the subject.
-          Dim dadosDisc As DTOFSEAccoesCaracterizacao = listaHoras.Find(Function(x) x.Pk_Disciplina = caracDisciplina.Fk_Disciplina)
+          ' listaHorasDaTurma holds the entries of this action's class only.
+          Dim dadosDisc As DTOFSEAccoesCaracterizacao = listaHorasDaTurma.Find(Function(x) x.Pk_Disciplina = caracDisciplina.Fk_Disciplina)
 
           If dadosDisc Is Nothing Then
             Continue For
@@ -796,11 +801,16 @@ Namespace DAL
           Else
             TotalHorasAccao += caracDisciplina.Desdobrado2Semestre
           End If
+          If caracDisciplina.Normal3Semestre >= caracDisciplina.Desdobrado3Semestre Then
+            TotalHorasAccao += caracDisciplina.Normal3Semestre
+          Else
+            TotalHorasAccao += caracDisciplina.Desdobrado3Semestre
+          End If
 
         Next
-        ' HorasRealizado counts only years 1 and 2, taking the larger of normal and split hours
+        ' HorasRealizado counts years 1 to 3, taking the larger of normal and split hours
         ' for each. Split hours are always 0 from ConstroiDTOCaracterizacaoParaRetornar, so in
-        ' practice this adds Normal1 + Normal2.
+        ' practice this adds Normal1 + Normal2 + Normal3.
         objAccao.HorasRealizado = TotalHorasAccao
         objAccao.Save()
 
@@ -917,11 +927,12 @@ Namespace DAL
 
           Dim IdForm As Integer = CInt(rowDadosTurma.Item("FK_Professor"))
 
+          Dim objProfessor As Professor = Nothing
           If IdForm <> 0 Then
-            Dim objProfessor As Professor = ColProfessores.Find(Function(d) d.Pk_Professor = IdForm)
-            If objProfessor Is Nothing OrElse String.IsNullOrEmpty(objProfessor.NumeroContribuinte) Then
-              Continue For
-            End If
+            objProfessor = ColProfessores.Find(Function(d) d.Pk_Professor = IdForm)
+          End If
+          ' As in the profissional sync, a missing teacher or NIF only skips the teacher part.
+          If objProfessor IsNot Nothing AndAlso Not String.IsNullOrEmpty(objProfessor.NumeroContribuinte) Then
             Dim Formador As Formador = ColFormadores.Find(Function(f) f.Fk_Professor = IdForm And f.NIF = objProfessor.NumeroContribuinte)
 
             If Formador Is Nothing Then
@@ -1207,6 +1218,7 @@ Namespace DAL
       Dim ListaFormadorEmAccao As List(Of FormadorEmAccao) = DB.Select().From(FormadorEmAccao.Schema).Where(FormadorEmAccao.Columns.Fk_Formador).In(ListaFormadores).ExecuteAsCollection(Of FormadorEmAccaoCollection)().ToList
       Dim ListaFormadorEmAccaoInk As New FormadorEmAccaoCollection
       For Each objAccao In lista
+        Dim ListaHorasDaTurma As List(Of DTOProfessoresParaFSE) = DaHorasFormacaoProfessores(objAccao.Fk_Turma, projecto.DataInicio, projecto.DataFim, False)
 
         Dim ListaFormadorEmAccaoNaAccao As List(Of FormadorEmAccao) = ListaFormadorEmAccao.FindAll(Function(c) c.Fk_Accao = objAccao.Pk_Accao)
 
@@ -1218,8 +1230,11 @@ Namespace DAL
           ' Always found, because links were loaded only for Pk_Formador values in
           ' ListaFormadoresNoSistema.
           Fk_Professor = iFormador.Fk_Professor
-          ' Returns the first entry for the professor across all classes in ListaHoras.
-          Dim HorasProf As DTOProfessoresParaFSE = ListaHoras.Find(Function(x) x.Pk_Professor = Fk_Professor)
+          ' ListaHorasDaTurma holds the entries of this action's class only.
+          Dim HorasProf As DTOProfessoresParaFSE = ListaHorasDaTurma.Find(Function(x) x.Pk_Professor = Fk_Professor)
+          If HorasProf Is Nothing Then
+            Continue For
+          End If
 
           objFormadorEmAccao.HorasFCT1Semestre = HorasProf.HorasFCT1Ano
           objFormadorEmAccao.HorasFCT2Semestre = HorasProf.HorasFCT2Ano
@@ -1263,10 +1278,11 @@ Namespace DAL
 
         Dim TotalHorasAccao As Double = 0
 
+        Dim listaHorasDaTurma As List(Of DTOFSEAccoesCaracterizacao) = DaDadosCaracterizacaoParaSinc(objAccao.Fk_Turma, Projecto.DataInicio, Projecto.DataFim, False)
         For Each caracDisciplina In CaracDisciplinas
-          ' Escolar rows are matched on Fk_OfertaCurricular. The profissional variant matches on
-          ' Fk_Disciplina.
-          Dim dadosDisc As DTOFSEAccoesCaracterizacao = listaHoras.Find(Function(x) x.Pk_Disciplina = caracDisciplina.Fk_OfertaCurricular)
+          ' Escolar rows are matched on Fk_Disciplina, like the profissional variant, in this
+          ' action's class only.
+          Dim dadosDisc As DTOFSEAccoesCaracterizacao = listaHorasDaTurma.Find(Function(x) x.Pk_Disciplina = caracDisciplina.Fk_Disciplina)
 
           If dadosDisc Is Nothing Then
             Continue For
@@ -1294,10 +1310,15 @@ Namespace DAL
           Else
             TotalHorasAccao += caracDisciplina.Desdobrado2Semestre
           End If
+          If caracDisciplina.Normal3Semestre >= caracDisciplina.Desdobrado3Semestre Then
+            TotalHorasAccao += caracDisciplina.Normal3Semestre
+          Else
+            TotalHorasAccao += caracDisciplina.Desdobrado3Semestre
+          End If
 
         Next
-        ' Same rule as the profissional variant: years 1 and 2 only, and the larger of normal and
-        ' split hours for each.
+        ' Same rule as the profissional variant: years 1 to 3, and the larger of normal and split
+        ' hours for each.
         objAccao.HorasRealizado = TotalHorasAccao
         objAccao.Save()
 
@@ -1369,9 +1390,8 @@ Namespace DAL
 
           Dim dtAno1 As DataTable = DaDataSetComDadosCaracterizacao(Fk_Turma, ano1_data1, ano1_data2, EProfissional)
           Dim dtAno2 As DataTable = DaDataSetComDadosCaracterizacao(Fk_Turma, ano2_data1, ano2_data2, EProfissional)
-          ' If the first window has no summaries, the class returns nothing, even when later
-          ' windows do.
-          If dtAno1.Rows.Count = 0 Then
+          ' The class returns nothing only when no window has summaries.
+          If dtAno1.Rows.Count = 0 AndAlso dtAno2.Rows.Count = 0 Then
             Return listaDTOCaracterizacao
           End If
           Dim dtAno1Devolver As DataTable = CriaEstruturaCaracterizacaoParaDevolver(Fk_Turma, dtAno1)
@@ -1392,7 +1412,7 @@ Namespace DAL
           Dim dtAno1 As DataTable = DaDataSetComDadosCaracterizacao(Fk_Turma, ano1_data1, ano1_data2, EProfissional)
           Dim dtAno2 As DataTable = DaDataSetComDadosCaracterizacao(Fk_Turma, ano2_data1, ano2_data2, EProfissional)
           Dim dtAno3 As DataTable = DaDataSetComDadosCaracterizacao(Fk_Turma, ano3_data1, ano3_data2, EProfissional)
-          If dtAno1.Rows.Count = 0 Then
+          If dtAno1.Rows.Count = 0 AndAlso dtAno2.Rows.Count = 0 AndAlso dtAno3.Rows.Count = 0 Then
             Return listaDTOCaracterizacao
           End If
           Dim dtAno1Devolver As DataTable = CriaEstruturaCaracterizacaoParaDevolver(Fk_Turma, dtAno1)
@@ -1407,12 +1427,24 @@ Namespace DAL
     End Function
 
     ''' <summary>
-    ''' Desdobrado1..3 are never given a value here, so every DTO carries 0 split hours. Year 1
-    ''' drives the list, and Item(1) of the later tables is Tempo.
+    ''' Desdobrado1..3 are never given a value here, so every DTO carries 0 split hours. The year-1
+    ''' table, completed with subjects seen only in later years, drives the list, and Item(1) of the
+    ''' later tables is Tempo.
     ''' </summary>
     Private Function ConstroiDTOCaracterizacaoParaRetornar(dtAno1 As DataTable, dtAno2 As DataTable, Optional dtAno3 As DataTable = Nothing) As List(Of DTOFSEAccoesCaracterizacao)
 
       Dim listaDTOCaracterizacao As New List(Of DTOFSEAccoesCaracterizacao)
+      ' Subjects with summaries only in later years are added to the year-1 table with 0 hours.
+      For Each dtOutro As DataTable In {dtAno2, dtAno3}
+        If dtOutro Is Nothing Then
+          Continue For
+        End If
+        For Each rowOutro As DataRow In dtOutro.Rows
+          If dtAno1.Select("Pk_Disciplina = " & CInt(rowOutro.Item("Pk_Disciplina"))).Length = 0 Then
+            dtAno1.Rows.Add(rowOutro.Item("Pk_Disciplina"), 0)
+          End If
+        Next
+      Next
       For Each rowAno1 As DataRow In dtAno1.Rows
         Dim Fk_Disciplina As Integer = rowAno1.Item("Pk_Disciplina")
         Dim Normal1 As Double = UtilService.CDouble(rowAno1.Item("Tempo"))
@@ -1592,14 +1624,14 @@ Namespace DAL
 
           Dim dtAno1 As DataTable = DaDataSetComHorasSumariosTurma(Fk_Turma, ano1_data1, ano1_data2, EProfissional)
           Dim dtAno2 As DataTable = DaDataSetComHorasSumariosTurma(Fk_Turma, ano2_data1, ano2_data2, EProfissional)
-          If dtAno1.Rows.Count = 0 Then
+          If dtAno1.Rows.Count = 0 AndAlso dtAno2.Rows.Count = 0 Then
             Return listaAnos1e2Devolver
           End If
           Dim dtAno1Devolver As DataTable = CriaEstruturaParaDevolver(Fk_Turma, dtAno1)
           Dim dtAno2Devolver As DataTable = CriaEstruturaParaDevolver(Fk_Turma, dtAno2)
           listaAnos1e2Devolver = ControiDTOParaRetornar(dtAno1Devolver, dtAno2Devolver)
           Return listaAnos1e2Devolver
-        ' Unlike the other cases, this one has no early return when the first window is empty.
+        ' Unlike the other cases, this one has no early return for empty windows.
         Case 4
           ano1_data1 = DataInicio.Day & "-" & DataInicio.Month & "-" & DataInicio.Year
           ano1_data2 = "31-12-" & DataInicio.Year
@@ -1625,7 +1657,8 @@ Namespace DAL
           Return listaAnos1e2Devolver
 
         ' Case Else is reached for every count other than 2 and 4, not only 3. Its windows are
-        ' always Year, Year + 1 and DataFim.Year.
+        ' Year, Year + 1, and Year + 2 through DataFim. For a single-year range the later windows
+        ' lie after DataFim.
         Case Else
           ano1_data1 = DataInicio.Day & "-" & DataInicio.Month & "-" & DataInicio.Year
           ano1_data2 = "31-12-" & DataInicio.Year
@@ -1633,13 +1666,13 @@ Namespace DAL
           ano2_data1 = "1-1-" & DataInicio.Year + 1
           ano2_data2 = "31-12-" & DataInicio.Year + 1
 
-          ano3_data1 = "1-1-" & DataFim.Year
+          ano3_data1 = "1-1-" & DataInicio.Year + 2
           ano3_data2 = DataFim.Day & "-" & DataFim.Month & "-" & DataFim.Year
 
           Dim dtAno1 As DataTable = DaDataSetComHorasSumariosTurma(Fk_Turma, ano1_data1, ano1_data2, EProfissional)
           Dim dtAno2 As DataTable = DaDataSetComHorasSumariosTurma(Fk_Turma, ano2_data1, ano2_data2, EProfissional)
           Dim dtAno3 As DataTable = DaDataSetComHorasSumariosTurma(Fk_Turma, ano3_data1, ano3_data2, EProfissional)
-          If dtAno1.Rows.Count = 0 Then
+          If dtAno1.Rows.Count = 0 AndAlso dtAno2.Rows.Count = 0 AndAlso dtAno3.Rows.Count = 0 Then
             Return listaAnos1e2Devolver
           End If
 
@@ -1657,12 +1690,23 @@ Namespace DAL
     End Function
 
     ''' <summary>
-    ''' The year-1 table drives the result. A professor who teaches only in later windows is left
-    ''' out. Item(1) of the later tables is the Duracao column.
+    ''' The year-1 table, completed with professors seen only in later windows, drives the result.
+    ''' Item(1) of the later tables is the Duracao column.
     ''' </summary>
     Private Function ControiDTOParaRetornar(ByVal DTAno1 As DataTable, Optional ByVal DTAno2 As DataTable = Nothing, Optional ByVal DTAno3 As DataTable = Nothing, Optional ByVal DTAno4 As DataTable = Nothing) As List(Of DTOProfessoresParaFSE)
 
       Dim ListaProfs As New List(Of DTOProfessoresParaFSE)
+      ' Professors with summaries only in later windows are added to the year-1 table with 0 hours.
+      For Each dtOutro As DataTable In {DTAno2, DTAno3, DTAno4}
+        If dtOutro Is Nothing Then
+          Continue For
+        End If
+        For Each rowOutro As DataRow In dtOutro.Rows
+          If DTAno1.Select("Pk_Professor = " & CInt(rowOutro.Item("Pk_Professor"))).Length = 0 Then
+            DTAno1.Rows.Add(rowOutro.Item("Pk_Professor"), 0)
+          End If
+        Next
+      Next
       For Each rowAno1 As DataRow In DTAno1.Rows
         Dim Fk_Professor As Integer = rowAno1.Item("Pk_Professor")
         Dim Normal1 As Double = UtilService.CDouble(rowAno1.Item("Duracao"))
@@ -1844,7 +1888,7 @@ Namespace DAL
           ano2_data2 = DataFim.Day & "-" & DataFim.Month & "-" & DataFim.Year
           Dim dt1 As DataTable = DaDataSetComSumariosDaTurma(Fk_Turma, ano1_data1, ano1_data2, EProfissional)
           Dim dt2 As DataTable = DaDataSetComSumariosDaTurma(Fk_Turma, ano2_data1, ano2_data2, EProfissional)
-          If dt1.Rows.Count = 0 Then
+          If dt1.Rows.Count = 0 AndAlso dt2.Rows.Count = 0 Then
             Return DtoAluno
           End If
           Dim Ano1 As DataTable = CriaEstruturaAlunoParaDevolver(Fk_Turma, dt1)
@@ -1880,13 +1924,13 @@ Namespace DAL
           ano2_data1 = "1-1-" & DataInicio.Year + 1
           ano2_data2 = "31-12-" & DataInicio.Year + 1
 
-          ano3_data1 = "1-1-" & DataFim.Year
+          ano3_data1 = "1-1-" & DataInicio.Year + 2
           ano3_data2 = DataFim.Day & "-" & DataFim.Month & "-" & DataFim.Year
           Dim dt1 As DataTable = DaDataSetComSumariosDaTurma(Fk_Turma, ano1_data1, ano1_data2, EProfissional)
           Dim dt2 As DataTable = DaDataSetComSumariosDaTurma(Fk_Turma, ano2_data1, ano2_data2, EProfissional)
           Dim dt3 As DataTable = DaDataSetComSumariosDaTurma(Fk_Turma, ano3_data1, ano3_data2, EProfissional)
 
-          If dt1.Rows.Count = 0 Then
+          If dt1.Rows.Count = 0 AndAlso dt2.Rows.Count = 0 AndAlso dt3.Rows.Count = 0 Then
             Return DtoAluno
           End If
 
@@ -2011,6 +2055,8 @@ Namespace DAL
         ' student's absences never change another's figures.
         Dim totalTempoLec As Double = DiciSumaHoras.Sum(Function(x) x.Value)
         Dim numeroAulas As Integer = DiciSumaHoras.Count
+        Dim restoPorDia As New Dictionary(Of Date, Double)
+        Dim diasRetirados As New List(Of Date)
         For Each item In ausenciasDoAluno
           ' Absences with an empty HorasAusencia take off neither hours nor days.
           If item.HorasAusencia = "" Then
@@ -2024,13 +2070,15 @@ Namespace DAL
           Dim hsNegociosSumario() As String = Split(item.HorasAusencia, ":")
           Dim tsNegocios As New TimeSpan(hsNegociosSumario(0), hsNegociosSumario(1), 0)
           totalTempoLec -= tsNegocios.TotalHours
-          Dim resto As Double = horasSumario - tsNegocios.TotalHours
+          Dim resto As Double = If(restoPorDia.ContainsKey(dataAusencia), restoPorDia(dataAusencia), horasSumario) - tsNegocios.TotalHours
+          restoPorDia(dataAusencia) = resto
           ' A day stops counting once the hours left after this absence fall below 3. Example: a
           ' day with 09:00-12:00 and 13:00-16:00 holds 6 h, and an absence of "04:00" leaves 2 h,
-          ' so that day is removed. Each absence is compared against the whole day by itself, not
-          ' against hours already taken off by other absences on the same day.
-          If resto < 3 Then
+          ' so that day is removed. Absences on the same day are taken off the hours left by the
+          ' earlier ones, and a day is removed at most once.
+          If resto < 3 AndAlso Not diasRetirados.Contains(dataAusencia) Then
             numeroAulas -= 1
+            diasRetirados.Add(dataAusencia)
           End If
         Next
 
