@@ -122,6 +122,7 @@ Public Class GestaoAcessosFSE
 
         Dim dataset = DB.Select().From(ControloAcessosFSE.Schema).
                         Where(ControloAcessosFSE.Columns.Fk_Utilizador).IsEqualTo(IDUtilizador).
+                        OrderAsc(ControloAcessosFSE.Columns.DataEntrada).
                         ExecuteDataSet
 
         'como o primeiro acesso já foi logado
@@ -129,8 +130,8 @@ Public Class GestaoAcessosFSE
             Return ""
         End If
 
-        ' There is no ordering, so this takes the second-to-last row in the order the database
-        ' returns. With 5 rows it reads index 3.
+        ' Rows are ordered by entry date, so this takes the second-to-last row, the previous
+        ' access. With 5 rows it reads index 3.
         Dim ultimoAcesso = dataset.Tables(0).Rows(dataset.Tables(0).Rows.Count - 2)
 
         ' Formatted as day-month-year with a 24-hour clock.
@@ -149,8 +150,8 @@ Public Class GestaoAcessosFSE
         Dim ListaAcessos As New List(Of ProjectosFSE.DALDTOs.DTOControloAcesso)
 
         ' Matches rows whose entry or exit falls on that calendar day, ignoring the time. A visit
-        ' crossing midnight appears on both days. No ORDER BY is added.
-        Dim query As String = DB.Select().From(ControloAcessosFSE.Schema).BuildSqlStatement() & " WHERE (DAY(" & ControloAcessosFSE.Columns.DataEntrada & ") = " & data.Day & " AND MONTH(" & ControloAcessosFSE.Columns.DataEntrada & ") = " & data.Month & " AND YEAR(" & ControloAcessosFSE.Columns.DataEntrada & ") = " & data.Year & ")" & " OR " & "(DAY(" & ControloAcessosFSE.Columns.DataSaida & ") = " & data.Day & " AND MONTH(" & ControloAcessosFSE.Columns.DataSaida & ") = " & data.Month & " AND YEAR(" & ControloAcessosFSE.Columns.DataSaida & ") = " & data.Year & ")"
+        ' crossing midnight appears on both days. Newest entry first.
+        Dim query As String = DB.Select().From(ControloAcessosFSE.Schema).BuildSqlStatement() & " WHERE (DAY(" & ControloAcessosFSE.Columns.DataEntrada & ") = " & data.Day & " AND MONTH(" & ControloAcessosFSE.Columns.DataEntrada & ") = " & data.Month & " AND YEAR(" & ControloAcessosFSE.Columns.DataEntrada & ") = " & data.Year & ")" & " OR " & "(DAY(" & ControloAcessosFSE.Columns.DataSaida & ") = " & data.Day & " AND MONTH(" & ControloAcessosFSE.Columns.DataSaida & ") = " & data.Month & " AND YEAR(" & ControloAcessosFSE.Columns.DataSaida & ") = " & data.Year & ")" & " ORDER BY " & ControloAcessosFSE.Columns.DataEntrada & " DESC"
         ' Runs on the SubSonicProviderImagens connection, which must hold the ControloAcessosFSE
         ' table.
         Dim dt As DataTable = SQL.Q(DataService.GetInstance("SubSonicProviderImagens").DefaultConnectionString, query)

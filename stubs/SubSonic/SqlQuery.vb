@@ -69,8 +69,10 @@ Public Class SqlQuery
         Return Me
     End Function
 
-    Friend Function OrderAsc(column As String) As SqlQuery
-        _order.Add(column & " ASC")
+    Public Function OrderAsc(ParamArray columns As String()) As SqlQuery
+        For Each c As String In columns
+            _order.Add(c & " ASC")
+        Next
         Return Me
     End Function
 
