@@ -154,7 +154,7 @@ Public Class SincProfissionalService
         Next
 
         Dim lProfessores As List(Of Professor) = New ProfessorCollection().Where(Professor.Columns.Pk_Professor, Comparison.In, lProfsId).Load.GetList
-        Dim dtMoradaIdent As DataTable = SQL.Q(AppItem.Mis, "select PK_IdentAluno, ID_Codigo_Postal, NumeroProcesso, NFiscal, NOME, ID_TipoDocIdent, OutroDocIdent, SEXO, ID_Nacionalidade, TELEFONE1, Telemovel, Nascimento, Residencia, SubsidioNumero, NElementosAgregado, Email, EmailInstitucional from I_IdentAluno where pk_identaluno in (" & String.Join(",", lAlunosId) & ")")
+        Dim dtMoradaIdent As DataTable = SQL.Q(AppItem.Mis, "select PK_IdentAluno, ID_Codigo_Postal, NumeroProcesso, NFiscal, NOME, ID_TipoDocIdent, OutroDocIdent, SEXO, ID_Nacionalidade, TELEFONE1, Telemovel, Nascimento, Residencia, SubsidioNumero, NElementosAgregado, Email, EmailInstitucional from I_IdentAluno where pk_identaluno in (" & String.Join(",", lAlunosId.DefaultIfEmpty(-1)) & ")")
 
         Dim dicSituacaoAluno = DaSituacaoAlunoProfissional(lAlunosId, AnoLectivo)
 
@@ -169,10 +169,10 @@ Public Class SincProfissionalService
             dicMoradaAndCodPostId = DaMoradasFormadores(listaNIFformador)
             For Each kv In dicMoradaAndCodPostId
                 Dim LocalCodPostId = kv.Value.Split("#"c)
-                ' An address containing "#" splits into more than two parts and its postal id is
-                ' not added.
-                If LocalCodPostId.Count = 2 And Not listaFkCodigopostalInova.Contains(LocalCodPostId(1)) Then
-                    listaFkCodigopostalInova.Add(LocalCodPostId(1))
+                ' An address containing "#" splits into more than two parts; the postal id is
+                ' always the last part.
+                If LocalCodPostId.Count >= 2 AndAlso Not listaFkCodigopostalInova.Contains(LocalCodPostId.Last()) Then
+                    listaFkCodigopostalInova.Add(LocalCodPostId.Last())
                 End If
             Next
         End If
@@ -301,14 +301,15 @@ Public Class SincProfissionalService
                 If temContab Then
 
                     ' Every teacher NIF was looked up in DaMoradasFormadores, which stores "#0"
-                    ' when no staff record exists. Index 1 is present in that case, and id 0
-                    ' matches no postal code.
+                    ' when no staff record exists. The last part is the postal id in that case,
+                    ' and id 0 matches no postal code.
                     Dim sFKCodigopostalInova = dicMoradaAndCodPostId.Try(sProfessor.NumeroContribuinte, "").Split("#"c)
+                    Dim sMoradaFormador As String = String.Join("#", sFKCodigopostalInova, 0, Math.Max(sFKCodigopostalInova.Length - 1, 1))
 
-                    If sFKCodigopostalInova(0) <> "" Then
-                        sFormador.Morada = sFKCodigopostalInova(0)
+                    If sMoradaFormador <> "" Then
+                        sFormador.Morada = sMoradaFormador
                     End If
-                    Dim sFKCodPost = CInt(sFKCodigopostalInova(1))
+                    Dim sFKCodPost = If(sFKCodigopostalInova.Length > 1, CInt(sFKCodigopostalInova.Last()), 0)
 
                     Dim sCodPostalFormador As T_Codigos_Postai = listaCodPostal.Find(Function(x) x.Id = sFKCodPost)
                     If sCodPostalFormador IsNot Nothing Then
@@ -652,8 +653,8 @@ Public Class SincProfissionalService
             Dim leGeral = listaDaProf.FindAll(Function(x) x.LE_FormacaoGeral)
             ' This is the largest normal or split value among general-training language subjects.
             ' For example, normal values 30 and 40 with split values 45 and 0 give 45.
-            Dim HoraLEgeral1Semestre As Double = leGeral.Select(Function(x) x.SetDez_Normal).Union(leGeral.Select(Function(x) x.SetDez_Desd)).Max()
-            Dim HoraLEgeral2Semestre As Double = leGeral.Select(Function(x) x.JanJul_Normal).Union(leGeral.Select(Function(x) x.JanJul_Desd)).Max()
+            Dim HoraLEgeral1Semestre As Double = leGeral.Select(Function(x) x.SetDez_Normal).Union(leGeral.Select(Function(x) x.SetDez_Desd)).DefaultIfEmpty(0).Max()
+            Dim HoraLEgeral2Semestre As Double = leGeral.Select(Function(x) x.JanJul_Normal).Union(leGeral.Select(Function(x) x.JanJul_Desd)).DefaultIfEmpty(0).Max()
             For Each da As DisciplinaDaAccao In lDA
                 Dim OfertaCurricular As Integer = da.Fk_OfertaCurricular
                 Dim Realizado = listaDaProf.Find(Function(x) x.FK_OfertaCurricular = OfertaCurricular)
@@ -836,7 +837,10 @@ Public Class SincProfissionalService
         Dim dt = DALPESSOAL.DB.Select(DALPESSOAL.Pessoal.Columns.Cf, "CAST(" & DALPESSOAL.Pessoal.Columns.Morada & " AS VARCHAR(255)) + '#' + CAST(" & DALPESSOAL.Pessoal.Columns.Id_CodPostal & " AS VARCHAR(255)) AS MoradaCP").From(DALPESSOAL.Pessoal.Schema).Where(DALPESSOAL.Pessoal.Columns.Cf).In(lNIFs).And(DALPESSOAL.Pessoal.Columns.Deleted).IsEqualTo(0).ExecuteDataSet().Tables(0)
         Dim dicRet As New Dictionary(Of String, String)
         For Each nif As String In lNIFs.Distinct
-            Dim rows As DataRow() = dt.Select(DALPESSOAL.Pessoal.Columns.Cf & " = " & nif)
+            If nif Is Nothing Then
+                Continue For
+            End If
+            Dim rows As DataRow() = dt.Select(DALPESSOAL.Pessoal.Columns.Cf & " = '" & nif.Replace("'", "''") & "'")
             If rows.Length = 0 Then
                 dicRet(nif) = "#0"
                 Continue For
