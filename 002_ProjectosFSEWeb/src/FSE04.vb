@@ -65,7 +65,7 @@ Public Class FSE04
             rForm.Subreports(0).DataDefinition.FormulaFields("NomeEscola").Text = ApplicationHelper.GetFromApplication.NomeEscola.ToCrystal
             ' Here Ensino gets the measure's designation and Medida gets its code, unlike FSE03b
             ' where Medida gets the designation.
-            rForm.DataDefinition.FormulaFields("Ensino").Text = "'" & SessionData.MedidaCorrente.Designacao & "'"
+            rForm.DataDefinition.FormulaFields("Ensino").Text = SessionData.MedidaCorrente.Designacao.ToCrystal
             rForm.DataDefinition.FormulaFields("Medida").Text = "'" & SessionData.MedidaCorrente.Codigo & "'"
             rForm.DataDefinition.FormulaFields("Projecto").Text = "'" & SessionData.ProjectoActivo.Numero & "'"
             rForm.Database.Tables(0).SetDataSource(dt)
