@@ -87,7 +87,7 @@ Public Class FSE014
         Using rd
             rd.Subreports(0).DataDefinition.FormulaFields("NomeEscola").Text = ApplicationHelper.GetFromApplication.NomeEscola.ToCrystal
             rd.DataDefinition.FormulaFields("AnoMes").Text = "'" & Ano & " - " & UtilService.NomeDoMes(Mes) & "'"
-            rd.DataDefinition.FormulaFields("Medida").Text = "'" & SessionData.MedidaCorrente.Designacao & "'"
+            rd.DataDefinition.FormulaFields("Medida").Text = SessionData.MedidaCorrente.Designacao.ToCrystal
             rd.DataDefinition.FormulaFields("Projecto").Text = "'" & SessionData.ProjectoActivo.Numero & "'"
             rd.Database.Tables(0).SetDataSource(dt)
 
