@@ -107,6 +107,7 @@ Public Class FSE08
 
         If Bolsa Is Nothing Then
             MyMsg.W("Não existe nenhum documento de Bolsa de Profissionalização para este aluno!")
+            Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Default
             Return Nothing
         End If
 
@@ -222,6 +223,7 @@ Public Class FSE08
             rptDoc.Subreports(1).DataDefinition.FormulaFields("MostraLicenciamento").Text = False
             Dim importToSubreport = New ReportsServices().DaTabelaComImagemFSEReport(1)
             rptDoc.Subreports(1).Database.Tables(0).SetDataSource(importToSubreport)
+            Me.Cursor = Gizmox.WebGUI.Forms.Cursors.Default
             Return rptDoc.ExportToStream(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat)
         End Using
 
