@@ -67,7 +67,7 @@ Public Class FSE18
         Dim ObjImprimir = New JPrint
         ObjImprimir.Visible = False
         Me.Controls.Add(ObjImprimir)
-        ObjImprimir.Print(ReportBytes, "Documento_Geral_Mes.pdf", DownloadContentType.PDF)
+        ObjImprimir.Print(ReportBytes, "Documento_Geral.pdf", DownloadContentType.PDF)
     End Sub
 
     Private Sub PrintDocumentoDoAlunoSelecionadoNoMes()
@@ -95,6 +95,6 @@ Public Class FSE18
         Dim ObjImprimir = New JPrint
         ObjImprimir.Visible = False
         Me.Controls.Add(ObjImprimir)
-        ObjImprimir.Print(ReportBytes, "Documento_Geral_Mes.pdf", DownloadContentType.PDF)
+        ObjImprimir.Print(ReportBytes, "Documento_Geral_Global.pdf", DownloadContentType.PDF)
     End Sub
 End Class
