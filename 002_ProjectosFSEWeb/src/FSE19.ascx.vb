@@ -49,7 +49,7 @@ Public Class FSE19
             ' Each print adds a new hidden JPrint to this control.
             Dim printComp As New JPrint With {.Visible = False}
             MyBase.Controls.Add(printComp)
-            printComp.Print(pdfbin, "Documento_Geral_Mes.pdf", DownloadContentType.Pdf)
+            printComp.Print(pdfbin, "Documento_Geral.pdf", DownloadContentType.Pdf)
 
         End If
     End Sub
@@ -80,7 +80,7 @@ Public Class FSE19
 
             Dim printComp As New JPrint With {.Visible = False}
             MyBase.Controls.Add(printComp)
-            printComp.Print(pdfbin, "Documento_Geral_Mes.pdf", DownloadContentType.Pdf)
+            printComp.Print(pdfbin, "Documento_Geral_Global.pdf", DownloadContentType.Pdf)
 
         End If
     End Sub
