@@ -242,6 +242,26 @@ Public Class AccoesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FichaDeExecucaoFisicaDaAsHorasDoAlunoEmCadaAccao()
+        Abre("btnEP")
+        Dim p = SessionData.ProjectoActivo
+        Dim acs = {1, 2}.Select(Function(n) New Accao With {.Fk_Projecto = p.Pk_Projecto, .NumeroCurso = 1, .NumeroAccao = n, .Designacao = "TIG", .DesignacaoTurma = "10.º TIG", .Fk_Turma = 1, .Ano = p.DataInicio.Year, .Inicio = p.DataInicio, .Fim = p.DataFim}).ToList
+        acs.ForEach(Sub(ac) Call New AccoesServices().SaveAccao(ac))
+        ' Ana Beatriz Costa (process 1001) has 100 class hours in the first action and 40 in the second.
+        Dim fo = NovoFormando(acs(0), "Ana Beatriz Costa", "245118723")
+        fo.Fk_Aluno = 1
+        fo.Financiado = True
+        fo.Save()
+        Call New FormandosServices().SaveLigacaoFormando(New FormandoEmAccao With {.Fk_Formando = fo.Pk_FormandoFSE, .Fk_Accao = acs(1).Pk_Accao, .HorasSala1Semestre = 40, .TotalHoras = 40})
+
+        Using wb As New XLWorkbook(New MemoryStream(ExecucaoFisica.CriaDocXLSX(p.Pk_Projecto, 1, p.DataInicio.Year)))
+            ' From row 3: the action's number in column 8, the process number in 12 and the class hours in 17.
+            Dim ana = wb.Worksheet(1).RowsUsed().Where(Function(r) r.RowNumber > 2 AndAlso r.Cell(12).GetString() = "1001")
+            Assert.Equal({"1:100", "2:40"}, ana.Select(Function(r) r.Cell(8).GetString() & ":" & r.Cell(17).GetString()).OrderBy(Function(x) x))
+        End Using
+    End Sub
+
 #Region "Passos"
 
     Private Shared Function Abre(medida As String) As Inicial
