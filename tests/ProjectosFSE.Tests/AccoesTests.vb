@@ -262,6 +262,16 @@ Public Class AccoesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FichaDeExecucaoFisicaDeUmProjetoSemAccoesSoTemOCabecalho()
+        Abre("btnEP")
+        Dim p = SessionData.ProjectoActivo
+
+        Using wb As New XLWorkbook(New MemoryStream(ExecucaoFisica.CriaDocXLSX(p.Pk_Projecto, 1, p.DataInicio.Year)))
+            Assert.Equal(2, wb.Worksheet(1).LastRowUsed().RowNumber())
+        End Using
+    End Sub
+
 #Region "Passos"
 
     Private Shared Function Abre(medida As String) As Inicial
