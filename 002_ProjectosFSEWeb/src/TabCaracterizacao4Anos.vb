@@ -50,7 +50,7 @@ Public Class TabCaracterizacao4Anos : Inherits UserControlBase
         End If
         Dim s As New List(Of DataGridViewExtenderizer.Header)
         s.Add(New DataGridViewExtenderizer.Header With {.Title = "", .ColSpan = 2, .StartIndex = col1.Index})
-        s.Add(New DataGridViewExtenderizer.Header With {.Title = "Aprovado", .ColSpan = 3, .StartIndex = col2.Index})
+        s.Add(New DataGridViewExtenderizer.Header With {.Title = "Aprovado", .ColSpan = 2, .StartIndex = col3.Index})
         s.Add(New DataGridViewExtenderizer.Header With {.Title = sHeaderInseridoProfissional, .ColSpan = 2, .StartIndex = col5.Index})
         ' The year headers are the start year, the two years after it, and then the end year.
         ' Example: a project from 2020 to 2022 shows 2020, 2021, 2022, 2022.
