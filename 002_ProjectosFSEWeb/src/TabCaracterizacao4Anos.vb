@@ -296,11 +296,11 @@ Public Class TabCaracterizacao4Anos : Inherits UserControlBase
         Dim l As DataGridViewRow = DGAccao.CurrentRow
         Dim dis As DisciplinaDaAccao = l.Tag
         Dim ans = New AccoesServices()
-        ' The subject is deleted from storage by its key before its row leaves the grid. The
-        ' totals and the published hours stay unchanged until the next fill.
+        ' The subject is deleted from storage by its key before its row leaves the grid.
         ans.DeleteDisciplina(dis.Pk_DisciplinaDaAccao)
         DGAccao.Rows.Remove(l)
         DGAccao.Update()
+        PreencheDGAccao()
     End Sub
 
     ''' <summary>
