@@ -886,8 +886,8 @@ Public Class TabCaracterizacao
     End Sub
 
     ''' <summary>
-    ''' Deletes the stored subject first, then drops its row. The total labels are not recomputed
-    ''' and no hours message is published here; they change on the next PreencheDGAccao.
+    ''' Deletes the stored subject first, then drops its row and fills the grid again, so the total
+    ''' labels and the published hours leave out the deleted subject.
     ''' </summary>
     Private Sub ApagaDisciplina()
         Dim curRow = DGAccao.CurrentRow
@@ -898,6 +898,7 @@ Public Class TabCaracterizacao
         fact.DeleteDisciplina(curdisc.Pk_DisciplinaDaAccao)
         DGAccao.Rows.Remove(curRow)
         DGAccao.Update()
+        PreencheDGAccao()
     End Sub
 
     ''' <summary>
