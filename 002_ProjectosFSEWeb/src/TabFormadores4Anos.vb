@@ -247,6 +247,35 @@ Public Class TabFormadores4Anos : Inherits UserControlBase
                 row.Cells(10).Value = _horasFctTotal
             End If
         Next
+        Dim totalSalaAno1 As Double = 0
+        Dim totalFCTAno1 As Double = 0
+        Dim totalSalaAno2 As Double = 0
+        Dim totalFCTAno2 As Double = 0
+        Dim totalSalaAno3 As Double = 0
+        Dim totalFCTAno3 As Double = 0
+        Dim totalSalaAno4 As Double = 0
+        Dim totalFCTAno4 As Double = 0
+        For Each row As DataGridViewRow In Me.DGListaFormadores.Rows
+            Dim fc = CType(row.Tag, DadosFormadorAccao)
+            totalSalaAno1 += fc.horasSalaAno1
+            totalFCTAno1 += fc.horasFctAno1
+            totalSalaAno2 += fc.horasSalaAno2
+            totalFCTAno2 += fc.horasFctAno2
+            totalSalaAno3 += fc.horasSalaAno3
+            totalFCTAno3 += fc.horasFctAno3
+            totalSalaAno4 += fc.horasSalaAno4
+            totalFCTAno4 += fc.horasFctAno4
+        Next
+        Me.txtTotalSalaAno1.Text = totalSalaAno1.ToString("N02")
+        Me.txtTotalFctAno1.Text = totalFCTAno1.ToString("N02")
+        Me.txtTotalSalaAno2.Text = totalSalaAno2.ToString("N02")
+        Me.txtTotalFctAno2.Text = totalFCTAno2.ToString("N02")
+        Me.lblTotalSalaAno3.Text = totalSalaAno3.ToString("N02")
+        Me.lblHorasFCTAno3.Text = totalFCTAno3.ToString("N02")
+        Me.lblTotalSalaAno4.Text = totalSalaAno4.ToString("N02")
+        Me.lblHorasFCTAno4.Text = totalFCTAno4.ToString("N02")
+        Me.txtTotalFct.Text = (totalFCTAno1 + totalFCTAno2 + totalFCTAno3 + totalFCTAno4).ToString("N02")
+        Me.txtTotalSala.Text = (totalSalaAno1 + totalSalaAno2 + totalSalaAno3 + totalSalaAno4).ToString("N02")
         DGListaFormadores.Update()
     End Sub
 
