@@ -136,16 +136,16 @@ Inherits UserControlBase
             Dim y = DirectCast(x.Tag, Dto.DadosFormandoAccao)
             If y.idFormando = reg.idFormando Then
                 x.Tag = reg
-                x.Cells(2).Value = reg.HorasSalaAno1
-                x.Cells(3).Value = reg.HorasFctAno1
-                x.Cells(4).Value = reg.DiasSalaAno1
-                x.Cells(5).Value = reg.DiasFctAno1
-                x.Cells(6).Value = reg.HorasSalaAno2
-                x.Cells(7).Value = reg.HorasFctAno2
-                x.Cells(8).Value = reg.DiasSalaAno2
-                x.Cells(9).Value = reg.DiasFctAno2
-                x.Cells(10).Value = reg.HorasTotal
-                x.Cells(11).Value = reg.DiasTotal
+                x.Cells(2).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasSalaAno1)
+                x.Cells(3).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasFctAno1)
+                x.Cells(4).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasSalaAno1)
+                x.Cells(5).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasFctAno1)
+                x.Cells(6).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasSalaAno2)
+                x.Cells(7).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasFctAno2)
+                x.Cells(8).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasSalaAno2)
+                x.Cells(9).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasFctAno2)
+                x.Cells(10).Value = UtilService.ArredondaParaExcelPOPH(reg.HorasTotal)
+                x.Cells(11).Value = UtilService.ArredondaParaExcelPOPH(reg.DiasTotal)
             End If
         Next
         Me.DGListaFormandos.Update()
