@@ -160,6 +160,11 @@ Public Class btExportaFormandos
 
         Dim bytesExcel = ManageExcel.Utils.FillExcel(linha, ms)
 
+        For Each vOldExport In Me.Controls.OfType(Of JPrint)().ToList()
+            Me.Controls.Remove(vOldExport)
+            vOldExport.Dispose()
+        Next
+
         Dim vExport = New JPrint With {.Visible = False}
         Me.Controls.Add(vExport)
 
