@@ -262,6 +262,11 @@ Partial Public Class btExportaFormadoresEntsFormAccao
 
         Dim bytesToPrint As Byte() = ManageExcel.Utils.FillExcel(CellsList, MS)
 
+        For Each EmissorAnterior In Controls.OfType(Of JPrint)().ToList()
+            Controls.Remove(EmissorAnterior)
+            EmissorAnterior.Dispose()
+        Next
+
         Dim Emissor As New JPrint
         Emissor.Visible = False
         Controls.Add(Emissor)
