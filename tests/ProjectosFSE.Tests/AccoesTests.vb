@@ -93,6 +93,26 @@ Public Class AccoesTests
         Assert.Equal({33.0, 12, 53, 12}, {lig.HorasSala1Semestre, lig.HorasFCT2Semestre, lig.TotalSala, lig.TotalFCT})
     End Sub
 
+    <Fact>
+    Public Sub FormadoresOsTotaisDoRodapeTemAsDecimasESeguemAsHorasAlteradas()
+        Dim ini = Abre("btnFM")
+        Dim ac = NovaTurma(ini, "7")
+        Dim fr = NovoFormador(ac, "João Pereira", 1, "123456789")
+        Dim lig = New FormadorEmAccaoCollection().Where(FormadorEmAccao.Columns.Fk_Formador, fr.Pk_Formador).Load().Single
+        lig.HorasSala1Semestre = 30.5
+        lig.Save()
+        Dim m = Accoes(ini)
+        m.TabControl1.SelectedTab = m.tabFormadores
+        Dim tf = Acha(Of TabFormadores)(m)
+        Assert.Equal("30,50", tf.txtTotalSalaAno1.Text)
+
+        DuploClique(tf.DGListaFormadores)
+        Dim j = Ambiente.Janelas(Of J_AlterarHorasFormacao).Single
+        j.txtHorasSala1Ano.Text = "33"
+        j.cmdGravar.PerformClick()
+        Assert.Equal("33,00", tf.txtTotalSalaAno1.Text)
+    End Sub
+
     ''' <summary>EP and CEF take their subjects from the school's vocational and basic-education modules, which the sample has.</summary>
     <Theory>
     <InlineData("btnEP")>
