@@ -113,6 +113,21 @@ Public Class AccoesTests
         Assert.Equal("33,00", tf.txtTotalSalaAno1.Text)
     End Sub
 
+    <Fact>
+    Public Sub Caracterizacao3AnosApagarUmaDisciplinaTiraAsSuasHorasDosTotais()
+        Dim ini = Abre("btnFM")
+        NovoProjecto(ini, 3)
+        Dim ac = NovaTurma(ini, "7")
+        Call New AccoesServices().SaveDisciplinaAccao(New DisciplinaDaAccao With {.Fk_Accao = ac.Pk_Accao, .Fk_Disciplina = 1, .NomeExtenso = "Matemática", .NormalAprovado = 40})
+        Dim tc = Acha(Of TabCaracterizacao3Anos)(Accoes(ini))
+        Assert.Equal("40", tc.lblAprovadoNormal.Text)
+
+        tc.CmdApagar.PerformClick()
+        Ambiente.Janelas(Of MyYesOrNoMessageBox).Single.BtSim.PerformClick()
+        Assert.Equal(0, tc.DGAccao.Rows.Count)
+        Assert.Equal("0", tc.lblAprovadoNormal.Text)
+    End Sub
+
     ''' <summary>EP and CEF take their subjects from the school's vocational and basic-education modules, which the sample has.</summary>
     <Theory>
     <InlineData("btnEP")>
