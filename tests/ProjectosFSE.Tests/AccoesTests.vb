@@ -307,6 +307,32 @@ Public Class AccoesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub EX04UmaExportacaoMaisCurtaNaoGuardaOFimDaAnterior()
+        Dim ini = Abre("btnEP")
+        Dim ac As New Accao With {.Fk_Projecto = SessionData.ProjectoActivo.Pk_Projecto, .NumeroCurso = 1, .NumeroAccao = 1, .Designacao = "TIG", .DesignacaoTurma = "10.º TIG", .Fk_Turma = 1, .Ano = SessionData.ProjectoActivo.DataInicio.Year}
+        Call New AccoesServices().SaveAccao(ac)
+        Dim f = NovoFormador(ac, "Maria Helena Araújo", 1, "201234569")
+        Dim m = Accoes(ini)
+        Dim ano = SessionData.ProjectoActivo.DataInicio.Year
+        Dim p = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", "Resumo final " & ano & ".xls")
+        Dim exporta = Sub()
+                          File.Delete(p)
+                          Acha(Of btExportaResumoFinal)(m).btExelFormando.PerformClick()
+                          Dim j = Ambiente.Janelas(Of JEscolheAnoLetivo).Single
+                          j.cmbAno.SelectedValue = ano
+                          j.btnOK.PerformClick()
+                      End Sub
+        exporta()
+        Dim primeira = File.ReadAllBytes(p)
+
+        f.Nome = "Maria Araújo"
+        f.Save()
+        exporta()
+
+        Assert.Equal(primeira.Length - "Helena ".Length, File.ReadAllBytes(p).Length)
+    End Sub
+
 #Region "Passos"
 
     Private Shared Function Abre(medida As String) As Inicial
