@@ -246,6 +246,40 @@ Public Class DocumentosTests
     End Sub
 
     <Fact>
+    Public Sub DocumentoNovoDeFormadorEntraNumaLinhaNovaSemMudarASelecionada()
+        Dim tab = AbreFormadores()
+        Dim contratado = (New FormadorCollection).Where(Formador.Columns.Fk_Projecto, SessionData.ProjectoActivo.Pk_Projecto).Load().First()
+        contratado.Fk_Vinculo = 2
+        contratado.Save()
+        Dim linhas = tab.DGListaImputacoes.Rows.Count
+        tab.DGListaImputacoes.CurrentCell = tab.DGListaImputacoes.Rows(0).Cells(0)
+        Dim antes = Celulas(tab.DGListaImputacoes, 0, 0, 1, 12)
+        tab.CmdAdicionarDocumento.PerformClick()
+        Dim j = Janela(Of JDocFormador)()
+        j.btProcuraFormador.PerformClick()
+        Dim escolhe = Janela(Of J_EscolheFormador)()
+        escolhe.DGFormandos.CurrentCell = escolhe.DGFormandos.Rows(0).Cells(1)
+        GetType(WF.DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(escolhe.DGFormandos, {New WF.DataGridViewCellEventArgs(1, 0)})
+        Dim nome = j.txtNomeFormador.Text
+        j.txtVMensal.Text = "1000"
+        j.txtTaxa.Text = "11"
+        j.txtSubDia.Text = "6"
+        j.txtNDiasUteis.Text = "21"
+        j.txtHSemanais.Text = "35"
+        j.txtLectivas.Text = "2"
+        j.txtNLectivas.Text = "0"
+        j.btCalcular.PerformClick()
+        j.btGuardar.PerformClick()
+        FechaAvisos()
+
+        Assert.Equal(linhas + 1, tab.DGListaImputacoes.Rows.Count)
+        Assert.Equal(antes, Celulas(tab.DGListaImputacoes, 0, 0, 1, 12))
+        Dim nova = tab.DGListaImputacoes.Rows(linhas)
+        Assert.Equal({nome, "1000"}, {CStr(nova.Cells(0).Value), CStr(nova.Cells(1).Value)})
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub DocumentoGeralComFornecedorECursoGuardadoEApagado()
         AbreFormandos(False)
         Dim docs = Acha(Of MenuDocumentosGlobal)(Ambiente.Janelas(Of Inicial)().Single())
