@@ -149,7 +149,7 @@ Partial Public Class J_CriaDocumentoIndividualBolsa
 
         If myMes = Nothing Then err &= "Tem que escolher um Mes" & vbNewLine
 
-        If myDataInicio < myProjecto.DataInicio Or myDataFim > myProjecto.DataFim Then err = "O mês tem que estar entre " & myProjecto.DataInicio & " e " & myProjecto.DataFim & "!"
+        If myDataInicio < myProjecto.DataInicio Or myDataFim > myProjecto.DataFim Then err &= "O mês tem que estar entre " & myProjecto.DataInicio & " e " & myProjecto.DataFim & "!"
 
         If myIAS = 0 Then err &= "O valor do IAS não está configurado, para isso deve aceder às configurações no menu Diversos." & vbNewLine
 
