@@ -132,7 +132,7 @@ Partial Public Class J_CriaDocumentoIndividualTransportes
 
         If myMes = Nothing Then err &= "Tem que escolher um Mes" & vbNewLine
 
-        If myDataInicio < myProjecto.DataInicio Or myDataFim > myProjecto.DataFim Then err = "O mês tem que estar entre " & myProjecto.DataInicio & " e " & myProjecto.DataFim & "!"
+        If myDataInicio < myProjecto.DataInicio Or myDataFim > myProjecto.DataFim Then err &= "O mês tem que estar entre " & myProjecto.DataInicio & " e " & myProjecto.DataFim & "!"
 
         If total = 0 Then err &= "Valor do documento invalido!"
 
