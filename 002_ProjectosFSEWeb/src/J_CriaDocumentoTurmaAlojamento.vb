@@ -189,8 +189,8 @@ Public Class J_CriaDocumentoTurmaAlojamento
             Dim fA = Domain.Factorys.FormandoFactory.GetById(aluno.idFormando)
             Dim NumRecibo = 0
             ' Accounting records are written one trainee at a time, before the local save. If a
-            ' later row fails validation or saving, the method returns after earlier rows were
-            ' already recorded.
+            ' later row fails validation or saving, the rows already recorded are still saved
+            ' locally.
             If GuardaGestContEsc AndAlso ApplicationHelper.GetFromApplication.TemInovarContabilidade Then
                 Dim Ano As Integer = DataRegisto.Year
                 Dim ClassificacaoEconomica As String
@@ -198,7 +198,8 @@ Public Class J_CriaDocumentoTurmaAlojamento
                 Dim mensagem = sContab.VerificaDadosInvalidos(FSEService.TipoDocumentoFSE.Alojamento, 0, DataRegisto.Year, valor, ClassificacaoEconomica, DataRegisto, idFolio)
                 If mensagem <> "" Then
                     MyMsg.W(mensagem)
-                    Exit Sub
+                    If dt.Rows.Count = 0 Then Exit Sub
+                    Exit For
                 End If
 
                 Dim GE As ContabilidadeDAL.DALDTOs.DTOEncargo
@@ -206,7 +207,8 @@ Public Class J_CriaDocumentoTurmaAlojamento
                     GE = sContab.GravaDocumento(FSEService.TipoDocumentoFSE.Alojamento, fA.Fk_Aluno, DataRegisto.Year, valor, ClassificacaoEconomica, 0, idCentroCustos, DataRegisto, dAnalitica, idFolio)
                 Catch ex As Exception
                     MyMsg.W(ex.Message)
-                    Exit Sub
+                    If dt.Rows.Count = 0 Then Exit Sub
+                    Exit For
                 End Try
 
                 NumRecibo = GE.Numero_RDF
