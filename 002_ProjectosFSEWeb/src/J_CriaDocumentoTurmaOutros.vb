@@ -206,7 +206,8 @@ Partial Public Class J_CriaDocumentoTurmaOutros
 
                     If sMensagemInvalida <> "" Then
                         MyMsg.W(sMensagemInvalida)
-                        Return
+                        If Lista.Rows.Count = 0 Then Return
+                        Exit For
                     End If
 
                     Dim Encargo As ContabilidadeDAL.DALDTOs.DTOEncargo
@@ -215,7 +216,8 @@ Partial Public Class J_CriaDocumentoTurmaOutros
                         Encargo = sContab.GravaDocumento(ContabilidadeDAL.DAL.FSEService.TipoDocumentoFSE.Encargos, Formando.Fk_Aluno.Value, DataRegisto.Year, CDbl(valMEF), flagClassificacao, 0, idCentroCustos, DataRegisto, dAnalitica, idFolio)
                     Catch ex As Exception
                         MyMsg.W(ex.Message)
-                        Return
+                        If Lista.Rows.Count = 0 Then Return
+                        Exit For
                     End Try
                     NDoc = Encargo.Numero_RDF
                     DataRDF = CDate(Encargo.Data_RDF)
