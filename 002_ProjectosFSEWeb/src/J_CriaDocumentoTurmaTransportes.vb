@@ -203,12 +203,12 @@ Public Class J_CriaDocumentoTurmaTransportes
 
                         Dim AuxAno = DataRegisto.Year
 
-                        ' Any validation message stops the whole method before
-                        ' SaveDocumentosTransportes, so no trainee documents are saved on this
-                        ' click.
+                        ' A validation message stops the loop; the trainees already recorded in
+                        ' accounting are still saved by SaveDocumentosTransportes.
                         If sContab.VerificaDadosInvalidos(FSEService.TipoDocumentoFSE.D_Transportes, 0, DataRegisto.Year, totalRow, myClassificacaoEconomica, DataRegisto, idFolio) <> "" Then
                             MyMsg.W("Contas POC inválidas para o ano " & DataRegisto.Year)
-                            Exit Sub
+                            If dTable.Rows.Count = 0 Then Exit Sub
+                            Exit For
                         End If
 
 
@@ -217,9 +217,10 @@ Public Class J_CriaDocumentoTurmaTransportes
                             myEncargo = sContab.GravaDocumento(FSEService.TipoDocumentoFSE.D_Transportes, dadosFormando.Fk_Aluno.Value, DataRegisto.Year, totalRow, myClassificacaoEconomica, 0, idCentroCustos, DataRegisto, dAnalitica, idFolio)
 
                         Catch ex As Exception
-                            ' A failed posting also leaves before anything is saved locally.
+                            ' A failed posting also stops the loop.
                             MyMsg.W(ex.Message)
-                            Exit Sub
+                            If dTable.Rows.Count = 0 Then Exit Sub
+                            Exit For
                         End Try
 
                         NDoc = myEncargo.Numero_RDF
