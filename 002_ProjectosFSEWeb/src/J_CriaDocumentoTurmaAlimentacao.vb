@@ -88,10 +88,11 @@ Public Class J_CriaDocumentoTurmaAlimentacao
             Else
                 Dim myPkAluno As Integer = v.idFormando
                 Dim ligacao As FormandoEmAccao = ligacoes.Find(Function(x) x.Fk_Formando = myPkAluno And x.Fk_Accao = myFkAccao)
-                Dim ValorUni As Double = sDocFormando.GetValorPorEscalao(SessionData.ProjectoActivo.Pk_Projecto, ligacao.EscalaoASE)
+                Dim Escalao As String = If(ligacao IsNot Nothing, ligacao.EscalaoASE, Nothing)
+                Dim ValorUni As Double = sDocFormando.GetValorPorEscalao(SessionData.ProjectoActivo.Pk_Projecto, Escalao)
                 ' New rows start with 0 meals and an empty total, so they are left out of a save
                 ' until a count is entered.
-                DG.Rows.Add(v.NumeroProcesso, v.NomeFormando, ligacao.EscalaoASE, 0, ValorUni, Nothing)
+                DG.Rows.Add(v.NumeroProcesso, v.NomeFormando, Escalao, 0, ValorUni, Nothing)
                 ' The Tag holds the student record. Recalcular and both save paths read it from
                 ' every row.
                 DG.LastRow.Tag = v
