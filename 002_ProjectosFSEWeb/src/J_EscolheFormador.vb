@@ -37,7 +37,7 @@ Public Class J_EscolheFormador
 #Region "Event Handlers"
 
     Private Sub DGFormandos_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGFormandos.CellDoubleClick
-        If DGFormandos.CurrentRow IsNot Nothing Then
+        If DGFormandos.CurrentRow IsNot Nothing AndAlso e.RowIndex >= 0 Then
             ' f is kept in a local, so the event can still pass it after the form is closed and
             ' disposed.
             Dim f As Formador = CType(DGFormandos.CurrentRow.Tag, Formador)
