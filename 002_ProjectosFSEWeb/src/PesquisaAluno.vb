@@ -76,7 +76,7 @@ Public Class PesquisaAluno
 
     Private Sub DGAlunos_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGAlunos.CellDoubleClick
 
-        If Not DGAlunos.CurrentRow Is Nothing Then
+        If Not DGAlunos.CurrentRow Is Nothing AndAlso e.RowIndex >= 0 Then
 
             Dim proc As String = ""
             Dim nome As String = ""
