@@ -98,7 +98,7 @@ Public Class JProjectoPT2020
 
         Dim proj As Projecto = New ProjectosServices().GetProjectoActivo(SessionData.MedidaCorrente)
         If Not proj Is Nothing Then
-            If proj.Pk_Projecto = 0 And chkProjectoActivo.Checked = False Then
+            If (proj.Pk_Projecto = 0 OrElse (_proj IsNot Nothing AndAlso Not ProjectosServices.GetListaProjetosAtivosNaMedida(SessionData.MedidaCorrente.Pk_Medida).Exists(Function(x) x.Pk_Projecto <> _proj.Pk_Projecto))) And chkProjectoActivo.Checked = False Then
                 strMsg += "Tem que existir um projecto activo."
             End If
         End If
