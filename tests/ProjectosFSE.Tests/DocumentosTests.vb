@@ -122,6 +122,24 @@ Public Class DocumentosTests
     End Sub
 
     <Fact>
+    Public Sub DocumentoIndividualComOMesEscolhidoAntesDaSubRubrica()
+        Dim menu = AbreFormandos(False)
+        menu.cmdAdicionar.PerformClick()
+        Dim j = Janela(Of J_CriaDocumentoIndividual)()
+        j.cmbMeses.SelectedValue = 9
+        j.cmbSubRubrica.SelectedValue = 8
+        j.txtProcesso.Text = "1001"
+        Tecla(j.txtProcesso)
+        j.cmbMeses.SelectedValue = 10
+        Dim painel = j.PAControls.Controls.OfType(Of J_CriaDocumentoIndividualOutros)().Single()
+        painel.txtTotalMaterialEstudo.Value = 25.5D
+        painel.btnGuardar.PerformClick()
+        Janela(Of J_EscolheMEFFParaGuardarSemContabilidade)().btnGuardar.PerformClick()
+        Assert.Equal(25.5, (New DocumentoCollection).Load().Single().ValorDocumento)
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub RefeicoesDaTurmaContadasPeloServicoSIGE3()
         Dim menu = AbreFormandos(False)
         Dim endereco = "http://127.0.0.1:8036/SIGE3WebService.asmx"
