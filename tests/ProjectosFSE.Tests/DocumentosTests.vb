@@ -140,6 +140,21 @@ Public Class DocumentosTests
     End Sub
 
     <Fact>
+    Public Sub TransporteEmEspecieDaTurmaRepartidoPelosAlunosGuardaOValorDoDocumento()
+        Dim menu = AbreFormandos(False)
+        SessionData.ProjectoActivo.TransporteEspecie = True
+        SessionData.ProjectoActivo.Save()
+        Dim painel = DirectCast(DocumentosDaTurma(menu, 6, Nothing, Nothing), J_CriaDocumentoTurmaTransportesEspecie)
+        painel.txtValor.Text = "100"
+        Tecla(painel.txtValor)
+        painel.btnGuardar.PerformClick()
+        Janela(Of J_EscolheMEFFParaGuardarSemContabilidade)().btnGuardar.PerformClick()
+        Assert.Empty(Ambiente.Janelas(Of MyOwnMessageBox)())
+        Assert.Equal(100.0, (New DocumentoCollection).Load().Sum(Function(d) d.ValorDocumento), 6)
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub RefeicoesDaTurmaContadasPeloServicoSIGE3()
         Dim menu = AbreFormandos(False)
         Dim endereco = "http://127.0.0.1:8036/SIGE3WebService.asmx"
