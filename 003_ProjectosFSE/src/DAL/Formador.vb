@@ -31,8 +31,8 @@ Public Class Formador
         ' the trainer has several actions in the project, only one row is returned and which one
         ' is not defined.
         Return DB.Select() _
-             .From(Accao.Schema) _
-             .InnerJoin(FormadorEmAccao.Fk_AccaoColumn, Accao.Pk_AccaoColumn) _
+             .From(FormadorEmAccao.Schema) _
+             .InnerJoin(Accao.Pk_AccaoColumn, FormadorEmAccao.Fk_AccaoColumn) _
              .InnerJoin(Projecto.Pk_ProjectoColumn, Accao.Fk_ProjectoColumn) _
              .Where(Projecto.Columns.Pk_Projecto).IsEqualTo(proj.Pk_Projecto) _
              .And(FormadorEmAccao.Columns.Fk_Formador).IsEqualTo(Pk_Formador) _
