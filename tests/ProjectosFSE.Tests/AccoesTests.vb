@@ -333,6 +333,29 @@ Public Class AccoesTests
         Assert.Equal(primeira.Length - "Helena ".Length, File.ReadAllBytes(p).Length)
     End Sub
 
+    <Fact>
+    Public Sub EX04NoCEFAsHorasNaoLetivasSaoOsTemposDe50MinutosEmHoras()
+        Dim ini = Abre("btnCEF")
+        Dim ac As New Accao With {.Fk_Projecto = SessionData.ProjectoActivo.Pk_Projecto, .NumeroCurso = 1, .NumeroAccao = 1, .Designacao = "CEF", .DesignacaoTurma = "9.º CEF", .Fk_Turma = 1, .Ano = SessionData.ProjectoActivo.DataInicio.Year}
+        Call New AccoesServices().SaveAccao(ac)
+        NovoFormador(ac, "Maria Helena Araújo", 1, "201234569")
+        Dim m = Accoes(ini)
+
+        Dim ano = SessionData.ProjectoActivo.DataInicio.Year
+        Dim nome = "Resumo final " & ano & ".xls"
+        File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", nome))
+        Acha(Of btExportaResumoFinal)(m).btExelFormando.PerformClick()
+        Dim j = Ambiente.Janelas(Of JEscolheAnoLetivo).Single
+        j.cmbAno.SelectedValue = ano
+        j.btnOK.PerformClick()
+
+        Using s = File.OpenRead(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", nome)), r = Excel.ExcelReaderFactory.CreateBinaryReader(s)
+            Dim t = r.AsDataSet().Tables(0)
+            ' The suite's 18 non-teaching summaries, each a 50-minute period: 2 months of 3 and 6 of 2 give 2,5 and 1,67 hours.
+            Assert.Equal({"Maria Helena Araújo", "15,02"}, {0, 11}.Select(Function(c) CStr(t.Rows(1)(c))))
+        End Using
+    End Sub
+
 #Region "Passos"
 
     Private Shared Function Abre(medida As String) As Inicial
