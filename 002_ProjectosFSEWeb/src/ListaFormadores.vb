@@ -134,6 +134,7 @@ Public Class ListaFormadores
         Dim frm As Dto.FormadorView = currRow.Tag
 
         sFormadores.DeleteFormador(frm.idFormador)
+        lFormadores.Remove(frm)
         DGFormadores.Rows.Remove(currRow)
     End sub
 
