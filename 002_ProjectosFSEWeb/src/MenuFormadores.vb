@@ -88,6 +88,10 @@ Public Class MenuFormadores
     Private Sub btExcel_Click(sender As Object, e As EventArgs) Handles btExcel.Click
         Dim DT As DataTable = ListaFormadores1.GetDataTable
 
+        For Each anterior In Me.Controls.OfType(Of JPrint)().ToList()
+            Me.Controls.Remove(anterior)
+            anterior.Dispose()
+        Next
         Dim impressao As JPrint = New JPrint() With {.Visible = False}
         Me.Controls.Add(impressao)
         impressao.Print(DT.ExportToExcel, "formadores.xls", MilaLia.Core.Shared.DownloadContentType.Excel2)
