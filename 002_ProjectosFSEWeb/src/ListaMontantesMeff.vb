@@ -202,6 +202,10 @@ IHandle(Of Message.DocumentoImputacaoSaved)
         ' the file as a download.
         If (e.ColumnIndex = 1) Then
             Dim doc = CType(DGDocumentos.CurrentRow.Tag, DocumentosProjectoFSE)
+            For Each anterior In Controls.OfType(Of JPrint)().ToList()
+                Controls.Remove(anterior)
+                anterior.Dispose()
+            Next
             Dim p As New JPrint() With {.Visible = False}
             Controls.Add(p)
             p.Print(doc.Documento, doc.NomeFicheiro, MilaLia.Core.[Shared].DownloadContentType.Attachment)
