@@ -176,6 +176,36 @@ Public Class ExecucaoFinanceiraMeffTests
         Assert.Equal("60,00", lista.txtDifPercent.Text)
     End Sub
 
+    ''' <summary>The MEFF screen stays as it was left; a general document saved meanwhile reaches its totals.</summary>
+    <Fact>
+    Public Sub TotaisDoMEFFContamODocumentoGravadoNosDocumentosGerais()
+        Dim ini = Entra()
+        Dim lista = Menu(Of MenuMeff)(ini, "LblMEFF").ListaMontantesMeff
+        Assert.Equal("0,00", lista.txtTotalDesp.Text)
+
+        Dim docs = Menu(Of MenuDocumentosGlobal)(ini, "LblDocumentos")
+        docs.TabControl1.SelectedIndex = docs.tabGerais.TabIndex
+        Todos(Of MenuDocGeralNew)(docs).Single().cmdAdicionar.PerformClick()
+        Dim j = Dialogo(Of J_InserirDocumento)()
+        j.btAddForn.PerformClick()
+        Dim forn = Dialogo(Of J_InsereFornecedor)()
+        forn.txtNome.Text = "Papelaria Central"
+        forn.txtNIF.Text = "501234560"
+        forn.CmdGravar.PerformClick()
+        j.cmbSubRubrica.SelectedValue = 8
+        j.txtNumeroDocumentoRDF.Text = "12"
+        j.txtDataLancamento.Text = "15-10-2026"
+        j.txtValorDocumento.Text = "200"
+        j.txtPercentagemImputacao.Text = "100"
+        j.txtValorImputado.Text = "200"
+        j.CmdGravar.PerformClick()
+
+        Menu(Of MenuMeff)(ini, "LblMEFF")
+        Assert.Equal("200,00", lista.txtTotalDesp.Text)
+        Assert.Equal("170,00", lista.txtPercentagem.Text)
+        Assert.Equal("30,00", lista.txtDifPercent.Text)
+    End Sub
+
     <Fact>
     Public Sub ComunicacaoPOPHSobeDesceEApagaSe()
         Dim ini = Entra()
