@@ -106,6 +106,23 @@ Public Class FormandosFormadoresTests
     End Sub
 
     <Fact>
+    Public Sub FormandoApagadoNaoVoltaNaPesquisaNemNoRegisto()
+        Dim menu = Abre(Of MenuFormandos)("RVC", {"1001", "1002"})
+        Dim grelha = menu.ListaFormandos1.DGFormandos
+        grelha.CurrentCell = grelha.Rows.Cast(Of WF.DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "1002").Cells(2)
+        menu.ListaFormandos1.CmdRemoverFormando.PerformClick()
+        Sim()
+
+        menu.Pesquisa.txtPesquisa.Text = "bruno"
+        menu.Pesquisa.Button2.PerformClick()
+        Assert.Equal(0, grelha.Rows.Count)
+        menu.ckbRGPD.Checked = False
+        Sim()
+        Assert.Equal("Ana Beatriz Costa", Registos(BdItem.ProfissionalApl, "ListaFormandos"))
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub NumaMedidaSincronizadaNaoSeAcrescentamFormandosNemFormadores()
         Dim formandos = Abre(Of MenuFormandos)("EP", {"1001"})
         Assert.False(formandos.ListaFormandos1.CmdAdicionarFormando.Enabled)
