@@ -192,6 +192,23 @@ Public Class FormandosFormadoresTests
     End Sub
 
     <Fact>
+    Public Sub FormadorApagadoNaoEntraNoRegistoDosDadosPessoais()
+        Dim menu = Abre(Of MenuFormadores)("RVC", {})
+        Formador("Ana Pinto", "201234569")
+        Formador("Rui Manuel Azevedo", "204567892")
+        menu.PopulateForm()
+        Dim grelha = menu.ListaFormadores1.DGFormadores
+        grelha.CurrentCell = grelha.Rows(0).Cells(0)
+        menu.ListaFormadores1.CmdRemoverFormador.PerformClick()
+        Sim()
+
+        menu.ckbRGPD.Checked = False
+        Sim()
+        Assert.Equal("Rui Manuel Azevedo", Registos(BdItem.SisConRGPD, "ListaFormadores"))
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub CriaEditaEApagaUmFormadorComOsDadosDoPessoal()
         Dim menu = Abre(Of MenuFormadores)("RVC", {})
         Dim config = Domain.Factorys.ConfiguracoesFactory.Get()
