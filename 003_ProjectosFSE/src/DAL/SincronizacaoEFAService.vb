@@ -306,7 +306,6 @@ Namespace DAL
       Dim listaTurmas As List(Of Integer) = dt.Distinct(Of Integer)(Turma.Columns.Pk_Turma)
       Dim DicNomeTurmas As New Dictionary(Of Integer, String)
       Dim DicDesignacao As New Dictionary(Of Integer, String)
-      Dim DicFGHHH As New Dictionary(Of Integer, Integer)
 
       ' The first row seen for a class supplies its Nome and Designacao.
       For Each row As DataRow In dt.Rows
