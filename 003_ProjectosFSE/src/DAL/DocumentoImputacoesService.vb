@@ -128,8 +128,7 @@ Public Class DocumentoImputacoesService
                 ' minutes.
                 If _Total.Hours < 0 Then
                     Dim Temp As Int32 = 24 + _Total.Hours
-                    Dim Temp2 = New TimeSpan(Temp, _Total.Minutes, 0)
-                    _Total = Temp2
+                    _Total = New TimeSpan(Temp, _Total.Minutes, 0)
                 End If
                 _SomaHoras = _SomaHoras + _Total
             Next
