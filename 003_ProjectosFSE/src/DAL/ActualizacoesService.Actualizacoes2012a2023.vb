@@ -252,7 +252,7 @@ Namespace DAL
         ''' designations.
         ''' </summary>
         Private Sub Actualiza_2017_02_10()
-            '31-1-2017 #5916 Comparticipação das verbas na Formação em Competências Transversais
+            '31-1-2017 Comparticipação das verbas na Formação em Competências Transversais
             Dim str = "update rubricaestruturacustos set designacao = 'Internos permanentes de nível 1 a 4' where pk_rubricaestruturacustos =9 ;update rubricaestruturacustos set designacao = 'Internos permanentes de nível 5 a 8' where pk_rubricaestruturacustos =10 ;update rubricaestruturacustos set designacao = 'Internos eventuais de nível 1 a 4' where pk_rubricaestruturacustos =11 ;update rubricaestruturacustos set designacao = 'Internos eventuais de nível 5 a 8' where pk_rubricaestruturacustos =12 ;update rubricaestruturacustos set designacao = 'Externos de nível 1 a 4' where pk_rubricaestruturacustos =13 ;update rubricaestruturacustos set designacao = 'Externos de nível 5 a 8' where pk_rubricaestruturacustos =14 ;"
             SQL.X(DbLigFSE, str, SQL.EmptyParam)
         End Sub
