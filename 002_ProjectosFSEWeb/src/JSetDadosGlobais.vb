@@ -168,8 +168,7 @@ Public Class JSetDadosGlobais
         ' sub-category matches no branch.
         If ids.Any = False Then Return New List(Of Documento)
 
-        Dim docs = New DocumentoCollection().Where(Documento.Columns.Pk_Documento, SubSonic.Comparison.In, ids).Load.GetList
-        Return docs
+        Return New DocumentoCollection().Where(Documento.Columns.Pk_Documento, SubSonic.Comparison.In, ids).Load.GetList
     End Function
 
     Private Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click

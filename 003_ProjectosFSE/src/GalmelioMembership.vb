@@ -98,14 +98,12 @@ Public Class GalmelioMembership
     End Function
 
     Public Shared Function GetUser(ByVal login As String) As MembershipUser
-        Dim user = I9Provider.GetUser(login, False)
-        Return user
+        Return I9Provider.GetUser(login, False)
     End Function
 
     Public Shared Function GetUser(ByVal userId As Integer) As MembershipUser
         ' The cast to Object selects the provider-key overload instead of the user-name one.
-        Dim user = I9Provider.GetUser(CType(userId, Object), False)
-        Return user
+        Return I9Provider.GetUser(CType(userId, Object), False)
     End Function
 
     Public Shared Function CreateUser(ByVal login As String, ByVal password As String, ByVal email As String) As MembershipUser
@@ -161,8 +159,7 @@ Public Class GalmelioMembership
     Public Shared Function GetFullUserName(ByVal idUser As Integer) As String
         Dim strConn = System.Configuration.ConfigurationManager.AppSettings("ConexaoUtilizadores")
         ' FirstCell gives an empty string when the user has no name row.
-        Dim nomeUtilizador = SQL.Q(strConn, "select Nome from NomesUtilizadores where FK_Utilizador = " & idUser).FirstCell("")
-        Return nomeUtilizador
+        Return SQL.Q(strConn, "select Nome from NomesUtilizadores where FK_Utilizador = " & idUser).FirstCell("")
     End Function
 
 

@@ -88,8 +88,7 @@ Namespace DAL
             Dim matrizCol As IEnumerable(Of Integer) = MilaLia.Core.Extensions.Collections.Lists.Distinct(Of InovarProfissionalDAL.DAL.DistribuicaoCurricular, Integer)(ListaDistributed, InovarProfissionalDAL.DAL.DistribuicaoCurricular.Columns.Fk_MatrizCurricular)
             Dim ListaMatriz = DB.Select().From(InovarProfissionalDAL.DAL.MatrizCurricular.Schema).Where(InovarProfissionalDAL.DAL.MatrizCurricular.Columns.Pk_MatrizCurricular).In(matrizCol).ExecuteAsCollection(Of InovarProfissionalDAL.DAL.MatrizCurricularCollection)()
             Dim ListaCompForm As IEnumerable(Of Integer) = MilaLia.Core.Extensions.Collections.Lists.Distinct(Of InovarProfissionalDAL.DAL.MatrizCurricular, Integer)(ListaMatriz, InovarProfissionalDAL.DAL.MatrizCurricular.Columns.Fk_ComponenteFormacao)
-            Dim ListaComponentesFormacao = InovarProfissionalDAL.DAL.DB.Select().From(InovarProfissionalDAL.DAL.ComponenteFormacao.Schema).Where(InovarProfissionalDAL.DAL.ComponenteFormacao.Columns.Pk_ComponenteFormacao).In(ListaCompForm).ExecuteAsCollection(Of InovarProfissionalDAL.DAL.DistribuicaoCurricularCollection)()
-            Return ListaComponentesFormacao
+            Return InovarProfissionalDAL.DAL.DB.Select().From(InovarProfissionalDAL.DAL.ComponenteFormacao.Schema).Where(InovarProfissionalDAL.DAL.ComponenteFormacao.Columns.Pk_ComponenteFormacao).In(ListaCompForm).ExecuteAsCollection(Of InovarProfissionalDAL.DAL.DistribuicaoCurricularCollection)()
 
         End Function
 

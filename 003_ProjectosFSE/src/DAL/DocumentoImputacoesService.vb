@@ -43,8 +43,7 @@ Public Class DocumentoImputacoesService
     Public Function GetFormadorDocImputacoes(Fk_Documento As Int32) As Formador
         ' Looks the charge row up by its linked Documento, not by its own key.
         Dim _DocI = New DocumentoImputacao(DocumentoImputacao.Columns.Fk_Documento, Fk_Documento)
-        Dim _Formador = New Formador(_DocI.Fk_Formador)
-        Return _Formador
+        Return New Formador(_DocI.Fk_Formador)
     End Function
     Public Function GetImputacaoVencimento(Fk_Projecto As Int32, Ano As Int32, Fk_Mes As Int32) As ImputacaoVencimento
         ' Returns Nothing when the project has no record for that year and month, which callers
@@ -53,12 +52,10 @@ Public Class DocumentoImputacoesService
             .And(ImputacaoVencimento.Columns.Fk_Mes).IsEqualTo(Fk_Mes).And(ImputacaoVencimento.Columns.Fk_Projecto).IsEqualTo(Fk_Projecto).ExecuteSingle(Of ImputacaoVencimento)()
     End Function
     Public Function GetMesesBloqueadosDoProjecto(Pk_Projecto As Int32) As MesesImputacaoCollection
-        Dim _Coll = New MesesImputacaoCollection().Where(MesesImputacao.Columns.Fk_Projecto, Pk_Projecto).Load
-        Return _Coll
+        Return New MesesImputacaoCollection().Where(MesesImputacao.Columns.Fk_Projecto, Pk_Projecto).Load
     End Function
     Public Function GetMesesNaoBloqueadosDoProjecto(Pk_Projecto As Int32) As MesesImputacaoCollection
-        Dim _Coll = New MesesImputacaoCollection().Where(MesesImputacao.Columns.Fk_Projecto, Pk_Projecto).Load
-        Return _Coll
+        Return New MesesImputacaoCollection().Where(MesesImputacao.Columns.Fk_Projecto, Pk_Projecto).Load
     End Function
     Public Function GetDocumento(Pk_Documento As Int32) As DocumentoImputacao
         ' The argument is matched against Fk_Documento, so this returns the charge row linked to

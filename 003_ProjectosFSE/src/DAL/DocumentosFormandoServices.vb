@@ -191,8 +191,7 @@ Public Class DocumentosFormandoServices
         Dim ListaAcc As New AccaoCollection
         ListaAcc = New AccaoCollection().Where(Accao.Columns.Fk_Projecto, Fk_Projecto).Load
         Dim ListaIdsAccao As IEnumerable(Of Integer) = ListaAcc.Distinct(Of Integer)(Accao.Columns.Pk_Accao)
-        Dim lg As FormandoEmAccao = DB.Select.From(FormandoEmAccao.Schema).Where(FormandoEmAccao.Columns.Fk_Formando).IsEqualTo(Pk_Formando).And(FormandoEmAccao.Columns.Fk_Accao).In(ListaIdsAccao).ExecuteSingle(Of FormandoEmAccao)
-        Return lg
+        Return DB.Select.From(FormandoEmAccao.Schema).Where(FormandoEmAccao.Columns.Fk_Formando).IsEqualTo(Pk_Formando).And(FormandoEmAccao.Columns.Fk_Accao).In(ListaIdsAccao).ExecuteSingle(Of FormandoEmAccao)
     End Function
 
     ''' <summary>
@@ -203,8 +202,7 @@ Public Class DocumentosFormandoServices
         Dim ListaAcc As New AccaoCollection
         ListaAcc = New AccaoCollection().Where(Accao.Columns.Fk_Projecto, Fk_Projecto).Load
         Dim ListaIdsAccao As IEnumerable(Of Integer) = ListaAcc.Distinct(Of Integer)(Accao.Columns.Pk_Accao)
-        Dim lg As FormandoEmAccaoCollection = DB.Select.From(FormandoEmAccao.Schema).Where(FormandoEmAccao.Columns.Fk_Formando).In(ListaPk_Formando).And(FormandoEmAccao.Columns.Fk_Accao).In(ListaIdsAccao).ExecuteAsCollection(Of FormandoEmAccaoCollection)
-        Return lg
+        Return DB.Select.From(FormandoEmAccao.Schema).Where(FormandoEmAccao.Columns.Fk_Formando).In(ListaPk_Formando).And(FormandoEmAccao.Columns.Fk_Accao).In(ListaIdsAccao).ExecuteAsCollection(Of FormandoEmAccaoCollection)
     End Function
     ''' <param name="escalao">inteiro do escalão</param>
     Public Function GetValorPorEscalao(idProjecto As Integer, escalao As String) As Double

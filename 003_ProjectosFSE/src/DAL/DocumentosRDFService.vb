@@ -5,8 +5,7 @@ Namespace DAL
 #Region "Documentos Rdf"
 
         Public Function GetListaFornecedores() As FornecedorCollection
-            Dim oCol = New FornecedorCollection().Load()
-            Return oCol
+            Return New FornecedorCollection().Load()
         End Function
 
         Public Function GetListaIDRegistosRDFUsadosMapaDocumentos(IDProjecto As Integer) As List(Of Integer)
@@ -21,11 +20,9 @@ Namespace DAL
         ''' </summary>
         Public Function GetPkFornecedor(NIF As String, fkFornecedor As Integer) As Integer
             If NIF <> "" And NIF <> "0" Then
-                Dim pkFornr = New Fornecedor(Fornecedor.Columns.NIF, NIF).Pk_Fornecedor
-                Return pkFornr
+                Return New Fornecedor(Fornecedor.Columns.NIF, NIF).Pk_Fornecedor
             Else
-                Dim pkFornr = New Fornecedor(Fornecedor.Columns.Fk_FornecedorGestContEsc, fkFornecedor).Pk_Fornecedor
-                Return pkFornr
+                Return New Fornecedor(Fornecedor.Columns.Fk_FornecedorGestContEsc, fkFornecedor).Pk_Fornecedor
             End If
 
         End Function

@@ -63,8 +63,7 @@ Public Class DocumentosServices
 
     Public Function GetDocumentosDoMEFF(ByVal Pk_proj As Integer, ByVal MeffSelecionada As Integer) As DocumentoCollection
         ' Both filters apply, so a MEFF id from another project returns nothing.
-        Dim lDocs As DocumentoCollection = DB.Select.From(Documento.Schema).Where(Documento.Columns.Fk_MEFF).IsEqualTo(MeffSelecionada).And(Documento.Columns.Fk_Projecto).IsEqualTo(Pk_proj).OrderDesc(Documento.Columns.DataDocDespesa, Documento.Columns.NumeroDocGeral).ExecuteAsCollection(Of DocumentoCollection)
-        Return lDocs
+        Return DB.Select.From(Documento.Schema).Where(Documento.Columns.Fk_MEFF).IsEqualTo(MeffSelecionada).And(Documento.Columns.Fk_Projecto).IsEqualTo(Pk_proj).OrderDesc(Documento.Columns.DataDocDespesa, Documento.Columns.NumeroDocGeral).ExecuteAsCollection(Of DocumentoCollection)
     End Function
 
     Public Function GetRubricasDoProjecto(ByVal Pk_Projecto As Integer) As RubricaEstruturaCustosCollection

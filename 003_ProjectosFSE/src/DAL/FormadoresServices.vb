@@ -31,8 +31,7 @@ Public Class FormadoresServices
     End Function
 
     Public Function GetFormador(Pk_Formador As Integer) As Formador
-        Dim f As Formador = New Formador(Pk_Formador)
-        Return f
+        Return New Formador(Pk_Formador)
     End Function
 
 

@@ -213,8 +213,7 @@ Namespace DAL
             cp3 = CodPosta.CP3
             localidade = CodPosta.Localidade
 
-            Dim CP As String = codigo & If(cp3 = "", "", "-" & cp3) & " " & localidade
-            Return CP
+            Return codigo & If(cp3 = "", "", "-" & cp3) & " " & localidade
           Else
             Return ""
           End If

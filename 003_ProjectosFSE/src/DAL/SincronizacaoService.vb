@@ -38,8 +38,7 @@ Public Class SincronizacaoService
                     Dim codigo As String = cp.Codigo
                     Dim cp3 As String = cp.CP3
                     Dim localiade As String = cp.Localidade
-                    Dim cps As String = codigo & If(cp3 = "", "", "-" & cp3) & " " & localiade
-                    Return cps
+                    Return codigo & If(cp3 = "", "", "-" & cp3) & " " & localiade
                 End If
             End If
         End If
