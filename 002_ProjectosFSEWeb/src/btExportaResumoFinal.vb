@@ -49,7 +49,7 @@ Public Class btExportaResumoFinal
         ' Both dictionaries are keyed by month number only (1-12). That works because September to
         ' June never repeats a month, even though two calendar years are involved.
         Dim LTDTS As New Dictionary(Of Integer, DataTable)
-        Dim LTDTHNL As New Dictionary(Of Integer, Dictionary(Of String, Double))
+        Dim HorasNaoLectivasPorMes As New Dictionary(Of Integer, Dictionary(Of String, Double))
 
         Dim bdsql As New ProjectosFSE.DAL.BDConnFunctionsDocFormador()
 
@@ -62,7 +62,7 @@ Public Class btExportaResumoFinal
             listaMeses.Add(New Date(anoLetivo, m, 1))
             LTDTS(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().DaDTComCargasHorarias(SessionData.ProjectoActivo.Fk_Medida, anoLetivo,
                                                                                                m, ListaIDs, SessionData.ProjectoActivo.Pk_Projecto, Nothing)
-            LTDTHNL(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().GetNumeroHorasNaoLectivoasProfessor(ListaNIFs, New Date(anoLetivo, m, 1),
+            HorasNaoLectivasPorMes(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().GetNumeroHorasNaoLectivoasProfessor(ListaNIFs, New Date(anoLetivo, m, 1),
                                                                                                New Date(anoLetivo, m, DateTime.DaysInMonth(anoLetivo, m)),
                                                                                                SessionData.ProjectoActivo.Fk_Medida, SessionData.ProjectoActivo.Pk_Projecto, ListaTurmas)
         Next
@@ -72,7 +72,7 @@ Public Class btExportaResumoFinal
             listaMeses.Add(New Date(anoLetivo + 1, m, 1))
             LTDTS(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().DaDTComCargasHorarias(SessionData.ProjectoActivo.Fk_Medida, anoLetivo + 1,
                                                                                                m, ListaIDs, SessionData.ProjectoActivo.Pk_Projecto, Nothing)
-            LTDTHNL(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().GetNumeroHorasNaoLectivoasProfessor(ListaNIFs, New Date(anoLetivo + 1, m, 1),
+            HorasNaoLectivasPorMes(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().GetNumeroHorasNaoLectivoasProfessor(ListaNIFs, New Date(anoLetivo + 1, m, 1),
                                                                                                New Date(anoLetivo + 1, m, DateTime.DaysInMonth(anoLetivo + 1, m)),
                                                                                                SessionData.ProjectoActivo.Fk_Medida, SessionData.ProjectoActivo.Pk_Projecto, ListaTurmas)
         Next
@@ -120,7 +120,7 @@ Public Class btExportaResumoFinal
             Linha.Add(c.Nome)
             Dim horas As Double = 0
             For Each m In listaMeses
-                Dim hl = LTDTHNL(m.Month).Try(c.NIF, 0.0)
+                Dim hl = HorasNaoLectivasPorMes(m.Month).Try(c.NIF, 0.0)
                 horas = horas + hl
                 ' Values are rounded to 2 places, with midpoints away from zero (2.125 gives
                 ' 2.13). Totals are rounded from the unrounded sum, so they can differ from the
