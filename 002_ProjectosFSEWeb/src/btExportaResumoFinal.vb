@@ -48,7 +48,7 @@ Public Class btExportaResumoFinal
 
         ' Both dictionaries are keyed by month number only (1-12). That works because September to
         ' June never repeats a month, even though two calendar years are involved.
-        Dim LTDTS As New Dictionary(Of Integer, DataTable)
+        Dim CargasHorariasPorMes As New Dictionary(Of Integer, DataTable)
         Dim HorasNaoLectivasPorMes As New Dictionary(Of Integer, Dictionary(Of String, Double))
 
         Dim bdsql As New ProjectosFSE.DAL.BDConnFunctionsDocFormador()
@@ -60,7 +60,7 @@ Public Class btExportaResumoFinal
         ' September to December fall in the school year's first year (anoLetivo).
         For m = 9 To 12
             listaMeses.Add(New Date(anoLetivo, m, 1))
-            LTDTS(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().DaDTComCargasHorarias(SessionData.ProjectoActivo.Fk_Medida, anoLetivo,
+            CargasHorariasPorMes(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().DaDTComCargasHorarias(SessionData.ProjectoActivo.Fk_Medida, anoLetivo,
                                                                                                m, ListaIDs, SessionData.ProjectoActivo.Pk_Projecto, Nothing)
             HorasNaoLectivasPorMes(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().GetNumeroHorasNaoLectivoasProfessor(ListaNIFs, New Date(anoLetivo, m, 1),
                                                                                                New Date(anoLetivo, m, DateTime.DaysInMonth(anoLetivo, m)),
@@ -70,7 +70,7 @@ Public Class btExportaResumoFinal
         ' January to June fall in the following year, so 2023 covers September 2023 to June 2024.
         For m = 1 To 6
             listaMeses.Add(New Date(anoLetivo + 1, m, 1))
-            LTDTS(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().DaDTComCargasHorarias(SessionData.ProjectoActivo.Fk_Medida, anoLetivo + 1,
+            CargasHorariasPorMes(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().DaDTComCargasHorarias(SessionData.ProjectoActivo.Fk_Medida, anoLetivo + 1,
                                                                                                m, ListaIDs, SessionData.ProjectoActivo.Pk_Projecto, Nothing)
             HorasNaoLectivasPorMes(m) = New ProjectosFSE.DAL.BDConnFunctionsDocFormador().GetNumeroHorasNaoLectivoasProfessor(ListaNIFs, New Date(anoLetivo + 1, m, 1),
                                                                                                New Date(anoLetivo + 1, m, DateTime.DaysInMonth(anoLetivo + 1, m)),
@@ -133,7 +133,7 @@ Public Class btExportaResumoFinal
             Dim totalh = 0.0
             For Each m1 In listaMeses
                 Dim sum = 0.0
-                Dim DT1 = LTDTS(m1.Month)
+                Dim DT1 = CargasHorariasPorMes(m1.Month)
                 Dim DR = DT1.Select("FK_Professor = " & c.Fk_Professor)
                 If DR.Length > 0 Then
                     ' Only the first matching row for the professor in that month is counted.
