@@ -58,13 +58,6 @@ Public Class TabFormadores
         ' in ActualizaGrid would not exist.
         If DGListaFormadores.Columns.Count = 0 Then Exit Sub
 
-        Dim totalSalaAno1 As Double = 0
-        Dim totalFctAno1 As Double = 0
-        Dim totalSalaAno2 As Double = 0
-        Dim totalFctAno2 As Double = 0
-        Dim totalSala As Double = 0
-        Dim totalFct As Double = 0
-
         AddExtendedHeaders()
 
         DGListaFormadores.Clear()
@@ -85,31 +78,13 @@ Public Class TabFormadores
             Dim horasFCTTotal As Double = UtilService.ArredondaParaExcelPOPH(f.horasFCTTotal)
             ' The value order must match the column order, dgtFormador then col2 to col7.
             DGListaFormadores.Rows.Add(f.nomeFormador, horasSalaAno1, horasFCTAno1, horasSalaAno2, horasFCTAno2, horasSalaTotal, horasFCTTotal)
-            totalSalaAno1 += f.horasSalaAno1
-            totalFctAno1 += f.horasFctAno1
-
-            totalSalaAno2 += f.horasSalaAno2
-            totalFctAno2 += f.horasFctAno2
-
-            totalSala += f.horasSalaTotal
-            totalFct += f.horasFctTotal
             ' Tag holds the row's DTO so the double-click handler and ActualizaGrid can read it
             ' back. It is set on LastRow right after Add, before the sort reorders the rows.
             DGListaFormadores.LastRow.Tag = f
         Next
         DGListaFormadores.Sort(dgtFormador, ListSortDirection.Ascending)
 
-        Dim totalFctAnosIaF As Double = totalFctAno1 + totalFctAno2
-        Dim totalSalaAnosIaF As Double = totalSalaAno1 + totalSalaAno2
-        txtTotalSalaAno1.Text = totalSalaAno1.ToString("N02")
-        txtTotalFctAno1.Text = totalFctAno1.ToString("N02")
-        txtTotalSalaAno2.Text = totalSalaAno2.ToString("N02")
-        txtTotalFctAno2.Text = totalFctAno2.ToString("N02")
-
-        txtTotalSala.Text = totalSala.ToString("N02")
-        txtTotalFct.Text = totalFctAnosIaF.ToString("N02")
-
-        txtTotalSala.Text = totalSalaAnosIaF.ToString("N02")
+        PreencheTotais()
     End Sub
 
     Private Sub DGListaFormadores_CellDoubleClick(
@@ -152,6 +127,15 @@ Public Class TabFormadores
             End If
         Next
 
+        PreencheTotais()
+        DGListaFormadores.Update()
+    End Sub
+
+    ''' <summary>
+    ''' The footer totals add the unrounded hours of each row's DTO. The Sala and FCT grand totals
+    ''' are the sums of the two yearly totals.
+    ''' </summary>
+    Private Sub PreencheTotais()
         Dim totalSalaAno1 As Double = 0
         Dim totalFctAno1 As Double = 0
         Dim totalSalaAno2 As Double = 0
@@ -169,6 +153,5 @@ Public Class TabFormadores
         txtTotalFctAno2.Text = totalFctAno2.ToString("N02")
         txtTotalFct.Text = (totalFctAno1 + totalFctAno2).ToString("N02")
         txtTotalSala.Text = (totalSalaAno1 + totalSalaAno2).ToString("N02")
-        DGListaFormadores.Update()
     End Sub
 End Class

@@ -69,14 +69,6 @@ Public Class TabFormadores3Anos
         txtFCT.Text = _FCT
         txtSalaEDesd.Text = _SalaDesd
         Dim formadores As List(Of DadosFormadorAccao) = (New FormadoresServices).GetListaFormadoresDoCurso(_Curso.Pk_Accao)
-        Dim totalSalaAno1 As Double = 0
-        Dim totalFctAno1 As Double = 0
-        Dim totalSalaAno2 As Double = 0
-        Dim totalFctAno2 As Double = 0
-        Dim totalSalaAno3 As Double = 0
-        Dim totalFctAno3 As Double = 0
-        Dim totalSala As Double = 0
-        Dim totalFct As Double = 0
 
         For Each item As DadosFormadorAccao In formadores
             Dim horasSalaAno1 As Double = UtilService.ArredondaParaExcelPOPH(item.horasSalaAno1)
@@ -99,16 +91,6 @@ Public Class TabFormadores3Anos
                         horasSalaTotal,
                         horasFctTotal)
 
-            ' Footer totals add the raw hours, while the cells show values passed through
-            ' ArredondaParaExcelPOPH, so a footer can differ from the sum of the shown cells.
-            totalSalaAno1 += item.horasSalaAno1
-            totalFctAno1 += item.horasFctAno1
-            totalSalaAno2 += item.horasSalaAno2
-            totalFctAno2 += item.horasFctAno2
-            totalSalaAno3 += item.horasSalaAno3
-            totalFctAno3 += item.horasFctAno3
-            totalSala += item.horasSalaTotal
-            totalFct += item.horasFctTotal
             ' The row's Tag holds its DadosFormadorAccao. The double-click handler and
             ' ActualizaGrid read it back, so it must be set on the row just added and before the
             ' sort reorders rows.
@@ -117,18 +99,40 @@ Public Class TabFormadores3Anos
         'ordina la grid
         DGListaFormadores.Sort(dgtFormador, System.ComponentModel.ListSortDirection.Ascending)
 
-        ' Column totals are built from the three per-year sums. For example, FCT hours of 10, 20
-        ' and 5 give 35,00.
-        Dim totalHoras As Double = totalFctAno1 + totalFctAno2 + totalFctAno3
-        Dim totalHorasSala As Double = totalSalaAno1 + totalSalaAno2 + totalSalaAno3
+        PreencheTotais()
+    End Sub
+
+    ''' <summary>
+    ''' Footer totals add the raw hours of each row's DTO, while the cells show values passed
+    ''' through ArredondaParaExcelPOPH, so a footer can differ from the sum of the shown cells.
+    ''' Column totals are built from the three per-year sums. For example, FCT hours of 10, 20
+    ''' and 5 give 35,00.
+    ''' </summary>
+    Private Sub PreencheTotais()
+        Dim totalSalaAno1 As Double = 0
+        Dim totalFctAno1 As Double = 0
+        Dim totalSalaAno2 As Double = 0
+        Dim totalFctAno2 As Double = 0
+        Dim totalSalaAno3 As Double = 0
+        Dim totalFctAno3 As Double = 0
+        For Each row As DataGridViewRow In DGListaFormadores.Rows
+            Dim dados As DadosFormadorAccao = CType(row.Tag, DadosFormadorAccao)
+            If dados Is Nothing Then Continue For
+            totalSalaAno1 += dados.horasSalaAno1
+            totalFctAno1 += dados.horasFctAno1
+            totalSalaAno2 += dados.horasSalaAno2
+            totalFctAno2 += dados.horasFctAno2
+            totalSalaAno3 += dados.horasSalaAno3
+            totalFctAno3 += dados.horasFctAno3
+        Next
         txtTotalSalaAno1.Text = totalSalaAno1.ToString("N02")
         txtTotalFctAno1.Text = totalFctAno1.ToString("N02")
         txtTotalSalaAno2.Text = totalSalaAno2.ToString("N02")
         txtTotalFctAno2.Text = totalFctAno2.ToString("N02")
         lblTotalSalaAno3.Text = totalSalaAno3.ToString("N02")
         lblHorasFCTAno3.Text = totalFctAno3.ToString("N02")
-        txtTotalFct.Text = totalHoras.ToString("N02")
-        txtTotalSala.Text = totalHorasSala.ToString("N02")
+        txtTotalFct.Text = (totalFctAno1 + totalFctAno2 + totalFctAno3).ToString("N02")
+        txtTotalSala.Text = (totalSalaAno1 + totalSalaAno2 + totalSalaAno3).ToString("N02")
     End Sub
 
 #End Region
@@ -191,30 +195,7 @@ Public Class TabFormadores3Anos
 
             End If
         Next
-        Dim totalSalaAno1 As Double = 0
-        Dim totalFctAno1 As Double = 0
-        Dim totalSalaAno2 As Double = 0
-        Dim totalFctAno2 As Double = 0
-        Dim totalSalaAno3 As Double = 0
-        Dim totalFctAno3 As Double = 0
-        For Each row As DataGridViewRow In DGListaFormadores.Rows
-            Dim dados As DadosFormadorAccao = CType(row.Tag, DadosFormadorAccao)
-            If dados Is Nothing Then Continue For
-            totalSalaAno1 += dados.horasSalaAno1
-            totalFctAno1 += dados.horasFctAno1
-            totalSalaAno2 += dados.horasSalaAno2
-            totalFctAno2 += dados.horasFctAno2
-            totalSalaAno3 += dados.horasSalaAno3
-            totalFctAno3 += dados.horasFctAno3
-        Next
-        txtTotalSalaAno1.Text = totalSalaAno1.ToString("N02")
-        txtTotalFctAno1.Text = totalFctAno1.ToString("N02")
-        txtTotalSalaAno2.Text = totalSalaAno2.ToString("N02")
-        txtTotalFctAno2.Text = totalFctAno2.ToString("N02")
-        lblTotalSalaAno3.Text = totalSalaAno3.ToString("N02")
-        lblHorasFCTAno3.Text = totalFctAno3.ToString("N02")
-        txtTotalFct.Text = (totalFctAno1 + totalFctAno2 + totalFctAno3).ToString("N02")
-        txtTotalSala.Text = (totalSalaAno1 + totalSalaAno2 + totalSalaAno3).ToString("N02")
+        PreencheTotais()
         DGListaFormadores.Update()
     End Sub
 

@@ -90,17 +90,6 @@ Public Class TabFormadores4Anos : Inherits UserControlBase
 
         Dim lista = New FormadoresServices().GetListaFormadoresDoCurso(_Curso.Pk_Accao)
 
-        Dim totalSalaAno1 As Double = 0
-        Dim totalFCTAno1 As Double = 0
-        Dim totalSalaAno2 As Double = 0
-        Dim totalFCTAno2 As Double = 0
-        Dim totalSalaAno3 As Double = 0
-        Dim totalFCTAno3 As Double = 0
-        Dim totalSalaAno4 As Double = 0
-        Dim totalFCTAno4 As Double = 0
-        Dim totalSalaTotal As Double = 0
-        Dim totalFCTTotal As Double = 0
-
         For Each fc In lista
             Dim _horasSalaAno1 As Double = UtilService.ArredondaParaExcelPOPH(fc.horasSalaAno1)
             Dim _horasFctAno1 As Double = UtilService.ArredondaParaExcelPOPH(fc.horasFctAno1)
@@ -127,19 +116,6 @@ Public Class TabFormadores4Anos : Inherits UserControlBase
                                                         _horasSalaTotal,
                                                         _horasFctTotal
                                                        })
-            ' The footer totals add the unrounded hours, so they can differ from the sum of the
-            ' rounded values shown in the cells.
-            totalSalaAno1 += fc.horasSalaAno1
-            totalFCTAno1 += fc.horasFctAno1
-            totalSalaAno2 += fc.horasSalaAno2
-            totalFCTAno2 += fc.horasFctAno2
-            totalSalaAno3 += fc.horasSalaAno3
-            totalFCTAno3 += fc.horasFctAno3
-            totalSalaAno4 += fc.horasSalaAno4
-            totalFCTAno4 += fc.horasFctAno4
-
-            totalSalaTotal += fc.horasSalaTotal
-            totalFCTTotal += fc.horasFctTotal
 
             ' The row's Tag holds its DTO. The double-click handler and ActualizaGrid read it
             ' back. LastRow is the row just added, so this must run before the Sort below.
@@ -148,12 +124,34 @@ Public Class TabFormadores4Anos : Inherits UserControlBase
 
         ' Sorting happens after all rows are added, and each Tag stays with its row.
         Me.DGListaFormadores.Sort(dgtFormador, System.ComponentModel.ListSortDirection.Ascending)
-        ' The footer grand totals are the sums of the four yearly totals, not of the per-trainer
-        ' total columns.
-        Dim _totalFct As Double = totalFCTAno1 + totalFCTAno2 + totalFCTAno3 + totalFCTAno4
-        Dim _TotalSala As Double = totalSalaAno1 + totalSalaAno2 + totalSalaAno3 + totalSalaAno4
+        PreencheTotais()
+    End Sub
 
-
+    ''' <summary>
+    ''' The footer totals add the unrounded hours of each row's DTO, so they can differ from the
+    ''' sum of the rounded values shown in the cells. The footer grand totals are the sums of the
+    ''' four yearly totals, not of the per-trainer total columns.
+    ''' </summary>
+    Private Sub PreencheTotais()
+        Dim totalSalaAno1 As Double = 0
+        Dim totalFCTAno1 As Double = 0
+        Dim totalSalaAno2 As Double = 0
+        Dim totalFCTAno2 As Double = 0
+        Dim totalSalaAno3 As Double = 0
+        Dim totalFCTAno3 As Double = 0
+        Dim totalSalaAno4 As Double = 0
+        Dim totalFCTAno4 As Double = 0
+        For Each row As DataGridViewRow In Me.DGListaFormadores.Rows
+            Dim fc = CType(row.Tag, DadosFormadorAccao)
+            totalSalaAno1 += fc.horasSalaAno1
+            totalFCTAno1 += fc.horasFctAno1
+            totalSalaAno2 += fc.horasSalaAno2
+            totalFCTAno2 += fc.horasFctAno2
+            totalSalaAno3 += fc.horasSalaAno3
+            totalFCTAno3 += fc.horasFctAno3
+            totalSalaAno4 += fc.horasSalaAno4
+            totalFCTAno4 += fc.horasFctAno4
+        Next
         Me.txtTotalSalaAno1.Text = totalSalaAno1.ToString("N02")
         Me.txtTotalFctAno1.Text = totalFCTAno1.ToString("N02")
         Me.txtTotalSalaAno2.Text = totalSalaAno2.ToString("N02")
@@ -162,10 +160,8 @@ Public Class TabFormadores4Anos : Inherits UserControlBase
         Me.lblHorasFCTAno3.Text = totalFCTAno3.ToString("N02")
         Me.lblTotalSalaAno4.Text = totalSalaAno4.ToString("N02")
         Me.lblHorasFCTAno4.Text = totalFCTAno4.ToString("N02")
-
-        Me.txtTotalFct.Text = _totalFct.ToString("N02")
-        Me.txtTotalSala.Text = _TotalSala.ToString("N02")
-
+        Me.txtTotalFct.Text = (totalFCTAno1 + totalFCTAno2 + totalFCTAno3 + totalFCTAno4).ToString("N02")
+        Me.txtTotalSala.Text = (totalSalaAno1 + totalSalaAno2 + totalSalaAno3 + totalSalaAno4).ToString("N02")
     End Sub
 
     Private Sub TabFormadores_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -247,35 +243,7 @@ Public Class TabFormadores4Anos : Inherits UserControlBase
                 row.Cells(10).Value = _horasFctTotal
             End If
         Next
-        Dim totalSalaAno1 As Double = 0
-        Dim totalFCTAno1 As Double = 0
-        Dim totalSalaAno2 As Double = 0
-        Dim totalFCTAno2 As Double = 0
-        Dim totalSalaAno3 As Double = 0
-        Dim totalFCTAno3 As Double = 0
-        Dim totalSalaAno4 As Double = 0
-        Dim totalFCTAno4 As Double = 0
-        For Each row As DataGridViewRow In Me.DGListaFormadores.Rows
-            Dim fc = CType(row.Tag, DadosFormadorAccao)
-            totalSalaAno1 += fc.horasSalaAno1
-            totalFCTAno1 += fc.horasFctAno1
-            totalSalaAno2 += fc.horasSalaAno2
-            totalFCTAno2 += fc.horasFctAno2
-            totalSalaAno3 += fc.horasSalaAno3
-            totalFCTAno3 += fc.horasFctAno3
-            totalSalaAno4 += fc.horasSalaAno4
-            totalFCTAno4 += fc.horasFctAno4
-        Next
-        Me.txtTotalSalaAno1.Text = totalSalaAno1.ToString("N02")
-        Me.txtTotalFctAno1.Text = totalFCTAno1.ToString("N02")
-        Me.txtTotalSalaAno2.Text = totalSalaAno2.ToString("N02")
-        Me.txtTotalFctAno2.Text = totalFCTAno2.ToString("N02")
-        Me.lblTotalSalaAno3.Text = totalSalaAno3.ToString("N02")
-        Me.lblHorasFCTAno3.Text = totalFCTAno3.ToString("N02")
-        Me.lblTotalSalaAno4.Text = totalSalaAno4.ToString("N02")
-        Me.lblHorasFCTAno4.Text = totalFCTAno4.ToString("N02")
-        Me.txtTotalFct.Text = (totalFCTAno1 + totalFCTAno2 + totalFCTAno3 + totalFCTAno4).ToString("N02")
-        Me.txtTotalSala.Text = (totalSalaAno1 + totalSalaAno2 + totalSalaAno3 + totalSalaAno4).ToString("N02")
+        PreencheTotais()
         DGListaFormadores.Update()
     End Sub
 
