@@ -1433,16 +1433,7 @@ Namespace DAL
 
       Dim listaDTOCaracterizacao As New List(Of DTOFSEAccoesCaracterizacao)
       ' Subjects with summaries only in later years are added to the year-1 table with 0 hours.
-      For Each dtOutro As DataTable In {dtAno2, dtAno3}
-        If dtOutro Is Nothing Then
-          Continue For
-        End If
-        For Each rowOutro As DataRow In dtOutro.Rows
-          If dtAno1.Select("Pk_Disciplina = " & CInt(rowOutro.Item("Pk_Disciplina"))).Length = 0 Then
-            dtAno1.Rows.Add(rowOutro.Item("Pk_Disciplina"), 0)
-          End If
-        Next
-      Next
+      AcrescentaChavesDosOutrosAnos(dtAno1, "Pk_Disciplina", dtAno2, dtAno3)
       For Each rowAno1 As DataRow In dtAno1.Rows
         Dim Fk_Disciplina As Integer = rowAno1.Item("Pk_Disciplina")
         Dim Normal1 As Double = UtilService.CDouble(rowAno1.Item("Tempo"))
@@ -1688,6 +1679,23 @@ Namespace DAL
     End Function
 
     ''' <summary>
+    ''' Adds to the year-1 table, with 0 hours, each key of the later tables that it lacks. A later
+    ''' table that is Nothing is skipped.
+    ''' </summary>
+    Private Shared Sub AcrescentaChavesDosOutrosAnos(dtAno1 As DataTable, coluna As String, ParamArray outros As DataTable())
+      For Each dtOutro As DataTable In outros
+        If dtOutro Is Nothing Then
+          Continue For
+        End If
+        For Each rowOutro As DataRow In dtOutro.Rows
+          If dtAno1.Select(coluna & " = " & CInt(rowOutro.Item(coluna))).Length = 0 Then
+            dtAno1.Rows.Add(rowOutro.Item(coluna), 0)
+          End If
+        Next
+      Next
+    End Sub
+
+    ''' <summary>
     ''' The year-1 table, completed with professors seen only in later windows, drives the result.
     ''' Item(1) of the later tables is the Duracao column.
     ''' </summary>
@@ -1695,16 +1703,7 @@ Namespace DAL
 
       Dim ListaProfs As New List(Of DTOProfessoresParaFSE)
       ' Professors with summaries only in later windows are added to the year-1 table with 0 hours.
-      For Each dtOutro As DataTable In {DTAno2, DTAno3, DTAno4}
-        If dtOutro Is Nothing Then
-          Continue For
-        End If
-        For Each rowOutro As DataRow In dtOutro.Rows
-          If DTAno1.Select("Pk_Professor = " & CInt(rowOutro.Item("Pk_Professor"))).Length = 0 Then
-            DTAno1.Rows.Add(rowOutro.Item("Pk_Professor"), 0)
-          End If
-        Next
-      Next
+      AcrescentaChavesDosOutrosAnos(DTAno1, "Pk_Professor", DTAno2, DTAno3, DTAno4)
       For Each rowAno1 As DataRow In DTAno1.Rows
         Dim Fk_Professor As Integer = rowAno1.Item("Pk_Professor")
         Dim Normal1 As Double = UtilService.CDouble(rowAno1.Item("Duracao"))
