@@ -261,15 +261,7 @@ Public Class AccoesTests
         NovoFormador(ac, "Maria Helena Araújo", 1, "201234569")
         Dim m = Accoes(ini)
 
-        Dim ano = SessionData.ProjectoActivo.DataInicio.Year
-        Dim nome = "Resumo final " & ano & ".xls"
-        File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", nome))
-        Acha(Of btExportaResumoFinal)(m).btExelFormando.PerformClick()
-        Dim j = Ambiente.Janelas(Of JEscolheAnoLetivo).Single
-        j.cmbAno.SelectedValue = ano
-        j.btnOK.PerformClick()
-
-        Using s = File.OpenRead(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", nome)), r = Excel.ExcelReaderFactory.CreateBinaryReader(s)
+        Using s = File.OpenRead(ExportaResumoFinal(m)), r = Excel.ExcelReaderFactory.CreateBinaryReader(s)
             Dim t = r.AsDataSet().Tables(0)
             Assert.Equal({"Nome", "set", "total", "set", "total"}, {0, 1, 11, 13, 23}.Select(Function(c) CStr(t.Rows(0)(c)).Trim()))
             ' Non-teaching hours (suite's non-teaching periods) then teaching hours (class summaries) per month, September to June.
@@ -314,23 +306,12 @@ Public Class AccoesTests
         Call New AccoesServices().SaveAccao(ac)
         Dim f = NovoFormador(ac, "Maria Helena Araújo", 1, "201234569")
         Dim m = Accoes(ini)
-        Dim ano = SessionData.ProjectoActivo.DataInicio.Year
-        Dim p = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", "Resumo final " & ano & ".xls")
-        Dim exporta = Sub()
-                          File.Delete(p)
-                          Acha(Of btExportaResumoFinal)(m).btExelFormando.PerformClick()
-                          Dim j = Ambiente.Janelas(Of JEscolheAnoLetivo).Single
-                          j.cmbAno.SelectedValue = ano
-                          j.btnOK.PerformClick()
-                      End Sub
-        exporta()
-        Dim primeira = File.ReadAllBytes(p)
+        Dim primeira = File.ReadAllBytes(ExportaResumoFinal(m))
 
         f.Nome = "Maria Araújo"
         f.Save()
-        exporta()
 
-        Assert.Equal(primeira.Length - "Helena ".Length, File.ReadAllBytes(p).Length)
+        Assert.Equal(primeira.Length - "Helena ".Length, File.ReadAllBytes(ExportaResumoFinal(m)).Length)
     End Sub
 
     <Fact>
@@ -341,15 +322,7 @@ Public Class AccoesTests
         NovoFormador(ac, "Maria Helena Araújo", 1, "201234569")
         Dim m = Accoes(ini)
 
-        Dim ano = SessionData.ProjectoActivo.DataInicio.Year
-        Dim nome = "Resumo final " & ano & ".xls"
-        File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", nome))
-        Acha(Of btExportaResumoFinal)(m).btExelFormando.PerformClick()
-        Dim j = Ambiente.Janelas(Of JEscolheAnoLetivo).Single
-        j.cmbAno.SelectedValue = ano
-        j.btnOK.PerformClick()
-
-        Using s = File.OpenRead(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", nome)), r = Excel.ExcelReaderFactory.CreateBinaryReader(s)
+        Using s = File.OpenRead(ExportaResumoFinal(m)), r = Excel.ExcelReaderFactory.CreateBinaryReader(s)
             Dim t = r.AsDataSet().Tables(0)
             ' The suite's 18 non-teaching summaries, each a 50-minute period: 2 months of 3 and 6 of 2 give 2,5 and 1,67 hours.
             Assert.Equal({"Maria Helena Araújo", "15,02"}, {0, 11}.Select(Function(c) CStr(t.Rows(1)(c))))
@@ -428,6 +401,18 @@ Public Class AccoesTests
             Dim ws = wb.Worksheet(1)
             Return ws.RowsUsed().Select(Function(r) Enumerable.Range(1, ws.LastColumnUsed().ColumnNumber).Select(Function(c) r.Cell(c).GetString()).ToArray()).ToList()
         End Using
+    End Function
+
+    ''' <summary>Exports the final summary of the project's first school year and returns the file's path.</summary>
+    Private Shared Function ExportaResumoFinal(m As MenuAccoesNew) As String
+        Dim ano = SessionData.ProjectoActivo.DataInicio.Year
+        Dim p = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads", "Resumo final " & ano & ".xls")
+        File.Delete(p)
+        Acha(Of btExportaResumoFinal)(m).btExelFormando.PerformClick()
+        Dim j = Ambiente.Janelas(Of JEscolheAnoLetivo).Single
+        j.cmbAno.SelectedValue = ano
+        j.btnOK.PerformClick()
+        Return p
     End Function
 
     Private Shared Sub Recusa(ficheiro As String, aviso As String, clique As Action)
