@@ -694,7 +694,8 @@ Namespace DAL
     Public Sub sincronizaFormadoresProfissional(ByVal lista As List(Of Accao), projecto As Projecto)
 
       Dim ListTurmas As List(Of Integer) = lista.Distinct(Of Integer)(Accao.Columns.Fk_Turma).ToList
-      Dim ListaHoras As List(Of ProjectosFSE.Dto.DTOProfessoresParaFSE) = DaHorasProfs(ListTurmas, projecto.DataInicio, projecto.DataFim, True)
+      Dim HorasPorTurma As Dictionary(Of Integer, List(Of DTOProfessoresParaFSE)) = DaHorasProfs(ListTurmas, projecto.DataInicio, projecto.DataFim, True)
+      Dim ListaHoras As List(Of ProjectosFSE.Dto.DTOProfessoresParaFSE) = HorasPorTurma.Values.SelectMany(Function(l) l).ToList
       Dim ListaProfessores As IEnumerable(Of Integer) = ListaHoras.Distinct(Of Integer)("Pk_professor")
       ' Only this project's trainers are loaded, so links of the same professor under other
       ' projects are not updated.
@@ -704,7 +705,7 @@ Namespace DAL
       Dim ListaFormadorEmAccaoInk As New FormadorEmAccaoCollection
 
       For Each objAccao In lista
-        Dim ListaHorasDaTurma As List(Of DTOProfessoresParaFSE) = DaHorasFormacaoProfessores(objAccao.Fk_Turma, projecto.DataInicio, projecto.DataFim, True)
+        Dim ListaHorasDaTurma As List(Of DTOProfessoresParaFSE) = HorasPorTurma(objAccao.Fk_Turma)
 
         Dim ListaFormadorEmAccaoNaAccao As List(Of FormadorEmAccao) = ListaFormadorEmAccao.FindAll(Function(c) c.Fk_Accao = objAccao.Pk_Accao)
 
@@ -756,8 +757,6 @@ Namespace DAL
     ''' the action's HorasRealizado.
     ''' </summary>
     Public Sub SincronizaCaracterizacaoProfissional(ByVal Lista As List(Of Accao), Projecto As Projecto)
-      Dim listaTurmas As List(Of Integer) = Lista.Distinct(Of Integer)(Accao.Columns.Fk_Turma).ToList
-      Dim listaHoras As List(Of DTOFSEAccoesCaracterizacao) = DaHorasCaracterizacao(listaTurmas, Projecto.DataInicio, Projecto.DataFim, True)
       Dim Disciplinas As DisciplinaDaAccaoCollection = New DisciplinaDaAccaoCollection
       For Each objAccao In Lista
         Dim CaracDisciplinas As DisciplinaDaAccaoCollection = New DisciplinaDaAccaoCollection().Where(DisciplinaDaAccao.Columns.Fk_Accao, objAccao.Pk_Accao).Load
@@ -1205,7 +1204,8 @@ Namespace DAL
     Public Sub sincronizaFormadoresEscolar(ByVal lista As List(Of Accao), projecto As Projecto)
 
       Dim ListTurmas As IEnumerable(Of Integer) = lista.Distinct(Of Integer)(Accao.Columns.Fk_Turma)
-      Dim ListaHoras As List(Of DTOProfessoresParaFSE) = DaHorasProfs(ListTurmas.ToList, projecto.DataInicio, projecto.DataFim, False)
+      Dim HorasPorTurma As Dictionary(Of Integer, List(Of DTOProfessoresParaFSE)) = DaHorasProfs(ListTurmas.ToList, projecto.DataInicio, projecto.DataFim, False)
+      Dim ListaHoras As List(Of DTOProfessoresParaFSE) = HorasPorTurma.Values.SelectMany(Function(l) l).ToList
 
       Dim ListaProfessores As IEnumerable(Of Integer) = ListaHoras.Distinct(Of Integer)("Pk_Professor")
       ' An IN with a single value works as equality. Only this project's trainers are loaded.
@@ -1216,7 +1216,7 @@ Namespace DAL
       Dim ListaFormadorEmAccao As List(Of FormadorEmAccao) = DB.Select().From(FormadorEmAccao.Schema).Where(FormadorEmAccao.Columns.Fk_Formador).In(ListaFormadores).ExecuteAsCollection(Of FormadorEmAccaoCollection)().ToList
       Dim ListaFormadorEmAccaoInk As New FormadorEmAccaoCollection
       For Each objAccao In lista
-        Dim ListaHorasDaTurma As List(Of DTOProfessoresParaFSE) = DaHorasFormacaoProfessores(objAccao.Fk_Turma, projecto.DataInicio, projecto.DataFim, False)
+        Dim ListaHorasDaTurma As List(Of DTOProfessoresParaFSE) = HorasPorTurma(objAccao.Fk_Turma)
 
         Dim ListaFormadorEmAccaoNaAccao As List(Of FormadorEmAccao) = ListaFormadorEmAccao.FindAll(Function(c) c.Fk_Accao = objAccao.Pk_Accao)
 
@@ -1263,8 +1263,6 @@ Namespace DAL
     ''' Escolar variant, reading only escolar summaries.
     ''' </summary>
     Public Sub SincronizaCaracterizacaoEscolar(ByVal Lista As List(Of Accao), Projecto As Projecto)
-      Dim listaTurmas As List(Of Integer) = Lista.Distinct(Of Integer)(Accao.Columns.Fk_Turma).ToList
-      Dim listaHoras As List(Of DTOFSEAccoesCaracterizacao) = DaHorasCaracterizacao(listaTurmas, Projecto.DataInicio, Projecto.DataFim, False)
       Dim Disciplinas As DisciplinaDaAccaoCollection = New DisciplinaDaAccaoCollection
 
       For Each objAccao In Lista
@@ -1330,26 +1328,6 @@ Namespace DAL
 #End Region
 
 #Region "Métodos para Caracterização"
-    ''' <summary>
-    ''' Devolve horas por disciplina e respectiva aula pertencendo  à turma
-    ''' </summary>
-    ''' <param name="listaTurmas"></param>
-    ''' <param name="datainicio"></param>
-    ''' <param name="datafim"></param>
-    ''' <returns></returns>
-    ''' <remarks></remarks>
-    Private Function DaHorasCaracterizacao(ByVal listaTurmas As List(Of Integer), ByVal DataInicio As Date, ByVal DataFim As Date, ByVal EProfissional As Boolean) As List(Of DTOFSEAccoesCaracterizacao)
-
-      Dim listaDTOCaracterizacao As New List(Of DTOFSEAccoesCaracterizacao)
-
-
-      For Each Fk_Turma In listaTurmas
-        Dim ListaDadosCaracterizacaoTurma As List(Of DTOFSEAccoesCaracterizacao) = DaDadosCaracterizacaoParaSinc(Fk_Turma, DataInicio, DataFim, EProfissional)
-        listaDTOCaracterizacao.AddRange(ListaDadosCaracterizacaoTurma)
-      Next
-      Return listaDTOCaracterizacao
-    End Function
-
     ''' <summary>
     ''' Splits the project range into calendar-year windows as d-m-yyyy strings, which the SQL reads
     ''' with style 105. Example: 15-09-2022 to 30-06-2024 gives 15-9-2022..31-12-2022, then
@@ -1556,23 +1534,23 @@ Namespace DAL
 
 #Region "Métodos para formadores"
     ''' <summary>
-    ''' Devolve horas de leccionação de cada um dos professores pertencentes à turma
+    ''' Devolve horas de leccionação de cada um dos professores pertencentes à turma, por turma
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Function DaHorasProfs(ByVal listaTurmas As List(Of Integer), ByVal DataInicio As Date, ByVal DataFim As Date, ByVal EProfissional As Boolean) As List(Of DTOProfessoresParaFSE)
+    Private Function DaHorasProfs(ByVal listaTurmas As List(Of Integer), ByVal DataInicio As Date, ByVal DataFim As Date, ByVal EProfissional As Boolean) As Dictionary(Of Integer, List(Of DTOProfessoresParaFSE))
 
-      Dim LsitaHorasDoProfessor As New List(Of DTOProfessoresParaFSE)
+      Dim HorasPorTurma As New Dictionary(Of Integer, List(Of DTOProfessoresParaFSE))
 
       For Each Fk_Turma In listaTurmas
 
         Dim ListaHorasDoProfessor As List(Of DTOProfessoresParaFSE) = DaHorasFormacaoProfessores(Fk_Turma, DataInicio, DataFim, EProfissional)
 
-        LsitaHorasDoProfessor.AddRange(ListaHorasDoProfessor)
+        HorasPorTurma(Fk_Turma) = ListaHorasDoProfessor
 
       Next
 
-      Return LsitaHorasDoProfessor
+      Return HorasPorTurma
     End Function
 
     ''' <summary>
