@@ -350,10 +350,10 @@ Public Class FSE10
             Report.DataDefinition.FormulaFields("NumReq").Text = "'" & NumReq & "'"
             Report.DataDefinition.FormulaFields("PresidenteConselhoAdministracao").Text = ("'" & ApplicationHelper.GetFromApplication().NomePresidente & "'")
             Report.DataDefinition.FormulaFields("SubRubrica").Text = "'" & SubRub.Rubrica & "'"
-            ' This form prints the stored rate times 100, rounded to two decimals and with no
-            ' percent sign, so 0.8525 prints as 85.25; the money form appends % to the stored
+            ' This form prints the stored rate, a percentage, rounded to two decimals and with no
+            ' percent sign, so 85.254 prints as 85.25; the money form appends % to the stored
             ' value instead.
-            Report.DataDefinition.FormulaFields("TaxaImputacao").Text = "'" & Math.Round(CDbl(documento.TaxaImputacao) * 100, 2) & "'"
+            Report.DataDefinition.FormulaFields("TaxaImputacao").Text = "'" & Math.Round(CDbl(documento.TaxaImputacao), 2) & "'"
             Report.DataDefinition.FormulaFields("TipoIntervencao").Text = ("'" & SessionData.MedidaCorrente.Codigo & "'")
             Report.DataDefinition.FormulaFields("Turma").Text = ("'" & TurmaCorrente.DesignacaoTurma & "'")
             Report.DataDefinition.FormulaFields("ValorImputado").Text = "'" & documento.ValorImputado & "'"

@@ -155,6 +155,24 @@ Public Class DocumentosTests
     End Sub
 
     <Fact>
+    Public Sub FSE10BDoTransporteEmEspecieImprimeATaxaGuardada()
+        Dim menu = AbreFormandos(False)
+        SessionData.ProjectoActivo.TransporteEspecie = True
+        SessionData.ProjectoActivo.Save()
+        Dim painel = DirectCast(DocumentosDaTurma(menu, 6, Nothing, Nothing), J_CriaDocumentoTurmaTransportesEspecie)
+        painel.txtValor.Text = "100"
+        Tecla(painel.txtValor)
+        painel.btnGuardar.PerformClick()
+        Janela(Of J_EscolheMEFFParaGuardarSemContabilidade)().btnGuardar.PerformClick()
+        Dim pdf = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FSE10B.pdf")
+        Using f = File.Create(pdf)
+            Call New FSE10().GetReportStream((New DocumentoCollection).Load().First().Pk_Documento).CopyTo(f)
+        End Using
+        Assert.Matches("TaxaImputacao: 100\s", Texto(pdf))
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub RefeicoesDaTurmaContadasPeloServicoSIGE3()
         Dim menu = AbreFormandos(False)
         Dim endereco = "http://127.0.0.1:8036/SIGE3WebService.asmx"
