@@ -257,7 +257,7 @@ Public Class JFicheiroBanco
 
     Private Sub chkTodos_CheckedChanged(sender As Object, e As EventArgs) Handles chkTodos.CheckedChanged
         For Each oRows As DataGridViewRow In DGRecibos.Rows
-            If Trim(oRows.Cells(dgtIban.Index).Value).Length >= 21 Then
+            If Not oRows.Cells(dgtUsar.Name).ReadOnly Then
                 oRows.Cells(dgtUsar.Name).Value = chkTodos.Checked
             End If
         Next

@@ -231,6 +231,22 @@ Public Class DocumentosTests
     End Sub
 
     <Fact>
+    Public Sub FicheiroDoBancoTodosNaoMarcaOAlunoSemBIC()
+        Dim menu = AbreFormandos(False)
+        DocumentosDaTurma(menu, 8, "12,5", "dgtTotal")
+        Dim aluno As New InovarDal.DALIDENT.IdentAluno(6)
+        aluno.Swift_Bic = ""
+        aluno.Save()
+        menu.btBanco.PerformClick()
+        Dim j = Janela(Of JFicheiroBanco)()
+        j.cmbMes.SelectedValue = New Date(2026, 10, 1)
+        j.Button1.PerformClick()
+        j.chkTodos.Checked = True
+        Assert.Equal("62,5", j.txtTotal.Text)
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub FSE21DaODocumentoMensalDaTurmaEmPDF()
         Dim menu = AbreFormandos(False)
         DocumentosDaTurma(menu, 8, "12,5", "dgtTotal")
