@@ -169,8 +169,8 @@ Partial Public Class J_CriaDocumentoTurmaOutros
     End Sub
 
     ''' <summary>
-    ''' Only rows with a non-zero amount go into the table. A failed check or posting returns before
-    ''' SaveDocumentosOutros, so no document is saved.
+    ''' Only rows with a non-zero amount go into the table. A failed check or posting stops the loop;
+    ''' the rows already posted are still saved by SaveDocumentosOutros.
     ''' </summary>
     Private Sub GuardaMaterialEstudo(ByVal idMEFF As Integer, ByVal GuardaGestContEsc As Boolean, ByVal idCentroCustos As Integer, ByVal dAnalitica As ContabilidadeDAL.DALDTOs.DTOAnalitica, ByVal idFolio As Integer, Optional ByVal DataRegisto As DateTime = Nothing)
         Dim Lista As New DataTable
