@@ -384,6 +384,19 @@ Public Class DocumentosTests
         Ambiente.FechaJanelas()
     End Sub
 
+    <Fact>
+    Public Sub MesBloqueadoForaDosMesesNaoBloqueadosDoProjecto()
+        Dim tab = AbreFormadores()
+        tab.btnBloquearMeses.PerformClick()
+        Dim meses = Janela(Of J_EscolheMesesParaBloquear)()
+        meses.DGMeses.Rows(9).Cells(1).Value = True
+        meses.CmdGravar.PerformClick()
+        Dim livres = New DocumentoImputacoesService().GetMesesNaoBloqueadosDoProjecto(SessionData.ProjectoActivo.Pk_Projecto).Select(Function(m) m.NomeMes)
+        Assert.Contains("Setembro", livres)
+        Assert.DoesNotContain("Outubro", livres)
+        Ambiente.FechaJanelas()
+    End Sub
+
     ''' <summary>Logs in, brings the professional project's class from the suite, sets the accounting and opens the trainees' documents.</summary>
     Private Shared Function AbreFormandos(contabilidade As Boolean) As MenuDocFormandoNew
         Ambiente.Entra("admin", "admin123!")

@@ -55,7 +55,7 @@ Public Class DocumentoImputacoesService
         Return New MesesImputacaoCollection().Where(MesesImputacao.Columns.Fk_Projecto, Pk_Projecto).Load
     End Function
     Public Function GetMesesNaoBloqueadosDoProjecto(Pk_Projecto As Int32) As MesesImputacaoCollection
-        Return New MesesImputacaoCollection().Where(MesesImputacao.Columns.Fk_Projecto, Pk_Projecto).Load
+        Return New MesesImputacaoCollection().Where(MesesImputacao.Columns.Fk_Projecto, Pk_Projecto).Where(MesesImputacao.Columns.Bloqueado, False).Load
     End Function
     Public Function GetDocumento(Pk_Documento As Int32) As DocumentoImputacao
         ' The argument is matched against Fk_Documento, so this returns the charge row linked to
