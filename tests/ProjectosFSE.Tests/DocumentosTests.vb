@@ -397,6 +397,24 @@ Public Class DocumentosTests
         Ambiente.FechaJanelas()
     End Sub
 
+    <Fact>
+    Public Sub VencimentosGuardadosOutraVezDepoisDeApagadoUmDocumentoGeralMantemUmaLigacaoPorFormador()
+        Dim tab = AbreFormadores()
+        tab.CmdRecalcular.PerformClick()
+        tab.txtPagamento.Text = "31-10-2026"
+        tab.btnGuardar.PerformClick()
+        Janela(Of J_EscolheMEFFParaGuardarComSubstituicao)().btnGuardar.PerformClick()
+        Call New DocumentosServices().DeleteDocumento((New DocumentoCollection).Load().First().Pk_Documento, "admin")
+
+        Escolhe(tab, 10)
+        tab.CmdRecalcular.PerformClick()
+        tab.txtPagamento.Text = "31-10-2026"
+        tab.btnGuardar.PerformClick()
+        Janela(Of J_EscolheMEFFParaGuardarComSubstituicao)().btnGuardar.PerformClick()
+        Assert.Equal(4, (New DocumentosVencimentosFormadorCollection).Load().Count)
+        Ambiente.FechaJanelas()
+    End Sub
+
     ''' <summary>Logs in, brings the professional project's class from the suite, sets the accounting and opens the trainees' documents.</summary>
     Private Shared Function AbreFormandos(contabilidade As Boolean) As MenuDocFormandoNew
         Ambiente.Entra("admin", "admin123!")

@@ -152,8 +152,8 @@ Public Class BDConnFunctionsDocFormador
                 Dim docVencGravar As DocumentosVencimentosFormador
                 ' There are three cases. With no link, a Documento and a link are created. When
                 ' the link's Documento is not among this project and MEFF's documents, a new
-                ' Documento and a new link row are written. Otherwise the existing Documento is
-                ' updated in place.
+                ' Documento is written and the link is pointed at it. Otherwise the existing
+                ' Documento is updated in place.
                 If docVenc Is Nothing Then
                     docVencGravar = New DocumentosVencimentosFormador
                     Dim numDoc As String = "FV "
@@ -206,7 +206,6 @@ Public Class BDConnFunctionsDocFormador
                     docVencGravar = docVenc
                     Dim tmp As Documento = ldoc.Find(Function(x) x.Pk_Documento = docVenc.Fk_Documento)
                     If tmp Is Nothing Then
-                        docVencGravar = New DocumentosVencimentosFormador
                         Dim numDoc As String = "FV "
                         Dim classEcon As String = ""
                         Dim rowsFolha() As DataRow = dtDeducoes.Select("CF = " & nif)
