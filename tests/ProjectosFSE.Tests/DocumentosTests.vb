@@ -385,6 +385,17 @@ Public Class DocumentosTests
     End Sub
 
     <Fact>
+    Public Sub DocumentoIndividualDeOutrosEncargosComAClassificacaoDeOutrosEncargos()
+        Dim menu = AbreFormandos(False)
+        Dim painel = NovoDocumentoIndividual(menu, 8)
+        painel.txtTotalMaterialEstudo.Value = 25.5D
+        painel.btnGuardar.PerformClick()
+        Janela(Of J_EscolheMEFFParaGuardarSemContabilidade)().btnGuardar.PerformClick()
+        Assert.Equal("02.02.25B", (New DocumentoCollection).Load().Single().NumeroContaContabGeral)
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub MesBloqueadoForaDosMesesNaoBloqueadosDoProjecto()
         Dim tab = AbreFormadores()
         tab.btnBloquearMeses.PerformClick()

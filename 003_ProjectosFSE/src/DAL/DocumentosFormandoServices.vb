@@ -640,7 +640,7 @@ Public Class DocumentosFormandoServices
             End If
 
             Dim Ano = If(info Is Nothing, DocumentoGeral.DataDocGeral.Year, info.DataLancamento.Year)
-            DocumentoGeral.NumeroContaContabGeral = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.Material, Fk_Projecto, Ano)
+            DocumentoGeral.NumeroContaContabGeral = ProjectosServices.GetClassificacaoEconomica(TipoDocumento.OutrosEncargos, Fk_Projecto, Ano)
 
             DocumentoGeral.DataDocPagamentoHasValue = False
 
