@@ -396,6 +396,18 @@ Public Class DocumentosTests
     End Sub
 
     <Fact>
+    Public Sub DocumentosDaTurmaComContabilidadeLevamONumeroDoRDFNaDespesa()
+        Dim menu = AbreFormandos(True)
+        Dim painel = DirectCast(DocumentosDaTurma(menu, 8, Nothing, Nothing), J_CriaDocumentoTurmaOutros)
+        Edita(painel.DGMaterialEstudo, 0, "dgtTotal", "12,5")
+        painel.btnGuardar.PerformClick()
+        RegistaNaContabilidade()
+        Dim doc = (New DocumentoCollection).Load().Single()
+        Assert.Equal({"5", "5"}, {doc.NumeroDocGeral, doc.NumeroDocDespesa})
+        Ambiente.FechaJanelas()
+    End Sub
+
+    <Fact>
     Public Sub MesBloqueadoForaDosMesesNaoBloqueadosDoProjecto()
         Dim tab = AbreFormadores()
         tab.btnBloquearMeses.PerformClick()
@@ -467,11 +479,16 @@ Public Class DocumentosTests
         Return j.PAControls.Controls.OfType(Of J_CriaDocumentoIndividualOutros)().Single()
     End Function
 
-    ''' <summary>Saves an "Outros" document in the accounting: cost centre, folio and the first analytic account.</summary>
+    ''' <summary>Saves an "Outros" document in the accounting.</summary>
     Private Shared Sub GuardaComContabilidade(menu As MenuDocFormandoNew, valor As Decimal)
         Dim painel = NovoDocumentoIndividual(menu, 8)
         painel.txtTotalMaterialEstudo.Value = valor
         painel.btnGuardar.PerformClick()
+        RegistaNaContabilidade()
+    End Sub
+
+    ''' <summary>Answers yes to the accounting, then chooses the cost centre, folio and the first analytic account.</summary>
+    Private Shared Sub RegistaNaContabilidade()
         Sim()
         Dim cc = Janela(Of JNewEscolheCentroDeCustos)()
         cc.cmbFolio.SelectedIndex = 0

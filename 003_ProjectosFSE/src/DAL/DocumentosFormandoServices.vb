@@ -1364,7 +1364,7 @@ Public Class DocumentosFormandoServices
                 Dim rc As New RubricaEstruturaCustos(Fk_Rubrica)
                 If Doc <> 0 Then
                     DocumentoGeral.NumeroDocGeral = Doc
-
+                    DocumentoGeral.NumeroDocDespesa = Doc
                     DocumentoGeral.NumeroDocPagamento = Doc
                     DocumentoGeral.DataDocGeral = DateDocGeral
                     DocumentoGeral.FK_RDF = FKREstruturaRdf
@@ -1450,7 +1450,7 @@ Public Class DocumentosFormandoServices
                 Dim rc As New RubricaEstruturaCustos(Fk_Rubrica)
                 If Doc <> 0 Then
                     DocumentoGeral.NumeroDocGeral = Doc
-
+                    DocumentoGeral.NumeroDocDespesa = Doc
                     DocumentoGeral.NumeroDocPagamento = Doc
                     DocumentoGeral.DataDocGeral = DateDocGeral
                     DocumentoGeral.FK_RDF = FKREstruturaRdf
@@ -1535,7 +1535,7 @@ Public Class DocumentosFormandoServices
                 Dim rc As New RubricaEstruturaCustos(Fk_Rubrica)
                 If Doc <> 0 Then
                     DocumentoGeral.NumeroDocGeral = Doc
-
+                    DocumentoGeral.NumeroDocDespesa = Doc
                     DocumentoGeral.NumeroDocPagamento = Doc
                     DocumentoGeral.DataDocGeral = DateDocGeral
                     DocumentoGeral.FK_RDF = FKREstruturaRdf
