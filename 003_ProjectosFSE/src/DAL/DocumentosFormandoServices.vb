@@ -689,8 +689,8 @@ Public Class DocumentosFormandoServices
 
     ''' <summary>
     ''' Saves, per row of DT, a Documento, a lodging record and an in-kind lodging record, all for
-    ''' the same period. Each row has its own Try, so a failing row goes to MeteValoresA0 and the
-    ''' loop moves on.
+    ''' the same period. Each row has its own Try, so a failing row goes to MeteValoresA0, when
+    ''' there is an expense record, and the loop moves on.
     ''' </summary>
     Public Function SaveDocumentoAlojamentoEspecie(Fk_Rubrica As Integer, Fk_Projecto As Integer, Fk_MEFF As Integer, DT As DataTable, docEncargo As ContabilidadeDAL.DALDTOs.DTOEncargo, ValorTotal As Double, DataInicio As String, DataFim As String, Especie As Boolean, TotalTotal As Double, NDoc As String, info As InfoComplementarDocGeral) As List(Of Integer)
         Dim Ldocs As New List(Of Integer)
@@ -774,9 +774,11 @@ Public Class DocumentosFormandoServices
                 DocAlojamentoEspecie.Save()
 
             Catch ex As Exception
-                Dim id = docEncargo.PK_Encargo
-                Dim es As New ContabilidadeDAL.DAL.FSEService
-                es.MeteValoresA0(id, docEncargo.Data_RDF)
+                If docEncargo IsNot Nothing Then
+                    Dim id = docEncargo.PK_Encargo
+                    Dim es As New ContabilidadeDAL.DAL.FSEService
+                    es.MeteValoresA0(id, docEncargo.Data_RDF)
+                End If
             End Try
         Next
         Return Ldocs
@@ -998,9 +1000,11 @@ Public Class DocumentosFormandoServices
                 End If
 
             Catch ex As Exception
-                Dim id = docEncargo.PK_Encargo
-                Dim es As New ContabilidadeDAL.DAL.FSEService
-                es.MeteValoresA0(id, docEncargo.Data_RDF)
+                If docEncargo IsNot Nothing Then
+                    Dim id = docEncargo.PK_Encargo
+                    Dim es As New ContabilidadeDAL.DAL.FSEService
+                    es.MeteValoresA0(id, docEncargo.Data_RDF)
+                End If
             End Try
         Next
         Return Ldocs
