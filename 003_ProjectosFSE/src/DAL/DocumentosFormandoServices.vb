@@ -311,9 +311,12 @@ Public Class DocumentosFormandoServices
             DocumentoFormandoAlojamento.DataFim = DataFim
             DocumentoFormandoAlojamento.Save()
         Catch ex As Exception
-            Dim id = docEncargo.PK_Encargo
-            Dim es As New ContabilidadeDAL.DAL.FSEService
-            es.MeteValoresA0(id, docEncargo.Data_RDF)
+            If docEncargo IsNot Nothing Then
+                Dim id = docEncargo.PK_Encargo
+                Dim es As New ContabilidadeDAL.DAL.FSEService
+                es.MeteValoresA0(id, docEncargo.Data_RDF)
+            End If
+            Throw
         End Try
         Return DocumentoGeral
     End Function
@@ -386,9 +389,12 @@ Public Class DocumentosFormandoServices
             DocumentoFormandoTransportes.Percurso = Percurso
             DocumentoFormandoTransportes.Save()
         Catch ex As Exception
-            Dim id = docEncargo.PK_Encargo
-            Dim es As New ContabilidadeDAL.DAL.FSEService
-            es.MeteValoresA0(id, docEncargo.Data_RDF)
+            If docEncargo IsNot Nothing Then
+                Dim id = docEncargo.PK_Encargo
+                Dim es As New ContabilidadeDAL.DAL.FSEService
+                es.MeteValoresA0(id, docEncargo.Data_RDF)
+            End If
+            Throw
         End Try
         Return DocumentoGeral
     End Function
@@ -478,9 +484,12 @@ Public Class DocumentosFormandoServices
             ' above.
             dd.BatchSave()
         Catch ex As Exception
-            Dim id = docEncargo.PK_Encargo
-            Dim es As New ContabilidadeDAL.DAL.FSEService
-            es.MeteValoresA0(id, docEncargo.Data_RDF)
+            If docEncargo IsNot Nothing Then
+                Dim id = docEncargo.PK_Encargo
+                Dim es As New ContabilidadeDAL.DAL.FSEService
+                es.MeteValoresA0(id, docEncargo.Data_RDF)
+            End If
+            Throw
         End Try
         Return DocumentoGeral
     End Function
@@ -547,9 +556,12 @@ Public Class DocumentosFormandoServices
             DocumentoFormandoBolsa.NumHorasFormacao = NHorasFormacao
             DocumentoFormandoBolsa.Save()
         Catch ex As Exception
-            Dim id = docEncargo.PK_Encargo
-            Dim es As New ContabilidadeDAL.DAL.FSEService
-            es.MeteValoresA0(id, docEncargo.Data_RDF)
+            If docEncargo IsNot Nothing Then
+                Dim id = docEncargo.PK_Encargo
+                Dim es As New ContabilidadeDAL.DAL.FSEService
+                es.MeteValoresA0(id, docEncargo.Data_RDF)
+            End If
+            Throw
         End Try
         Return DocumentoGeral
     End Function
@@ -611,9 +623,12 @@ Public Class DocumentosFormandoServices
             DocumentoFormandoMaterialEstudo.DataFim = DataFim
             DocumentoFormandoMaterialEstudo.Save()
         Catch ex As Exception
-            Dim id = docEncargo.PK_Encargo
-            Dim es As New ContabilidadeDAL.DAL.FSEService
-            es.MeteValoresA0(id, docEncargo.Data_RDF)
+            If docEncargo IsNot Nothing Then
+                Dim id = docEncargo.PK_Encargo
+                Dim es As New ContabilidadeDAL.DAL.FSEService
+                es.MeteValoresA0(id, docEncargo.Data_RDF)
+            End If
+            Throw
         End Try
         Return DocumentoGeral
     End Function
@@ -675,9 +690,12 @@ Public Class DocumentosFormandoServices
             DocumentoFormandoOutro.DataFim = DataFim
             DocumentoFormandoOutro.Save()
         Catch ex As Exception
-            Dim id = docEncargo.PK_Encargo
-            Dim es As New ContabilidadeDAL.DAL.FSEService
-            es.MeteValoresA0(id, docEncargo.Data_RDF)
+            If docEncargo IsNot Nothing Then
+                Dim id = docEncargo.PK_Encargo
+                Dim es As New ContabilidadeDAL.DAL.FSEService
+                es.MeteValoresA0(id, docEncargo.Data_RDF)
+            End If
+            Throw
         End Try
         Return DocumentoGeral
     End Function
