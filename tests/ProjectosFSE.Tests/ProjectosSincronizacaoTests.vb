@@ -263,6 +263,24 @@ Public Class ProjectosSincronizacaoTests
         Assert.Equal(Now.Date.ToString, New DataSincronizacao(DataSincronizacao.Columns.Fk_Projecto, p.Pk_Projecto).Data)
     End Sub
 
+    ''' <summary>A trainer of the measure's class also linked to a second class of its course where he gives no lessons: the resync skips that link.</summary>
+    <Theory>
+    <InlineData("btnCEF", 1)>
+    <InlineData("btnVoc", 2)>
+    Public Sub ResincronizaComUmFormadorNumaTurmaOndeNaoDaAulas(botao As String, turma As Integer)
+        Dim lista = AbreProjetos(botao).ListaProjectos1
+        MilaLia.Core.SQL.X("Database=EnsinoBasico", "INSERT INTO M_Turma (Pk_Turma, AnoLectivo, Designacao, Fk_Ano) SELECT 9, AnoLectivo, 'Z', Fk_Ano FROM M_Turma WHERE Pk_Turma = " & turma & ";" &
+            String.Join(";", {"M_OfertaCurricular (Fk_Turma, Fk_MatrizCurricular, Fk_Disciplina) SELECT 9, Fk_MatrizCurricular, Fk_Disciplina FROM M_OfertaCurricular",
+                              "M_Matricula (Fk_Turma, Fk_Aluno, Fk_SituacaoDaMatricula) SELECT 9, Fk_Aluno, Fk_SituacaoDaMatricula FROM M_Matricula",
+                              "ConfigTurmaPeriodo (Fk_Turma, PeriodoClassico, Inicio, Fim) SELECT 9, PeriodoClassico, Inicio, Fim FROM ConfigTurmaPeriodo"}.Select(Function(t) "INSERT INTO " & t & " WHERE Fk_Turma = " & turma)))
+        Dim p = Sincroniza(lista)
+        FechaAvisos()
+        Dim accoes = (New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p.Pk_Projecto).Load()
+        Dim fa = (New FormadorEmAccaoCollection).Where(FormadorEmAccao.Columns.Fk_Accao, accoes.Single(Function(a) a.Fk_Turma = turma).Pk_Accao).Load().First()
+        Call New FormadorEmAccao With {.Fk_Accao = accoes.Single(Function(a) a.Fk_Turma = 9).Pk_Accao, .Fk_Formador = fa.Fk_Formador}.Save()
+        Sincroniza(lista)
+    End Sub
+
     Private Shared Function Sincroniza(lista As ListaProjectos, Optional ate As Date = Nothing) As Projecto
         Assert.True(lista.btnSincronisacao.Visible)
         lista.btnSincronisacao.PerformClick()

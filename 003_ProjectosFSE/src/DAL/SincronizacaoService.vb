@@ -1728,6 +1728,7 @@ Public Class SincronizacaoService
                 IDFor = daFormador.Fk_Professor
                 ' Matched on the DTO's Pk_Turma here.
                 Dim dSinc = dDadosSinc.Find(Function(x) x.FK_Professor = IDFor AndAlso x.Pk_Turma = IDTurma)
+                If dSinc Is Nothing Then Continue For
 
                 FAA.HorasFCT1Semestre = dSinc.HorasFCT_SetDez
                 FAA.HorasFCT2Semestre = dSinc.HorasFCT_JanJul
@@ -2268,6 +2269,7 @@ Public Class SincronizacaoService
                 Dim IDFor As Integer = 0
                 IDFor = daFormador.Fk_Professor
                 Dim dSinc = dDadosSinc.Find(Function(x) x.FK_Professor = IDFor AndAlso x.Pk_Turma = IDTurma)
+                If dSinc Is Nothing Then Continue For
 
                 FAA.HorasFCT1Semestre = dSinc.HorasFCT_SetDez
                 FAA.HorasFCT2Semestre = dSinc.HorasFCT_JanJul
