@@ -263,6 +263,23 @@ Public Class ProjectosSincronizacaoTests
         Assert.Equal(Now.Date.ToString, New DataSincronizacao(DataSincronizacao.Columns.Fk_Projecto, p.Pk_Projecto).Data)
     End Sub
 
+    ''' <summary>A second Vocacional project of the same year gets its own action; the first keeps its own.</summary>
+    <Fact>
+    Public Sub UmSegundoProjectoVocacionalTemASuaPropriaAccao()
+        Dim menu = AbreProjetos("btnVoc")
+        Dim p = Sincroniza(menu.ListaProjectos1)
+        FechaAvisos()
+        Dim a = (New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p.Pk_Projecto).Load().Single()
+        Dim p2 As New Projecto With {.Numero = "VOC-2", .Fk_Medida = p.Fk_Medida, .DataInicio = p.DataInicio, .DataFim = p.DataFim}
+        p2.Save()
+        DirectCast(DirectCast(menu.MenuMedidas1, WF.Control).Controls.Find("btnVoc", True).Single(), WF.Button).PerformClick()
+        Dim lista = menu.ListaProjectos1
+        lista.DGListaProjectos.CurrentCell = lista.DGListaProjectos.Rows(LinhaDo(lista.DGListaProjectos, "VOC-2")).Cells(1)
+        Sincroniza(lista)
+        Assert.Equal(p.Pk_Projecto, New Accao(a.Pk_Accao).Fk_Projecto)
+        Assert.NotEmpty((New FormandoEmAccaoCollection).Where(FormandoEmAccao.Columns.Fk_Accao, (New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p2.Pk_Projecto).Load().Single().Pk_Accao).Load())
+    End Sub
+
     ''' <summary>A trainer of the measure's class also linked to a second class of its course where he gives no lessons: the resync skips that link.</summary>
     <Theory>
     <InlineData("btnCEF", 1)>

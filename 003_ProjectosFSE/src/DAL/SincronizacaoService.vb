@@ -1886,11 +1886,10 @@ Public Class SincronizacaoService
 
         Dim qrFormando As New FormandoCollection
 
-        ' Matched by class alone, in any project. Fk_Projecto is then set to the active project,
-        ' so an action found in another project is moved to this one when saved.
         Dim lAcao = DB.Select() _
                       .From(Accao.Schema) _
                       .Where(Accao.Columns.Fk_Turma).In(lIDTurmas) _
+                      .And(Accao.Columns.Fk_Projecto).IsEqualTo(ProjectoActivo.Pk_Projecto) _
                      .ExecuteAsCollection(Of AccaoCollection).GetList
 
         Dim qrAccao As New AccaoCollection
