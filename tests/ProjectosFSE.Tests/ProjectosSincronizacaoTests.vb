@@ -263,18 +263,21 @@ Public Class ProjectosSincronizacaoTests
         Assert.Equal(Now.Date.ToString, New DataSincronizacao(DataSincronizacao.Columns.Fk_Projecto, p.Pk_Projecto).Data)
     End Sub
 
-    ''' <summary>A second Vocacional project of the same year gets its own action; the first keeps its own.</summary>
-    <Fact>
-    Public Sub UmSegundoProjectoVocacionalTemASuaPropriaAccao()
-        Dim menu = AbreProjetos("btnVoc")
+    ''' <summary>A second project of the same measure and year gets its own action; the first keeps its own.</summary>
+    <Theory>
+    <InlineData("btnVoc")>
+    <InlineData("btnEFA_E")>
+    <InlineData("btnEFA_P")>
+    Public Sub UmSegundoProjectoDaMedidaTemASuaPropriaAccao(botao As String)
+        Dim menu = AbreProjetos(botao)
         Dim p = Sincroniza(menu.ListaProjectos1)
         FechaAvisos()
         Dim a = (New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p.Pk_Projecto).Load().Single()
-        Dim p2 As New Projecto With {.Numero = "VOC-2", .Fk_Medida = p.Fk_Medida, .DataInicio = p.DataInicio, .DataFim = p.DataFim}
+        Dim p2 As New Projecto With {.Numero = "P-2", .Fk_Medida = p.Fk_Medida, .DataInicio = p.DataInicio, .DataFim = p.DataFim}
         p2.Save()
-        DirectCast(DirectCast(menu.MenuMedidas1, WF.Control).Controls.Find("btnVoc", True).Single(), WF.Button).PerformClick()
+        DirectCast(DirectCast(menu.MenuMedidas1, WF.Control).Controls.Find(botao, True).Single(), WF.Button).PerformClick()
         Dim lista = menu.ListaProjectos1
-        lista.DGListaProjectos.CurrentCell = lista.DGListaProjectos.Rows(LinhaDo(lista.DGListaProjectos, "VOC-2")).Cells(1)
+        lista.DGListaProjectos.CurrentCell = lista.DGListaProjectos.Rows(LinhaDo(lista.DGListaProjectos, "P-2")).Cells(1)
         Sincroniza(lista)
         Assert.Equal(p.Pk_Projecto, New Accao(a.Pk_Accao).Fk_Projecto)
         Assert.NotEmpty((New FormandoEmAccaoCollection).Where(FormandoEmAccao.Columns.Fk_Accao, (New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p2.Pk_Projecto).Load().Single().Pk_Accao).Load())

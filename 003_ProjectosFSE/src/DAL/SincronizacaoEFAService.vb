@@ -337,9 +337,9 @@ Namespace DAL
       Dim ColFormandos As List(Of Formando) = DB.Select().From(Formando.Schema).Where(Formando.Columns.Fk_Aluno).In(ColAlunos).ExecuteAsCollection(Of FormandoCollection)().GetList()
       Dim ColFormandosDoProjecto As New FormandoCollection
 
-      ' Existing actions are matched by Fk_Turma alone. A class synced under another project is
-      ' reused, and its Fk_Projecto is overwritten below.
-      Dim ColAcções As List(Of Accao) = DB.Select().From(Accao.Schema).Where(Accao.Columns.Fk_Turma).In(listaTurmas).ExecuteAsCollection(Of AccaoCollection)().GetList()
+      ' Existing actions are matched by Fk_Turma within this project. A class synced under another
+      ' project gets its own action here.
+      Dim ColAcções As List(Of Accao) = DB.Select().From(Accao.Schema).Where(Accao.Columns.Fk_Turma).In(listaTurmas).And(Accao.Columns.Fk_Projecto).IsEqualTo(ProjectoActivo.Pk_Projecto).ExecuteAsCollection(Of AccaoCollection)().GetList()
       Dim ColAcçoesDoProjecto As New AccaoCollection
       Dim ColAcçoesParaSinc As IEnumerable(Of Integer) = (ColAcções).Distinct(Accao.Columns.Pk_Accao)
 
@@ -362,7 +362,6 @@ Namespace DAL
         accaoTurma.Fk_Turma = pkTurma
 
         accaoTurma.DesignacaoTurma = DicNomeTurmas(pkTurma)
-        ' Reassigns the action to this project even when it came from another one.
         accaoTurma.Fk_Projecto = ProjectoActivo.Pk_Projecto
         accaoTurma.Ano = objTurma.Inicio.Year
         accaoTurma.Inicio = objTurma.Inicio
@@ -881,7 +880,7 @@ Namespace DAL
       Dim ColFormadoresDoProjecto As New FormadorCollection
       Dim ColFormandos As List(Of Formando) = DB.Select().From(Formando.Schema).Where(Formando.Columns.Fk_Aluno).In(ColAlunos).ExecuteAsCollection(Of FormandoCollection)().GetList()
       Dim ColFormandosDoProjecto As New FormandoCollection
-      Dim ColAcções As List(Of Accao) = DB.Select().From(Accao.Schema).Where(Accao.Columns.Fk_Turma).In(listaTurmas).ExecuteAsCollection(Of AccaoCollection)().GetList()
+      Dim ColAcções As List(Of Accao) = DB.Select().From(Accao.Schema).Where(Accao.Columns.Fk_Turma).In(listaTurmas).And(Accao.Columns.Fk_Projecto).IsEqualTo(ProjectoActivo.Pk_Projecto).ExecuteAsCollection(Of AccaoCollection)().GetList()
       Dim ColAcçoesDoProjecto As New AccaoCollection
       Dim ColAcçoesParaSinc As IEnumerable(Of Integer) = (ColAcções).Distinct(Accao.Columns.Pk_Accao)
       Dim ColFormadoresEmAcção As List(Of FormadorEmAccao) = DB.Select().From(FormadorEmAccao.Schema).Where(FormadorEmAccao.Columns.Fk_Accao).In(ColAcçoesParaSinc).ExecuteAsCollection(Of FormadorEmAccaoCollection)().GetList()
