@@ -263,7 +263,7 @@ Public Class ProjectosSincronizacaoTests
         Assert.Equal(Now.Date.ToString, New DataSincronizacao(DataSincronizacao.Columns.Fk_Projecto, p.Pk_Projecto).Data)
     End Sub
 
-    ''' <summary>A second project of the same measure and year gets its own action; the first keeps its own.</summary>
+    ''' <summary>A second project of the same measure and year gets its own action; the first keeps its own action and trainer.</summary>
     <Theory>
     <InlineData("btnVoc")>
     <InlineData("btnEFA_E")>
@@ -281,6 +281,7 @@ Public Class ProjectosSincronizacaoTests
         Sincroniza(lista)
         Assert.Equal(p.Pk_Projecto, New Accao(a.Pk_Accao).Fk_Projecto)
         Assert.NotEmpty((New FormandoEmAccaoCollection).Where(FormandoEmAccao.Columns.Fk_Accao, (New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p2.Pk_Projecto).Load().Single().Pk_Accao).Load())
+        Assert.Equal(p.Pk_Projecto, New Formador((New FormadorEmAccaoCollection).Where(FormadorEmAccao.Columns.Fk_Accao, a.Pk_Accao).Load().First().Fk_Formador).Fk_Projecto)
     End Sub
 
     ''' <summary>A trainer of the measure's class also linked to a second class of its course where he gives no lessons: the resync skips that link.</summary>

@@ -874,9 +874,9 @@ Namespace DAL
       Dim StSqlCP As String = "SELECT * FROM T_CODIGOS_POSTAIS WHERE ID IN " & UtilService.BuildIN(ColCodPostais, "")
       Dim DsCodPostais As DataSet = UtilService.GetDataSet(SubSonic.DataService.GetInstance("SubSonicProviderMISI").DefaultConnectionString, StSqlCP)
 
-      ' Trainers are matched by professor across all projects. Fk_Projecto is then overwritten
-      ' with this project.
-      Dim ColFormadores As List(Of Formador) = DB.Select().From(Formador.Schema).Where(Formador.Columns.Fk_Professor).In(colProfs).ExecuteAsCollection(Of FormadorCollection)().GetList()
+      ' The candidates are this project's trainers plus trainers with no project. A matched record
+      ' has Fk_Projecto set to this project below.
+      Dim ColFormadores As List(Of Formador) = DB.Select().From(Formador.Schema).Where(Formador.Columns.Fk_Professor).In(colProfs).And(Formador.Columns.Fk_Projecto).IsEqualTo(ProjectoActivo.Pk_Projecto).Or(Formador.Columns.Fk_Projecto).IsNull().ExecuteAsCollection(Of FormadorCollection)().GetList()
       Dim ColFormadoresDoProjecto As New FormadorCollection
       Dim ColFormandos As List(Of Formando) = DB.Select().From(Formando.Schema).Where(Formando.Columns.Fk_Aluno).In(ColAlunos).ExecuteAsCollection(Of FormandoCollection)().GetList()
       Dim ColFormandosDoProjecto As New FormandoCollection
