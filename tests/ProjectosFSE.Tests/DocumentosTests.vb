@@ -417,6 +417,7 @@ Public Class DocumentosTests
         Dim livres = New DocumentoImputacoesService().GetMesesNaoBloqueadosDoProjecto(SessionData.ProjectoActivo.Pk_Projecto).Select(Function(m) m.NomeMes)
         Assert.Contains("Setembro", livres)
         Assert.DoesNotContain("Outubro", livres)
+        Assert.DoesNotContain("Outubro", New DocumentosFormadorEventualService().GetMesesNaoBloqueados(SessionData.ProjectoActivo.Pk_Projecto).Select(Function(m) m.NomeMes))
         Ambiente.FechaJanelas()
     End Sub
 

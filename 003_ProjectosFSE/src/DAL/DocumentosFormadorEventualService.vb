@@ -152,11 +152,11 @@ Public Class DocumentosFormadorEventualService
 
 
     ''' <summary>
-    ''' Returns every month row of the project. No blocked state is filtered here.
+    ''' Returns the month rows of the project that are not blocked.
     ''' </summary>
     Public Function GetMesesNaoBloqueados(Pk_Projecto As Integer) As MesesImputacaoCollection
 
-        Return (New MesesImputacaoCollection).Where(MesesImputacao.Columns.Fk_Projecto, Pk_Projecto).Load
+        Return (New MesesImputacaoCollection).Where(MesesImputacao.Columns.Fk_Projecto, Pk_Projecto).Where(MesesImputacao.Columns.Bloqueado, False).Load
 
 
     End Function
