@@ -39,8 +39,8 @@ Public Class Sige3Connection
         End If
 
         Try
-            Dim login = "sigeuser"
-            Dim pass = "PASSWORD_PLACEHOLDER"
+            Dim login = System.Configuration.ConfigurationManager.AppSettings("LoginWebServiceSige")
+            Dim pass = System.Configuration.ConfigurationManager.AppSettings("PasswordWebServiceSige")
 
             If URL.StartsWith("https", StringComparison.OrdinalIgnoreCase) Then
 
