@@ -191,12 +191,6 @@ Public Class J_Formador
 
         sFormadores.SaveFormador(_formador)
 
-        Dim ehProMedida1 = (SessionData.ProjectoActivo.Fk_Medida = 1 AndAlso ApplicationHelper.GetFromApplication.TemProfissional)
-
-        ' Fechate closes the window but does not leave this handler; the steps below still run.
-        If (ehEdicao Or ehProMedida1) Then
-            Fechate()
-        End If
         'Preencher tabela de ligação
         If Me.ListaTurmas.Visible = True Then
             Dim col As New FormadorEmAccaoCollection
@@ -217,8 +211,14 @@ Public Class J_Formador
         ' Published after saving so subscribers receive the stored record with its key.
         WeakReferenceBus.Instance.Publish(New FormadorSaved(SessionId, _formador.MapToView(SessionData.ProjectoActivo)))
 
-        Me.Close()
-        Me.Dispose()
+        Dim ehProMedida1 = (SessionData.ProjectoActivo.Fk_Medida = 1 AndAlso ApplicationHelper.GetFromApplication.TemProfissional)
+
+        If (ehEdicao Or ehProMedida1) Then
+            Fechate()
+        Else
+            Me.Close()
+            Me.Dispose()
+        End If
     End Sub
 
 
