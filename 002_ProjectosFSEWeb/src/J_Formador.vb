@@ -331,11 +331,15 @@ Public Class J_Formador
                 txtEmail.Text = _formador.Email
                 txtTelefone.Text = _formador.Telefone
 
+                ' The vínculo goes first: its change handler sets the independent choice and
+                ' clears the CAP, so the stored ones are loaded after it.
+                Me.cmbVinculo.SelectedValue = _formador.Fk_Vinculo
                 Me.cmbIndependente.SelectedValue = _formador.Independente
                 Me.cmbPais.SelectedIndex = cmbPais.FindString(_formador.Pais, 0)
 
                 Me.cmbTipo.SelectedValue = _formador.Tipo
-                Me.cmbVinculo.SelectedValue = _formador.Fk_Vinculo
+                txtNumeroCAP.Text = _formador.NumeroCAP
+                txtValidadeCAP.Text = _formador.ValidadeCAP
 
                 FormadorJaExiste = True
             End If
