@@ -318,7 +318,7 @@ Public Class J_Formador
         ' A record found here replaces _formador, so saving updates it instead of inserting.
         If Not ApplicationHelper.GetFromApplication().TemProfissional Then
             Dim formadorEncontrado As Formador = sFormadores.GetFormadorPorProcesso(num_process)
-            If formadorEncontrado IsNot Nothing Then
+            If formadorEncontrado IsNot Nothing AndAlso Not formadorEncontrado.IsNew Then
 
                 _formador = formadorEncontrado
 
