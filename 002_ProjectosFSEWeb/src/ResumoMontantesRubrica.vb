@@ -75,10 +75,12 @@ Public Class ResumoMontantesRubrica
         dt.Columns.Add("Pk", GetType(Int32))
         dt.Columns.Add("SubRubrica", GetType(String))
         dt.Columns.Add("Aprovado", GetType(Double))
-        ' The year range is inclusive, one column per calendar year. For example, a start in 2019
-        ' and an end in 2021 add three year columns, and numAnos becomes 3. The row values added
-        ' below must follow this column order: Pk, SubRubrica, Aprovado, years, Total, blank.
-        For ano = ano1 To ano2
+        ' The year range is inclusive, one column per calendar year, at least two and at most the
+        ' four that the rows below and the service give. For example, a start in 2019 and an end in
+        ' 2021 add three year columns, and numAnos becomes 3; a project within 2019 gets 2019 and
+        ' 2020, one from 2019 to 2024 gets 2019 to 2022. The row values added below must follow this
+        ' column order: Pk, SubRubrica, Aprovado, years, Total, blank.
+        For ano = ano1 To Math.Min(Math.Max(ano2, ano1 + 1), ano1 + 3)
             numAnos += 1 'não tinha em conta caso o ano de início e o fim fossem o memso, por isso, esta cariável não funcionava neste caso
             dt.Columns.Add(ano, GetType(Double))
         Next

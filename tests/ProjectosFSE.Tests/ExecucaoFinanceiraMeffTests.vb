@@ -183,27 +183,22 @@ Public Class ExecucaoFinanceiraMeffTests
         Dim lista = Menu(Of MenuMeff)(ini, "LblMEFF").ListaMontantesMeff
         Assert.Equal("0,00", lista.txtTotalDesp.Text)
 
-        Dim docs = Menu(Of MenuDocumentosGlobal)(ini, "LblDocumentos")
-        docs.TabControl1.SelectedIndex = docs.tabGerais.TabIndex
-        Todos(Of MenuDocGeralNew)(docs).Single().cmdAdicionar.PerformClick()
-        Dim j = Dialogo(Of J_InserirDocumento)()
-        j.btAddForn.PerformClick()
-        Dim forn = Dialogo(Of J_InsereFornecedor)()
-        forn.txtNome.Text = "Papelaria Central"
-        forn.txtNIF.Text = "501234560"
-        forn.CmdGravar.PerformClick()
-        j.cmbSubRubrica.SelectedValue = 8
-        j.txtNumeroDocumentoRDF.Text = "12"
-        j.txtDataLancamento.Text = "15-10-2026"
-        j.txtValorDocumento.Text = "200"
-        j.txtPercentagemImputacao.Text = "100"
-        j.txtValorImputado.Text = "200"
-        j.CmdGravar.PerformClick()
+        DocumentoGeral(ini)
 
         Menu(Of MenuMeff)(ini, "LblMEFF")
         Assert.Equal("200,00", lista.txtTotalDesp.Text)
         Assert.Equal("170,00", lista.txtPercentagem.Text)
         Assert.Equal("30,00", lista.txtDifPercent.Text)
+    End Sub
+
+    ''' <summary>A project within one calendar year, a document saved while the screen is open.</summary>
+    <Fact>
+    Public Sub ProjectoDeUmAnoMostraAExecucaoFinanceira()
+        Dim ini = Entra()
+        Todos(Of MenuMedidas)(ini).Single().btRVC.PerformClick()
+        Dim r = Menu(Of MenuExecucaoFinanceira)(ini, "LblExecucaoFinanceira").ResumoMontantesRubrica
+        DocumentoGeral(ini)
+        Assert.Equal("200,00", r.lblResultadoTotal.Text)
     End Sub
 
     <Fact>
@@ -351,6 +346,26 @@ Public Class ExecucaoFinanceiraMeffTests
         relogio.Start()
         abre()
         relogio.Dispose()
+    End Sub
+
+    ''' <summary>A general document of 200 in "Outros encargos", entered in the documents area.</summary>
+    Private Shared Sub DocumentoGeral(ini As Inicial)
+        Dim docs = Menu(Of MenuDocumentosGlobal)(ini, "LblDocumentos")
+        docs.TabControl1.SelectedIndex = docs.tabGerais.TabIndex
+        Todos(Of MenuDocGeralNew)(docs).Single().cmdAdicionar.PerformClick()
+        Dim j = Dialogo(Of J_InserirDocumento)()
+        j.btAddForn.PerformClick()
+        Dim forn = Dialogo(Of J_InsereFornecedor)()
+        forn.txtNome.Text = "Papelaria Central"
+        forn.txtNIF.Text = "501234560"
+        forn.CmdGravar.PerformClick()
+        j.cmbSubRubrica.SelectedValue = 8
+        j.txtNumeroDocumentoRDF.Text = "12"
+        j.txtDataLancamento.Text = "15-10-2026"
+        j.txtValorDocumento.Text = "200"
+        j.txtPercentagemImputacao.Text = "100"
+        j.txtValorImputado.Text = "200"
+        j.CmdGravar.PerformClick()
     End Sub
 
     Private Shared Function PrimeiroMEFF(p As Projecto) As Integer
