@@ -96,6 +96,8 @@ Public Class ResumoMontantesRubrica
         Dim totalResultado As Double = 0
 
         For Each execucao As ExecucaoFinanceiraPorRubricaView In (New ExecucaoFinanceiraService).GetAllResumoMontanteRubrica(_ProjectoActivo, numAnos)
+            ' An approved amount typed in but not yet saved stays through a refill.
+            If _DicionarioParaGravar.ContainsKey(execucao.idExecucaoFinanceiraPorRubrica) Then execucao.montanteAprovado = _DicionarioParaGravar(execucao.idExecucaoFinanceiraPorRubrica)
             ' Running totals across the years. For example, 100 + 200 gives 300 for two years, and
             ' adding 50 for year three gives 350.
             Dim totalAno12 As Double = execucao.montanteAcumuladoAno1 + execucao.montanteAcumuladoAno2
@@ -144,9 +146,8 @@ Public Class ResumoMontantesRubrica
             totalAno3 += execucao.montanteAcumuladoAno3
             totalAno4 += execucao.montanteAcumuladoAno4
 
-            ' Every refill writes each heading's stored approved amount back under its key, so
-            ' approved amounts typed in but not yet saved are replaced by the stored ones whenever
-            ' any bus message or a save triggers a refill.
+            ' Each heading's approved amount goes under its key: the stored one on its first fill,
+            ' the one kept above after that.
             _DicionarioParaGravar(execucao.idExecucaoFinanceiraPorRubrica) = execucao.montanteAprovado
         Next
 

@@ -191,14 +191,21 @@ Public Class ExecucaoFinanceiraMeffTests
         Assert.Equal("30,00", lista.txtDifPercent.Text)
     End Sub
 
-    ''' <summary>A project within one calendar year, a document saved while the screen is open.</summary>
+    ''' <summary>A project within one calendar year, its approved amount edited while a document is saved elsewhere.</summary>
     <Fact>
-    Public Sub ProjectoDeUmAnoMostraAExecucaoFinanceira()
+    Public Sub ProjectoDeUmAnoMostraAExecucaoFinanceiraEGuardaOAprovadoEditadoAteAoGravar()
         Dim ini = Entra()
         Todos(Of MenuMedidas)(ini).Single().btRVC.PerformClick()
         Dim r = Menu(Of MenuExecucaoFinanceira)(ini, "LblExecucaoFinanceira").ResumoMontantesRubrica
+        Dim linha = r.DGMontantesPorRubrica.Rows(7)
+        r.DGMontantesPorRubrica.CurrentCell = linha.Cells(2)
+        linha.Cells(2).Value = 1500.25
         DocumentoGeral(ini)
+        Menu(Of MenuExecucaoFinanceira)(ini, "LblExecucaoFinanceira")
         Assert.Equal("200,00", r.lblResultadoTotal.Text)
+        Assert.Equal(1500.25, CDbl(r.DGMontantesPorRubrica.Rows(7).Cells(2).Value))
+        r.CmdGravar.PerformClick()
+        Assert.Equal(1500.25, New ProjectosFSE.DAL.ResumoMontantesRubrica(CInt(r.DGMontantesPorRubrica.Rows(7).Cells(0).Value)).Aprovado)
     End Sub
 
     <Fact>
