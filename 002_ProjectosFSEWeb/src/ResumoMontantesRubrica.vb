@@ -418,7 +418,7 @@ Public Class ResumoMontantesRubrica
             ' entry cannot be saved.
             Me.CmdGravar.Enabled = False
 
-            If BadDataOn(_Valor) Then
+            If BadDataOn(_Valor.ToString()) Then
                 Exit Sub
             End If
 

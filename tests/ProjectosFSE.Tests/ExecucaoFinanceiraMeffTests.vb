@@ -50,6 +50,17 @@ Public Class ExecucaoFinanceiraMeffTests
     End Sub
 
     <Fact>
+    Public Sub AprovadoApagadoNaGrelhaEAvisadoEFicaZero()
+        Dim ini = Entra()
+        Dim r = Menu(Of MenuExecucaoFinanceira)(ini, "LblExecucaoFinanceira").ResumoMontantesRubrica
+        Dim linha = r.DGMontantesPorRubrica.Rows(7)
+        r.DGMontantesPorRubrica.CurrentCell = linha.Cells(2)
+        linha.Cells(2).Value = DBNull.Value
+        Assert.Equal("O valor que intruduziu tem que ser numérico." & vbNewLine, Aviso())
+        Assert.Equal(0.0, CDbl(linha.Cells(2).Value))
+    End Sub
+
+    <Fact>
     Public Sub MontanteRecebidoEntraEditaSeEApaga()
         Dim ini = Entra()
         Dim m = Menu(Of MenuExecucaoFinanceira)(ini, "LblExecucaoFinanceira").MenuMontantes1.MontantesRecebidos1
