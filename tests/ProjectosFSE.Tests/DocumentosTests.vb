@@ -151,19 +151,7 @@ Public Class DocumentosTests
         Janela(Of J_EscolheMEFFParaGuardarSemContabilidade)().btnGuardar.PerformClick()
         Assert.Empty(Ambiente.Janelas(Of MyOwnMessageBox)())
         Assert.Equal(100.0, (New DocumentoCollection).Load().Sum(Function(d) d.ValorDocumento), 6)
-        Ambiente.FechaJanelas()
-    End Sub
-
-    <Fact>
-    Public Sub FSE10BDoTransporteEmEspecieImprimeATaxaGuardada()
-        Dim menu = AbreFormandos(False)
-        SessionData.ProjectoActivo.TransporteEspecie = True
-        SessionData.ProjectoActivo.Save()
-        Dim painel = DirectCast(DocumentosDaTurma(menu, 6, Nothing, Nothing), J_CriaDocumentoTurmaTransportesEspecie)
-        painel.txtValor.Text = "100"
-        Tecla(painel.txtValor)
-        painel.btnGuardar.PerformClick()
-        Janela(Of J_EscolheMEFFParaGuardarSemContabilidade)().btnGuardar.PerformClick()
+        ' The form FSE10B prints the stored rate, a percentage.
         Dim pdf = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FSE10B.pdf")
         Using f = File.Create(pdf)
             Call New FSE10().GetReportStream((New DocumentoCollection).Load().First().Pk_Documento).CopyTo(f)
