@@ -311,15 +311,22 @@ Public Class DocumentosFormandoServices
             DocumentoFormandoAlojamento.DataFim = DataFim
             DocumentoFormandoAlojamento.Save()
         Catch ex As Exception
-            If docEncargo IsNot Nothing Then
-                Dim id = docEncargo.PK_Encargo
-                Dim es As New ContabilidadeDAL.DAL.FSEService
-                es.MeteValoresA0(id, docEncargo.Data_RDF)
-            End If
+            AnulaEncargo(docEncargo)
             Throw
         End Try
         Return DocumentoGeral
     End Function
+
+    ''' <summary>
+    ''' Puts the values of the document's expense record to zero in the accounting, when the
+    ''' document has one.
+    ''' </summary>
+    Private Sub AnulaEncargo(docEncargo As ContabilidadeDAL.DALDTOs.DTOEncargo)
+        If docEncargo IsNot Nothing Then
+            Dim es As New ContabilidadeDAL.DAL.FSEService
+            es.MeteValoresA0(docEncargo.PK_Encargo, docEncargo.Data_RDF)
+        End If
+    End Sub
 
     ''' <summary>
     ''' Saves the Documento for a trainee's transport costs, then the transport record holding the
@@ -389,11 +396,7 @@ Public Class DocumentosFormandoServices
             DocumentoFormandoTransportes.Percurso = Percurso
             DocumentoFormandoTransportes.Save()
         Catch ex As Exception
-            If docEncargo IsNot Nothing Then
-                Dim id = docEncargo.PK_Encargo
-                Dim es As New ContabilidadeDAL.DAL.FSEService
-                es.MeteValoresA0(id, docEncargo.Data_RDF)
-            End If
+            AnulaEncargo(docEncargo)
             Throw
         End Try
         Return DocumentoGeral
@@ -484,11 +487,7 @@ Public Class DocumentosFormandoServices
             ' above.
             dd.BatchSave()
         Catch ex As Exception
-            If docEncargo IsNot Nothing Then
-                Dim id = docEncargo.PK_Encargo
-                Dim es As New ContabilidadeDAL.DAL.FSEService
-                es.MeteValoresA0(id, docEncargo.Data_RDF)
-            End If
+            AnulaEncargo(docEncargo)
             Throw
         End Try
         Return DocumentoGeral
@@ -556,11 +555,7 @@ Public Class DocumentosFormandoServices
             DocumentoFormandoBolsa.NumHorasFormacao = NHorasFormacao
             DocumentoFormandoBolsa.Save()
         Catch ex As Exception
-            If docEncargo IsNot Nothing Then
-                Dim id = docEncargo.PK_Encargo
-                Dim es As New ContabilidadeDAL.DAL.FSEService
-                es.MeteValoresA0(id, docEncargo.Data_RDF)
-            End If
+            AnulaEncargo(docEncargo)
             Throw
         End Try
         Return DocumentoGeral
@@ -623,11 +618,7 @@ Public Class DocumentosFormandoServices
             DocumentoFormandoMaterialEstudo.DataFim = DataFim
             DocumentoFormandoMaterialEstudo.Save()
         Catch ex As Exception
-            If docEncargo IsNot Nothing Then
-                Dim id = docEncargo.PK_Encargo
-                Dim es As New ContabilidadeDAL.DAL.FSEService
-                es.MeteValoresA0(id, docEncargo.Data_RDF)
-            End If
+            AnulaEncargo(docEncargo)
             Throw
         End Try
         Return DocumentoGeral
@@ -690,11 +681,7 @@ Public Class DocumentosFormandoServices
             DocumentoFormandoOutro.DataFim = DataFim
             DocumentoFormandoOutro.Save()
         Catch ex As Exception
-            If docEncargo IsNot Nothing Then
-                Dim id = docEncargo.PK_Encargo
-                Dim es As New ContabilidadeDAL.DAL.FSEService
-                es.MeteValoresA0(id, docEncargo.Data_RDF)
-            End If
+            AnulaEncargo(docEncargo)
             Throw
         End Try
         Return DocumentoGeral
@@ -707,8 +694,8 @@ Public Class DocumentosFormandoServices
 
     ''' <summary>
     ''' Saves, per row of DT, a Documento, a lodging record and an in-kind lodging record, all for
-    ''' the same period. Each row has its own Try, so a failing row goes to MeteValoresA0, when
-    ''' there is an expense record, and the loop moves on.
+    ''' the same period. Each row has its own Try, so a failing row goes to AnulaEncargo and the
+    ''' loop moves on.
     ''' </summary>
     Public Function SaveDocumentoAlojamentoEspecie(Fk_Rubrica As Integer, Fk_Projecto As Integer, Fk_MEFF As Integer, DT As DataTable, docEncargo As ContabilidadeDAL.DALDTOs.DTOEncargo, ValorTotal As Double, DataInicio As String, DataFim As String, Especie As Boolean, TotalTotal As Double, NDoc As String, info As InfoComplementarDocGeral) As List(Of Integer)
         Dim Ldocs As New List(Of Integer)
@@ -792,11 +779,7 @@ Public Class DocumentosFormandoServices
                 DocAlojamentoEspecie.Save()
 
             Catch ex As Exception
-                If docEncargo IsNot Nothing Then
-                    Dim id = docEncargo.PK_Encargo
-                    Dim es As New ContabilidadeDAL.DAL.FSEService
-                    es.MeteValoresA0(id, docEncargo.Data_RDF)
-                End If
+                AnulaEncargo(docEncargo)
             End Try
         Next
         Return Ldocs
@@ -1018,11 +1001,7 @@ Public Class DocumentosFormandoServices
                 End If
 
             Catch ex As Exception
-                If docEncargo IsNot Nothing Then
-                    Dim id = docEncargo.PK_Encargo
-                    Dim es As New ContabilidadeDAL.DAL.FSEService
-                    es.MeteValoresA0(id, docEncargo.Data_RDF)
-                End If
+                AnulaEncargo(docEncargo)
             End Try
         Next
         Return Ldocs
