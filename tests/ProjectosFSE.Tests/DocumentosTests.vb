@@ -24,6 +24,7 @@ Public Class DocumentosTests
         Assert.Equal({"Ana Beatriz Costa", "1.8 - Outros encargos", "25.50"}, Celulas(menu.DG, 0, 2, 4, 5))
         Dim doc = (New DocumentoCollection).Load().Single()
         Assert.Equal({25.5, 0}, {doc.ValorDocumento, doc.FK_RDF})
+        Assert.Equal("02.02.25B", doc.NumeroContaContabGeral)
         Ambiente.FechaJanelas()
     End Sub
 
@@ -369,17 +370,6 @@ Public Class DocumentosTests
         Sim()
         Assert.Equal(0, menu.DG.Rows.Count)
         Assert.Empty((New DocumentoCollection).Where(Documento.Columns.Fk_Projecto, SessionData.ProjectoActivo.Pk_Projecto).Load())
-        Ambiente.FechaJanelas()
-    End Sub
-
-    <Fact>
-    Public Sub DocumentoIndividualDeOutrosEncargosComAClassificacaoDeOutrosEncargos()
-        Dim menu = AbreFormandos(False)
-        Dim painel = NovoDocumentoIndividual(menu, 8)
-        painel.txtTotalMaterialEstudo.Value = 25.5D
-        painel.btnGuardar.PerformClick()
-        Janela(Of J_EscolheMEFFParaGuardarSemContabilidade)().btnGuardar.PerformClick()
-        Assert.Equal("02.02.25B", (New DocumentoCollection).Load().Single().NumeroContaContabGeral)
         Ambiente.FechaJanelas()
     End Sub
 
