@@ -830,11 +830,11 @@ Public Class SincProfissionalService
 
 
     ''' <summary>
-    ''' Values have the form "address#postal-code-id". A NIF with no non-deleted staff record gets
-    ''' "#0".
+    ''' Values have the form "address#postal-code-id", a null address as "" and a null postal code
+    ''' as 0. A NIF with no non-deleted staff record gets "#0".
     ''' </summary>
     Private Function DaMoradasFormadores(lNIFs As List(Of String)) As Dictionary(Of String, String)
-        Dim dt = DALPESSOAL.DB.Select(DALPESSOAL.Pessoal.Columns.Cf, "CAST(" & DALPESSOAL.Pessoal.Columns.Morada & " AS VARCHAR(255)) + '#' + CAST(" & DALPESSOAL.Pessoal.Columns.Id_CodPostal & " AS VARCHAR(255)) AS MoradaCP").From(DALPESSOAL.Pessoal.Schema).Where(DALPESSOAL.Pessoal.Columns.Cf).In(lNIFs).And(DALPESSOAL.Pessoal.Columns.Deleted).IsEqualTo(0).ExecuteDataSet().Tables(0)
+        Dim dt = DALPESSOAL.DB.Select(DALPESSOAL.Pessoal.Columns.Cf, "ISNULL(CAST(" & DALPESSOAL.Pessoal.Columns.Morada & " AS VARCHAR(255)), '') + '#' + ISNULL(CAST(" & DALPESSOAL.Pessoal.Columns.Id_CodPostal & " AS VARCHAR(255)), '0') AS MoradaCP").From(DALPESSOAL.Pessoal.Schema).Where(DALPESSOAL.Pessoal.Columns.Cf).In(lNIFs).And(DALPESSOAL.Pessoal.Columns.Deleted).IsEqualTo(0).ExecuteDataSet().Tables(0)
         Dim dicRet As New Dictionary(Of String, String)
         For Each nif As String In lNIFs.Distinct
             If nif Is Nothing Then

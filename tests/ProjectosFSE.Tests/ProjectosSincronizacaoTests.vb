@@ -302,6 +302,29 @@ Public Class ProjectosSincronizacaoTests
         Sincroniza(lista)
     End Sub
 
+    ''' <summary>No subject of the EP class is general formation: the sync ends, and the action's hours are its subjects' own.</summary>
+    <Fact>
+    Public Sub SincronizaOProfissionalSemDisciplinasDeFormacaoGeral()
+        Dim lista = AbreProjetos("btnEP").ListaProjectos1
+        MilaLia.Core.SQL.X("Database=Profissional", "UPDATE FSE_AccoesCaracterizacao SET LE_FormacaoGeral = 0")
+        Dim p = Sincroniza(lista)
+        Assert.Equal(439.0, CDbl((New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p.Pk_Projecto).Load().Single().HorasRealizado))
+    End Sub
+
+    ''' <summary>With the accounting on, a teacher whose staff record has no address still gets that record's postal code.</summary>
+    <Fact>
+    Public Sub SincronizaComContabilidadeUmProfessorSemMorada()
+        Dim lista = AbreProjetos("btnEP").ListaProjectos1
+        Dim config = Domain.Factorys.ConfiguracoesFactory.Get()
+        config.UsaContabPessoal = True
+        Domain.Factorys.ConfiguracoesFactory.Save(config)
+        ApplicationHelper.Refresh()
+        MilaLia.Core.SQL.X("Database=Pessoal", "UPDATE Pessoal SET Morada = NULL WHERE Pk_Pessoal = 1")
+        Dim p = Sincroniza(lista)
+        Dim f = (New FormadorCollection).Where(Formador.Columns.NIF, "201234569").Where(Formador.Columns.Fk_Projecto, p.Pk_Projecto).Load().Single()
+        Assert.Equal("4700 - 320 Braga", f.CodigoPostal)
+    End Sub
+
     Private Shared Function Sincroniza(lista As ListaProjectos, Optional ate As Date = Nothing) As Projecto
         Assert.True(lista.btnSincronisacao.Visible)
         lista.btnSincronisacao.PerformClick()

@@ -56,13 +56,14 @@ Public Class SincronizacaoService
     End Function
     ''' <summary>
     ''' One query for all NIFs instead of one per trainer. Each value is "Morada#Id_CodPostal", with
-    ''' both columns cast and joined in SQL; only rows with Deleted = 0 are considered.
+    ''' both columns cast and joined in SQL, a null address as "" and a null postal code as 0; only
+    ''' rows with Deleted = 0 are considered.
     ''' </summary>
     Private Function DaMoradasFormadores(lNIFs As List(Of String)) As Dictionary(Of String, String)
 
         Dim qr = InovarDal.DALPESSOAL.DB.Select(InovarDal.DALPESSOAL.Pessoal.Columns.Cf, _
-                                 "CAST(" & InovarDal.DALPESSOAL.Pessoal.Columns.Morada & " AS VARCHAR(255)) + '#' + CAST(" & _
-                                 InovarDal.DALPESSOAL.Pessoal.Columns.Id_CodPostal & " AS VARCHAR(255)) AS MoradaCP") _
+                                 "ISNULL(CAST(" & InovarDal.DALPESSOAL.Pessoal.Columns.Morada & " AS VARCHAR(255)), '') + '#' + ISNULL(CAST(" & _
+                                 InovarDal.DALPESSOAL.Pessoal.Columns.Id_CodPostal & " AS VARCHAR(255)), '0') AS MoradaCP") _
                             .From(InovarDal.DALPESSOAL.Pessoal.Schema) _
                             .Where(InovarDal.DALPESSOAL.Pessoal.Columns.Cf).In(lNIFs) _
                             .And(InovarDal.DALPESSOAL.Pessoal.Columns.Deleted).IsEqualTo(0)
@@ -999,11 +1000,12 @@ Public Class SincronizacaoService
                 Dim horasRealizado As Double = 0
 
                 'Teorica 
-                Dim dado18Teorica = dDadosSincGeral.FindAll(Function(x) x.LE_FormacaoGeral = True)
+                Dim dado18Teorica = dDadosSincGeral.FindAll(Function(x) x.LE_FormacaoGeral = True).DefaultIfEmpty(New InovarProfissionalDAL.DALDTOs.DTOFSEAccoesCaracterizacao)
 
 
                 ' These maxima are taken over the whole year's data, not only over this action's
-                ' subjects. Every action of the year therefore adds the same two values.
+                ' subjects. Every action of the year therefore adds the same two values, 0 when
+                ' no subject is general formation.
                 Dim rOption1 = dado18Teorica.Max(Function(x) x.SetDez_Normal)
                 Dim rOption2 = dado18Teorica.Max(Function(x) x.SetDez_Desd)
                 Dim lOption As Double = Math.Max(rOption1, rOption2)
@@ -1081,7 +1083,7 @@ Public Class SincronizacaoService
             Dim horasRealizado As Double = 0
 
             'Teorica 18
-            Dim daTeorica = dDadosSincGeral.FindAll(Function(x) x.LE_FormacaoGeral = True)
+            Dim daTeorica = dDadosSincGeral.FindAll(Function(x) x.LE_FormacaoGeral = True).DefaultIfEmpty(New InovarProfissionalDAL.DALDTOs.DTOFSEAccoesCaracterizacao)
 
 
             Dim rOption1 = daTeorica.Max(Function(x) x.SetDez_Normal)
