@@ -325,6 +325,19 @@ Public Class ProjectosSincronizacaoTests
         Assert.Equal("4700 - 320 Braga", f.CodigoPostal)
     End Sub
 
+    ''' <summary>An EFA project of one calendar year, or of four, gets its subjects' hours: the school class's 24 three-hour lessons.</summary>
+    <Theory>
+    <InlineData(0)>
+    <InlineData(3)>
+    Public Sub AsHorasDasDisciplinasEFAChegamAAccaoDeUmOuDeQuatroAnos(anosAntes As Integer)
+        Dim lista = AbreProjetos("btnEFA_E").ListaProjectos1
+        Dim p As Projecto = lista.DGListaProjectos.CurrentRow.Tag
+        p.DataInicio = p.DataInicio.AddYears(-anosAntes)
+        p.Save()
+        Sincroniza(lista)
+        Assert.Equal(72.0, CDbl((New AccaoCollection).Where(Accao.Columns.Fk_Projecto, p.Pk_Projecto).Load().Single().HorasRealizado))
+    End Sub
+
     Private Shared Function Sincroniza(lista As ListaProjectos, Optional ate As Date = Nothing) As Projecto
         Assert.True(lista.btnSincronisacao.Visible)
         lista.btnSincronisacao.PerformClick()

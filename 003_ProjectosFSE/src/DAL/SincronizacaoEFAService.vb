@@ -781,8 +781,9 @@ Namespace DAL
           caracDisciplina.Desdobrado2Semestre = dadosDisc.DesdobradoAno2
           caracDisciplina.Normal3Semestre = dadosDisc.NormalAno3
           caracDisciplina.Desdobrado3Semestre = dadosDisc.DesdobradoAno3
+          caracDisciplina.Normal4Semestre = dadosDisc.NormalAno4
 
-          caracDisciplina.TotalNormal = dadosDisc.NormalAno1 + dadosDisc.NormalAno2 + dadosDisc.NormalAno3
+          caracDisciplina.TotalNormal = dadosDisc.NormalAno1 + dadosDisc.NormalAno2 + dadosDisc.NormalAno3 + dadosDisc.NormalAno4
           caracDisciplina.TotalDesd = dadosDisc.DesdobradoAno1 + dadosDisc.DesdobradoAno2 + dadosDisc.DesdobradoAno3
           Disciplinas.Add(caracDisciplina)
 
@@ -802,11 +803,13 @@ Namespace DAL
           Else
             TotalHorasAccao += caracDisciplina.Desdobrado3Semestre
           End If
+          ' A fourth year has normal hours alone.
+          TotalHorasAccao += caracDisciplina.Normal4Semestre
 
         Next
-        ' HorasRealizado counts years 1 to 3, taking the larger of normal and split hours
-        ' for each. Split hours are always 0 from ConstroiDTOCaracterizacaoParaRetornar, so in
-        ' practice this adds Normal1 + Normal2 + Normal3.
+        ' HorasRealizado counts years 1 to 4, taking the larger of normal and split hours
+        ' for each of the first three. Split hours are always 0 from
+        ' ConstroiDTOCaracterizacaoParaRetornar, so in practice this adds Normal1 to Normal4.
         objAccao.HorasRealizado = TotalHorasAccao
         objAccao.Save()
 
@@ -1289,8 +1292,9 @@ Namespace DAL
           caracDisciplina.Desdobrado2Semestre = dadosDisc.DesdobradoAno2
           caracDisciplina.Normal3Semestre = dadosDisc.NormalAno3
           caracDisciplina.Desdobrado3Semestre = dadosDisc.DesdobradoAno3
+          caracDisciplina.Normal4Semestre = dadosDisc.NormalAno4
 
-          caracDisciplina.TotalNormal = dadosDisc.NormalAno1 + dadosDisc.NormalAno2 + dadosDisc.NormalAno3
+          caracDisciplina.TotalNormal = dadosDisc.NormalAno1 + dadosDisc.NormalAno2 + dadosDisc.NormalAno3 + dadosDisc.NormalAno4
           caracDisciplina.TotalDesd = dadosDisc.DesdobradoAno1 + dadosDisc.DesdobradoAno2 + dadosDisc.DesdobradoAno3
           Disciplinas.Add(caracDisciplina)
 
@@ -1310,10 +1314,12 @@ Namespace DAL
           Else
             TotalHorasAccao += caracDisciplina.Desdobrado3Semestre
           End If
+          ' A fourth year has normal hours alone.
+          TotalHorasAccao += caracDisciplina.Normal4Semestre
 
         Next
-        ' Same rule as the profissional variant: years 1 to 3, and the larger of normal and split
-        ' hours for each.
+        ' Same rule as the profissional variant: years 1 to 4, and the larger of normal and split
+        ' hours for each of the first three.
         objAccao.HorasRealizado = TotalHorasAccao
         objAccao.Save()
 
@@ -1330,7 +1336,7 @@ Namespace DAL
     ''' <summary>
     ''' Splits the project range into calendar-year windows as d-m-yyyy strings, which the SQL reads
     ''' with style 105. Example: 15-09-2022 to 30-06-2024 gives 15-9-2022..31-12-2022, then
-    ''' 1-1-2023..31-12-2023, then 1-1-2024..30-6-2024.
+    ''' 1-1-2023..31-12-2023, then 1-1-2024..30-6-2024. A range within one year is one window.
     ''' </summary>
     Private Function DaDadosCaracterizacaoParaSinc(ByVal Fk_Turma As Integer, ByVal DataInicio As Date, ByVal DataFim As Date, ByVal EProfissional As Boolean) As List(Of DTOFSEAccoesCaracterizacao)
 
@@ -1351,9 +1357,22 @@ Namespace DAL
       ''ano3
       Dim ano3_data1 As String = ""
       Dim ano3_data2 As String = ""
+      ''ano4
+      Dim ano4_data1 As String = ""
+      Dim ano4_data2 As String = ""
 
-      ' Only 2- and 3-year ranges are handled here. Any other year count returns an empty list.
+      ' Ranges of 1 to 4 years are handled here. Any other year count returns an empty list.
       Select Case listaAnos.Count
+        Case 1
+          ano1_data1 = DataInicio.Day & "-" & DataInicio.Month & "-" & DataInicio.Year
+          ano1_data2 = DataFim.Day & "-" & DataFim.Month & "-" & DataFim.Year
+
+          Dim dtAno1 As DataTable = DaDataSetComDadosCaracterizacao(Fk_Turma, ano1_data1, ano1_data2, EProfissional)
+          If dtAno1.Rows.Count = 0 Then
+            Return listaDTOCaracterizacao
+          End If
+          listaDTOCaracterizacao = ConstroiDTOCaracterizacaoParaRetornar(CriaEstruturaCaracterizacaoParaDevolver(Fk_Turma, dtAno1), Nothing)
+
         Case 2
 
 
@@ -1395,6 +1414,29 @@ Namespace DAL
           Dim dtAno3Devolver As DataTable = CriaEstruturaCaracterizacaoParaDevolver(Fk_Turma, dtAno3)
 
           listaDTOCaracterizacao = ConstroiDTOCaracterizacaoParaRetornar(dtAno1Devolver, dtAno2Devolver, dtAno3Devolver)
+
+        Case 4
+          ano1_data1 = DataInicio.Day & "-" & DataInicio.Month & "-" & DataInicio.Year
+          ano1_data2 = "31-12-" & DataInicio.Year
+
+          ano2_data1 = "1-1-" & DataInicio.Year + 1
+          ano2_data2 = "31-12-" & DataInicio.Year + 1
+
+          ano3_data1 = "1-1-" & DataInicio.Year + 2
+          ano3_data2 = "31-12-" & DataInicio.Year + 2
+
+          ano4_data1 = "1-1-" & DataFim.Year
+          ano4_data2 = DataFim.Day & "-" & DataFim.Month & "-" & DataFim.Year
+
+          Dim dtAno1 As DataTable = DaDataSetComDadosCaracterizacao(Fk_Turma, ano1_data1, ano1_data2, EProfissional)
+          Dim dtAno2 As DataTable = DaDataSetComDadosCaracterizacao(Fk_Turma, ano2_data1, ano2_data2, EProfissional)
+          Dim dtAno3 As DataTable = DaDataSetComDadosCaracterizacao(Fk_Turma, ano3_data1, ano3_data2, EProfissional)
+          Dim dtAno4 As DataTable = DaDataSetComDadosCaracterizacao(Fk_Turma, ano4_data1, ano4_data2, EProfissional)
+          If dtAno1.Rows.Count = 0 AndAlso dtAno2.Rows.Count = 0 AndAlso dtAno3.Rows.Count = 0 AndAlso dtAno4.Rows.Count = 0 Then
+            Return listaDTOCaracterizacao
+          End If
+          listaDTOCaracterizacao = ConstroiDTOCaracterizacaoParaRetornar(CriaEstruturaCaracterizacaoParaDevolver(Fk_Turma, dtAno1), CriaEstruturaCaracterizacaoParaDevolver(Fk_Turma, dtAno2),
+                                                                         CriaEstruturaCaracterizacaoParaDevolver(Fk_Turma, dtAno3), CriaEstruturaCaracterizacaoParaDevolver(Fk_Turma, dtAno4))
       End Select
 
       Return listaDTOCaracterizacao
@@ -1404,13 +1446,13 @@ Namespace DAL
     ''' <summary>
     ''' Desdobrado1..3 are never given a value here, so every DTO carries 0 split hours. The year-1
     ''' table, completed with subjects seen only in later years, drives the list, and Item(1) of the
-    ''' later tables is Tempo.
+    ''' later tables is Tempo. A fourth year carries normal hours alone.
     ''' </summary>
-    Private Function ConstroiDTOCaracterizacaoParaRetornar(dtAno1 As DataTable, dtAno2 As DataTable, Optional dtAno3 As DataTable = Nothing) As List(Of DTOFSEAccoesCaracterizacao)
+    Private Function ConstroiDTOCaracterizacaoParaRetornar(dtAno1 As DataTable, dtAno2 As DataTable, Optional dtAno3 As DataTable = Nothing, Optional dtAno4 As DataTable = Nothing) As List(Of DTOFSEAccoesCaracterizacao)
 
       Dim listaDTOCaracterizacao As New List(Of DTOFSEAccoesCaracterizacao)
       ' Subjects with summaries only in later years are added to the year-1 table with 0 hours.
-      AcrescentaChavesDosOutrosAnos(dtAno1, "Pk_Disciplina", dtAno2, dtAno3)
+      AcrescentaChavesDosOutrosAnos(dtAno1, "Pk_Disciplina", dtAno2, dtAno3, dtAno4)
       For Each rowAno1 As DataRow In dtAno1.Rows
         Dim Fk_Disciplina As Integer = rowAno1.Item("Pk_Disciplina")
         Dim Normal1 As Double = UtilService.CDouble(rowAno1.Item("Tempo"))
@@ -1419,6 +1461,7 @@ Namespace DAL
         Dim Desdobrado2 As Double = 0
         Dim Normal3 As Double = 0
         Dim Desdobrado3 As Double = 0
+        Dim Normal4 As Double = 0
 
         If dtAno2 IsNot Nothing AndAlso dtAno2.Rows.Count <> 0 Then
           Dim Rows = dtAno2.Select("Pk_Disciplina = " & Fk_Disciplina)
@@ -1434,7 +1477,14 @@ Namespace DAL
           End If
         End If
 
-        listaDTOCaracterizacao.Add(New DTOFSEAccoesCaracterizacao(Fk_Disciplina, Normal1, Desdobrado1, Normal2, Desdobrado2, Normal3, Desdobrado3))
+        If dtAno4 IsNot Nothing AndAlso dtAno4.Rows.Count <> 0 Then
+          Dim Rows = dtAno4.Select("Pk_Disciplina = " & Fk_Disciplina)
+          If Not Rows.Length = 0 Then
+            Normal4 = UtilService.CDouble(Rows(0).Item(1))
+          End If
+        End If
+
+        listaDTOCaracterizacao.Add(New DTOFSEAccoesCaracterizacao(Fk_Disciplina, Normal1, Desdobrado1, Normal2, Desdobrado2, Normal3, Desdobrado3) With {.NormalAno4 = Normal4})
       Next
 
       Return listaDTOCaracterizacao

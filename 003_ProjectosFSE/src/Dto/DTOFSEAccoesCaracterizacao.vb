@@ -1,8 +1,7 @@
 Namespace Dto
 ''' <summary>
-''' Normal and Desdobrado values of one subject for school years 1 to 3. Unlike the student and
-''' trainer classes, there is no year 4 field, so callers holding a fourth year have nowhere to put
-''' it.
+''' Normal and Desdobrado values of one subject for school years 1 to 3, and the normal value of a
+''' fourth year.
 ''' </summary>
 Public Class DTOFSEAccoesCaracterizacao
 
@@ -13,6 +12,7 @@ Public Class DTOFSEAccoesCaracterizacao
         Private _DesdobradoAno2 As Double
         Private _NormalAno3 As Double
         Private _DesdobradoAno3 As Double
+        Private _NormalAno4 As Double
 
         Public Property Pk_Disciplina As Integer
             Get
@@ -74,6 +74,15 @@ Public Class DTOFSEAccoesCaracterizacao
             End Get
             Set(value As Double)
                 _DesdobradoAno3 = value
+            End Set
+        End Property
+
+        Public Property NormalAno4 As Double
+            Get
+                Return _NormalAno4
+            End Get
+            Set(value As Double)
+                _NormalAno4 = value
             End Set
         End Property
 
